@@ -1,0 +1,134 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class LicenseForm
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(LicenseForm))
+        Me.txtLegal = New System.Windows.Forms.TextBox()
+        Me.TextBox1 = New System.Windows.Forms.TextBox()
+        Me.cmdPrint = New System.Windows.Forms.Button()
+        Me.cmdReject = New System.Windows.Forms.Button()
+        Me.cmdAccept = New System.Windows.Forms.Button()
+        Me.PrintDocument1 = New System.Drawing.Printing.PrintDocument()
+        Me.PrintDialog1 = New System.Windows.Forms.PrintDialog()
+        Me.SuspendLayout()
+        '
+        'txtLegal
+        '
+        Me.txtLegal.BackColor = System.Drawing.Color.White
+        Me.txtLegal.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtLegal.Location = New System.Drawing.Point(3, 2)
+        Me.txtLegal.Multiline = True
+        Me.txtLegal.Name = "txtLegal"
+        Me.txtLegal.ReadOnly = True
+        Me.txtLegal.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.txtLegal.Size = New System.Drawing.Size(535, 294)
+        Me.txtLegal.TabIndex = 0
+        Me.txtLegal.Text = resources.GetString("txtLegal.Text")
+        '
+        'TextBox1
+        '
+        Me.TextBox1.BackColor = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(208, Byte), Integer))
+        Me.TextBox1.Font = New System.Drawing.Font("Tahoma", 8.25!)
+        Me.TextBox1.Location = New System.Drawing.Point(166, 300)
+        Me.TextBox1.Multiline = True
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.ReadOnly = True
+        Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.TextBox1.Size = New System.Drawing.Size(291, 40)
+        Me.TextBox1.TabIndex = 13
+        Me.TextBox1.Text = "Please read the above license agreement and then elect to accept or reject softwa" & _
+            "re."
+        '
+        'cmdPrint
+        '
+        Me.cmdPrint.BackColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
+        Me.cmdPrint.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.cmdPrint.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.cmdPrint.Location = New System.Drawing.Point(4, 300)
+        Me.cmdPrint.Name = "cmdPrint"
+        Me.cmdPrint.Size = New System.Drawing.Size(75, 40)
+        Me.cmdPrint.TabIndex = 12
+        Me.cmdPrint.Text = "Print"
+        Me.cmdPrint.UseVisualStyleBackColor = False
+        '
+        'cmdReject
+        '
+        Me.cmdReject.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.cmdReject.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.cmdReject.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.cmdReject.Location = New System.Drawing.Point(85, 300)
+        Me.cmdReject.Name = "cmdReject"
+        Me.cmdReject.Size = New System.Drawing.Size(75, 40)
+        Me.cmdReject.TabIndex = 11
+        Me.cmdReject.Text = "Reject"
+        Me.cmdReject.UseVisualStyleBackColor = False
+        '
+        'cmdAccept
+        '
+        Me.cmdAccept.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(222, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.cmdAccept.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.cmdAccept.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.cmdAccept.Location = New System.Drawing.Point(463, 300)
+        Me.cmdAccept.Name = "cmdAccept"
+        Me.cmdAccept.Size = New System.Drawing.Size(75, 40)
+        Me.cmdAccept.TabIndex = 10
+        Me.cmdAccept.Text = "Accept"
+        Me.cmdAccept.UseVisualStyleBackColor = False
+        '
+        'PrintDialog1
+        '
+        Me.PrintDialog1.Document = Me.PrintDocument1
+        Me.PrintDialog1.UseEXDialog = True
+        '
+        'LicenseForm
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoSize = True
+        Me.ClientSize = New System.Drawing.Size(533, 340)
+        Me.ControlBox = False
+        Me.Controls.Add(Me.TextBox1)
+        Me.Controls.Add(Me.cmdPrint)
+        Me.Controls.Add(Me.cmdReject)
+        Me.Controls.Add(Me.cmdAccept)
+        Me.Controls.Add(Me.txtLegal)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.MaximizeBox = False
+        Me.Name = "frmLegal"
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "NORLETEC's P-V Card Application"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents txtLegal As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents cmdPrint As System.Windows.Forms.Button
+    Friend WithEvents cmdReject As System.Windows.Forms.Button
+    Friend WithEvents cmdAccept As System.Windows.Forms.Button
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
+End Class

@@ -1,0 +1,410 @@
+Option Explicit On
+
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' DrawChart draws nothing while IsReady is True, so the updates below run without drawing.
+    ''' Drawing resumes only for the UpdateBore call after IsReady is cleared.
+    ''' </summary>
+    Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReset.Click
+        CombustionModel.Diameter = CSng(Val(lblStrokeVal.Text))
+        CombustionModel.IsReady = True
+        ' These sliders hold the pressure times 10, e.g. 12.5 becomes 125.
+        TrackPs.Value = _pressureQuarter * 10
+        TrackPd.Value = _pressureThreeQuarters * 10
+        TrackPktBalPrs.Value = TrackPktBalPrs.Minimum
+        UpdatePktBalPressure()
+        ' Each slider's Tag holds its default as text. The parsed value must lie within
+        ' Minimum..Maximum or the assignment throws.
+        TrackBore.Value = Val(TrackBore.Tag)
+        TrackLiner.Value = Val(TrackLiner.Tag)
+        TrackRod.Value = Val(TrackRod.Tag)
+        TrackNumValves.Value = Val(TrackNumValves.Tag)
+        TrackVND.Value = Val(TrackVND.Tag)
+        TrackConnRod.Value = Val(TrackConnRod.Tag)
+        TrackStroke.Value = Val(TrackStroke.Tag)
+        TrackAtmPress.Value = Val(TrackAtmPress.Tag)
+        TrackGasK.Value = Val(TrackGasK.Tag)
+        TrackSpecGrav.Value = Val(TrackSpecGrav.Tag)
+        TrackFixClr.Value = Val(TrackFixClr.Tag)
+        TrackPsDrop.Value = Val(TrackPsDrop.Tag)
+        TrackPdDrop.Value = Val(TrackPdDrop.Tag)
+        TrackRfSuct.Value = Val(TrackRfSuct.Tag)
+        TrackRfDisch.Value = Val(TrackRfDisch.Tag)
+        TrackTs.Value = Val(TrackTs.Tag)
+        TrackSpeed.Value = Val(TrackSpeed.Tag)
+        TrackVlvTiming.Value = Val(TrackVlvTiming.Tag)
+        TrackPktClr.Value = Val(TrackPktClr.Tag)
+        TrackLiner.Value = Val(TrackLiner.Tag)
+        TrackTDCOffSet.Value = Val(TrackTDCOffSet.Tag)
+        ' TrackBar.Scroll fires only on user moves, not when Value is set in code, so each update
+        ' is called here explicitly. They run after every slider is set so each reads final
+        ' values.
+        UpdateBore()
+        UpdateRod()
+        UpdateNumValves()
+        UpdateDeadVolume()
+        UpdateConnRod()
+        UpdateStroke()
+        UpdateAtmPressure()
+        OnGasKChanged()
+        OnSpecGravityChanged()
+        OnFixClrChanged()
+        OnPsDropChanged()
+        OnPdDropChanged()
+        OnRfSuctionChanged()
+        OnRfDischChanged()
+        UpdateSuctionPressure()
+        UpdateDischPressure()
+        UpdateSuctionTemp()
+        UpdateSpeed()
+        UpdateValveTiming()
+        UpdatePktBalPressure()
+        UpdatePktClearance()
+        OnLinerChanged()
+        UpdateTdcOffset()
+        ' StartAngle returns to 0 so the reset card starts from the first sample.
+        CombustionModel.IsReady = False
+        CombustionModel.StartAngle = 0
+        UpdateBore()
+    End Sub
+
+    Private Sub OnInput01Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBore.Scroll
+
+        UpdateBore()
+
+    End Sub
+
+    Private Sub OnInput02Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackRod.Scroll
+
+        UpdateRod()
+
+    End Sub
+
+    Private Sub OnInput03Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackNumValves.Scroll
+
+        UpdateNumValves()
+
+    End Sub
+
+    Private Sub OnInput04Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackVND.Scroll
+
+        UpdateDeadVolume()
+
+    End Sub
+
+    Private Sub OnInput05Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackConnRod.Scroll
+
+        UpdateConnRod()
+
+    End Sub
+
+    Private Sub OnInput06Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackStroke.Scroll
+
+        UpdateStroke()
+
+    End Sub
+
+    Private Sub OnInput07Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackAtmPress.Scroll
+
+        UpdateAtmPressure()
+
+    End Sub
+
+    Private Sub OnInput08Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackGasK.Scroll
+
+        OnGasKChanged()
+
+    End Sub
+
+    Private Sub OnInput09Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackSpecGrav.Scroll
+
+        OnSpecGravityChanged()
+
+    End Sub
+
+    Private Sub OnInput10Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackFixClr.Scroll
+
+        OnFixClrChanged()
+
+    End Sub
+
+    Private Sub OnInput11Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackPsDrop.Scroll
+
+        OnPsDropChanged()
+
+    End Sub
+
+    Private Sub OnInput12Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackPdDrop.Scroll
+
+        OnPdDropChanged()
+
+    End Sub
+
+    Private Sub OnInput13Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackRfSuct.Scroll
+
+        OnRfSuctionChanged()
+
+    End Sub
+
+    Private Sub OnInput14Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackRfDisch.Scroll
+
+        OnRfDischChanged()
+
+    End Sub
+
+    Private Sub OnInput15Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackLiner.Scroll
+
+        OnLinerChanged()
+
+    End Sub
+
+    Private Sub OnInput16Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackPs.Scroll
+
+        UpdateSuctionPressure()
+
+    End Sub
+
+    Private Sub OnInput17Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackPd.Scroll
+
+        UpdateDischPressure()
+
+    End Sub
+
+    Private Sub OnInput18Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackTs.Scroll
+
+        UpdateSuctionTemp()
+
+    End Sub
+
+    Private Sub OnInput19Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackSpeed.Scroll
+
+        UpdateSpeed()
+
+    End Sub
+
+    Private Sub OnInput20Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackVlvTiming.Scroll
+
+        UpdateValveTiming()
+
+    End Sub
+
+    Private Sub OnInput21Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackPktBalPrs.Scroll
+
+        UpdatePktBalPressure()
+
+    End Sub
+
+    Private Sub OnInput22Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackPktClr.Scroll
+
+        UpdatePktClearance()
+
+    End Sub
+
+    Private Sub OnInput23Changed(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        UpdateTdcOffset()
+
+    End Sub
+
+    Private Sub OnInput24Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackOpenClosed.Scroll
+
+        UpdateOpenClosed()
+
+    End Sub
+
+    Private Sub OnInput25Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackGasTemp.Scroll
+
+        UpdateGasTemp()
+
+    End Sub
+
+    Private Sub OnInput26Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackVarStroke.Scroll
+
+        UpdateVarStroke()
+
+    End Sub
+
+    Public Sub DrawChart()
+
+        ' Dash and gap lengths are in multiples of the pen width.
+        Dim foo() As Single = {0.005F, 0.005F, 0.005F, 0.005F}
+        Dim Step2 As Integer
+
+        If Not CombustionModel.IsReady Then
+            _drawingSurface.Clear(CardPictureBox.BackColor)
+            ' Integer rounding of the quarter step, e.g. range 0..10 gives 2.5, which rounds to 2.
+            Step2 = (_maxPressure - _minPressure) / 4
+            _drawingSurface.DrawLine(_lightGrayPen, 0, _minPressure + Step2, 1, _minPressure + Step2)
+            _drawingSurface.DrawLine(_lightGrayPen, 0, _minPressure + 2 * Step2, 1, _minPressure + 2 * Step2)
+            _drawingSurface.DrawLine(_lightGrayPen, 0, _minPressure + 3 * Step2, 1, _minPressure + 3 * Step2)
+            _drawingSurface.DrawLine(_lightGrayPen, 0.25F, _minPressure, 0.25F, _maxPressure)
+            _drawingSurface.DrawLine(_lightGrayPen, 0.5F, _minPressure, 0.5F, _maxPressure)
+            _drawingSurface.DrawLine(_lightGrayPen, 0.75F, _minPressure, 0.75F, _maxPressure)
+            If _drawMarkers Then
+                DrawDataMarkers()
+            End If
+
+            If CombustionModel.ExtraCoefficient > 0 Then
+                ' Scales the offset-shifted value, then shifts back, e.g. inlet 100, Offset 460,
+                ' coefficient 0.1 gives 560 * 0.9 - 460 = 44.
+                _lowerBound = ((CombustionModel.InletTemperature + CombustionModel.Offset) * (1 - CombustionModel.ExtraCoefficient)) - CombustionModel.Offset
+                _drawingSurface.DrawLine(_bluePen, 0, _lowerBound, 1, _lowerBound)
+                ' The dash pattern is set after the bound line, so the bound stays solid and the
+                ' inlet line below is dashed. The style is reset to solid afterwards.
+                _bluePen.DashPattern = foo
+            Else
+                _lowerBound = CombustionModel.InletTemperature
+            End If
+            _drawingSurface.DrawLine(_bluePen, 0, CombustionModel.InletTemperature, 1, CombustionModel.InletTemperature)
+            _bluePen.DashStyle = Drawing2D.DashStyle.Solid
+
+            If CombustionModel.PressureGain > 0 Then
+                ' Same shift as the lower bound, e.g. outlet 200, Offset 460, gain 0.05 gives 660
+                ' * 1.05 - 460 = 233.
+                _upperBound = ((CombustionModel.OutletTemperature + CombustionModel.Offset) * (1 + CombustionModel.PressureGain)) - CombustionModel.Offset
+                _drawingSurface.DrawLine(_penStrokeTrace, 0, _upperBound, 1, _upperBound)
+                _penStrokeTrace.DashPattern = foo
+            Else
+                _upperBound = CombustionModel.OutletTemperature
+            End If
+            _drawingSurface.DrawLine(_penStrokeTrace, 0, CombustionModel.OutletTemperature, 1, CombustionModel.OutletTemperature)
+            _penStrokeTrace.DashStyle = Drawing2D.DashStyle.Solid
+
+            If CombustionModel.StepSize > 0 Then
+                _drawingSurface.DrawLine(_greenPen, 0, CombustionModel.Threshold, 1, CombustionModel.Threshold)
+            End If
+            ' Coefficients are rebuilt before every branch below, since each one reads them.
+            CombustionModel.InitCoefficients()
+            CombustionModel.InitCoefficientTable()
+
+            ' StepSize 0 means a plain run. Otherwise the branch depends on where Threshold sits
+            ' between the inlet and outlet levels.
+            If CombustionModel.StepSize = 0 Then
+                CombustionModel.UpdateStep(1)
+                CombustionModel.RunSimulation()
+            Else
+                ' Threshold within 2% of InletTemperature runs once with BaseValue raised by
+                ' StepSize. The saved value is restored so later draws start from the original.
+                If CombustionModel.Threshold <= 1.02 * CombustionModel.InletTemperature Then
+                    Dim SaveBaseValue As Single = CombustionModel.BaseValue
+                    CombustionModel.BaseValue += CombustionModel.StepSize
+                    CombustionModel.UpdateStep(1)
+                    CombustionModel.RunSimulation()
+                    CombustionModel.BaseValue = SaveBaseValue
+                ElseIf CombustionModel.Threshold * 1.005 >= CombustionModel.OutletTemperature Then
+                    CombustionModel.UpdateStep(1)
+                    CombustionModel.RunSimulation()
+                Else
+                    CombustionModel.AdvanceTimestep()
+                    CombustionModel.ComputeBoundaryProfiles()
+                End If
+            End If
+
+            DrawCurve()
+
+            ' When a plain run leaves sample 3600 below 90% of OutletTemperature, the card is
+            ' cleared and redrawn once with Mode 0 and IsOverridden set. IsOverridden stops the
+            ' nested DrawChart from repeating this, and ResultTable must hold at least 3601
+            ' entries.
+            If CombustionModel.StepSize = 0 AndAlso (Not CombustionModel.IsOverridden And CombustionModel.ResultTable(3600) < 0.9 * CombustionModel.OutletTemperature) Then
+                _drawingSurface.Clear(CardPictureBox.BackColor)
+                CombustionModel.IsOverridden = True
+                Dim SaveMode As Single
+                SaveMode = CombustionModel.Mode
+                CombustionModel.Mode = 0
+                DrawChart()
+                CombustionModel.IsOverridden = False
+                CombustionModel.Mode = SaveMode
+            End If
+
+            CardPictureBox.Refresh()
+        End If
+
+    End Sub
+
+    Private Sub DrawDataMarkers()
+
+        _grayPen.Color = Color.FromArgb(205, 201, 201)
+        Dim Ndx As Single
+        Dim OldX As Single = CombustionModel.PairTable(0, 0)
+        Dim X As Single
+        Dim OldY As Single = CombustionModel.PairTable(0, 1)
+        ' PairTable needs at least 3600 rows, with X in column 0 and Y in column 1.
+        For Ndx = 0 To 3599
+            X = CombustionModel.PairTable(Ndx, 0)
+            Dim Y As Single = CombustionModel.PairTable(Ndx, 1)
+            _drawingSurface.DrawEllipse(_grayPen, CSng(OldX - (3.5 * _scaleX)), CSng(OldY - (3.5 * _scaleY)), 5 * _scaleX, 5 * _scaleY)
+            OldX = X
+            OldY = Y
+        Next
+    End Sub
+
+    Private Sub DrawCurve()
+
+        Dim Ndx As Single
+        Dim PVCalc(0 To 3599) As PointF
+
+        If Not _curveHidden Then
+            Dim PvFixedClrAvg As Single
+            PvFixedClrAvg = (CombustionModel.OutletTemperature - CombustionModel.InletTemperature) / 2
+            ' Nothing is drawn when outlet equals inlet or Wavelength is 0.
+            If PvFixedClrAvg <> 0 And CombustionModel.Wavelength <> 0 Then
+                Dim OldX As Single
+                Dim OldY As Single
+                Dim X As Single
+                Dim Y As Single
+                Dim PVClrCurve As Pen
+                OldX = ComputePistonPosition(0)
+                OldY = CombustionModel.ResultTable(CombustionModel.StartAngle)
+                For Ndx = 0 To 3600 - 1
+                    If CombustionModel.IsOverridden Then
+                        PVClrCurve = _darkRedPen
+                    Else
+                        ' Samples between _lowerBound and _upperBound draw fuchsia, the rest olive
+                        ' green. An overridden run draws all dark red.
+                        If (CombustionModel.ResultTable((Ndx + CombustionModel.StartAngle) Mod 3600) >= _lowerBound) And (CombustionModel.ResultTable((Ndx + CombustionModel.StartAngle) Mod 3600) <= _upperBound) Then
+                            PVClrCurve = _fuchsiaPen
+                        Else
+                            PVClrCurve = _darkOliveGreenPen
+                        End If
+                    End If
+                    X = ComputePistonPosition(Ndx)
+                    ' StartAngle rotates the cycle start with wraparound, e.g. StartAngle 100 and
+                    ' Ndx 3550 read index 50.
+                    Y = CombustionModel.ResultTable((Ndx + CombustionModel.StartAngle) Mod 3600)
+                    ' Each marker is drawn at the previous sample. _scaleX and _scaleY size it to
+                    ' the drawing scale.
+                    _drawingSurface.DrawEllipse(PVClrCurve, CSng(OldX - (3.5 * _scaleX)), CSng(OldY - (3.5 * _scaleY)), 7 * _scaleX, 7 * _scaleY)
+                    ' Arrows mark only out-of-band samples, pointing toward the bound they
+                    ' crossed.
+                    If _drawArrows And (PVClrCurve Is _darkOliveGreenPen) Then
+                        If Y <= _lowerBound Then
+                            _drawingSurface.DrawLine(PVClrCurve, OldX, OldY, X - (2 * _scaleX), _lowerBound - (2 * _scaleY))
+                            _drawingSurface.DrawLine(PVClrCurve, OldX, OldY, X - (2 * _scaleX), CombustionModel.ResultTable((Ndx + CombustionModel.StartAngle) Mod 3600) - (2 * _scaleY))
+                        Else
+                            _drawingSurface.DrawLine(PVClrCurve, OldX, OldY, X + (2 * _scaleX), _upperBound + (2 * _scaleY))
+                            _drawingSurface.DrawLine(PVClrCurve, OldX, OldY, X + (2 * _scaleX), CombustionModel.ResultTable((Ndx + CombustionModel.StartAngle) Mod 3600) + (2 * _scaleY))
+                        End If
+                    End If
+                    OldX = X
+                    OldY = Y
+                    PVCalc(Ndx).X = X
+                    ' Clamped into the band so highlight lines stay inside it, e.g. bounds 44..233
+                    ' turn Y 250 into 233.
+                    PVCalc(Ndx).Y = Math.Min(Math.Max(Y, _lowerBound), _upperBound)
+                Next
+                If chkHighlightAHP.Checked And Not CombustionModel.IsOverridden Then
+                    PVClrCurve = _fuchsiaPen
+                    For I As Integer = 0 To 3599
+                        _drawingSurface.DrawLine(PVClrCurve, PVCalc(I).X, PVCalc(I).Y, PVCalc(3599 - I).X, PVCalc(3599 - I).Y)
+                    Next
+                End If
+                CardPictureBox.Refresh()
+            End If
+        End If
+
+    End Sub
+
+End Class

@@ -1,0 +1,43 @@
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    'Required by the Windows Form Designer
+    Private _components As System.ComponentModel.IContainer
+
+
+    Private _bluePen As Pen = New Pen(Color.Blue)
+    Private _greenPen As Pen = New Pen(Color.Green)
+    Private _penStrokeTrace As Pen = New Pen(Color.Red)
+    Private _grayPen As Pen = New Pen(Brushes.Gray)
+    Private _darkRedPen As Pen = New Pen(Color.DarkRed)
+    Private _darkOliveGreenPen As Pen = New Pen(Color.DarkOliveGreen)
+    Private _fuchsiaPen As Pen = New Pen(Color.Fuchsia)
+    Private _lemonChiffonPen As Pen = New Pen(Color.LemonChiffon)
+    Private _lightGrayPen As Pen = New Pen(Brushes.LightGray, -1)
+
+    ''' <summary>
+    ''' Created together with each MainForm instance, before InitializeComponent runs.
+    ''' </summary>
+    Dim _compressorMain As New Compressor_Resources.frmCompressorResourcesMain
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            ' Managed components are released only on an explicit Dispose, not from the finalizer
+            ' path where disposing is False.
+            If disposing AndAlso _components IsNot Nothing Then
+                _components.Dispose()
+            End If
+        Finally
+            ' Runs in Finally so the base form's cleanup still happens if disposing the components
+            ' throws.
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+End Class
