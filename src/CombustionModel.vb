@@ -59,7 +59,7 @@ Module CombustionModel
     Public HarmonicAmplitudes(30), HarmonicPhases(30) As Single
 
 
-    Public Window As New MainForm
+    Public Window As New frmNORLETECModeInputs
 
     ''' <summary>
     ''' Returns one real root of a cubic, written in a variable shifted by one third, for the given
@@ -296,14 +296,14 @@ Module CombustionModel
                 Pressure(stageIndex) = UpperPressure(stageIndex) - 0.1
             End If
         End If
-        workValue = ApplicationHost.Forms2.GasTrack.TrackGasTemp.Value
+        workValue = My.Forms.MainForm.TrackGasTemp.Value
         temperatureDrop = 7 * ((UpperPressure(stageIndex) - Pressure(stageIndex)) / 100)
         workValue = workValue - temperatureDrop
         ' Mixes ambient and track temperature by the open percentage, then adds RankineOffset. At
         ' 25 percent open the result is 75 percent ambient and 25 percent track.
-        GasTemperature(stageIndex) = AmbientTemperature * (1 - ApplicationHost.Forms2.GasTrack.TrackOpenClosed.Value / 100) + (workValue * ApplicationHost.Forms2.GasTrack.TrackOpenClosed.Value / 100) + RankineOffset
+        GasTemperature(stageIndex) = AmbientTemperature * (1 - My.Forms.MainForm.TrackOpenClosed.Value / 100) + (workValue * My.Forms.MainForm.TrackOpenClosed.Value / 100) + RankineOffset
         'This updates the combined gas temperature for when the bypass valve is open.
-        ApplicationHost.Forms2.GasTrack.lblCombinedGasTemp.Text = "Combined Gas Temperature = " + Format(GasTemperature(stageIndex) - RankineOffset, "##0.0") + " "
+        My.Forms.MainForm.lblCombinedGasTemp.Text = "Combined Gas Temperature = " + Format(GasTemperature(stageIndex) - RankineOffset, "##0.0") + " "
         If UpperPressure(stageIndex) < Pressure(stageIndex) Then UpperPressure(stageIndex) = Pressure(stageIndex) + 0.1
         workValue = UpperPressure(stageIndex) / Pressure(stageIndex)
         'This eliminates the possibility of infinity.

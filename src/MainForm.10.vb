@@ -279,15 +279,15 @@ Partial Public Class MainForm
                 ' Packing clearance and valve timing are zeroed and recalculated before the window
                 ' opens.
                 TrackPktClr.Value = 0
-                Pkt_Clr()
+                UpdatePktClearance()
                 TrackVlvTiming.Value = 0
-                SVTPR()
+                UpdateValveTiming()
                 ' Setting False then True leaves the box checked and raises CheckedChanged even
                 ' when it was already checked.
                 chkBase.Checked = False
                 chkBase.Checked = True
                 mnuNORLETECMode.Checked = True
-                CombustionModel.Window = New frmPumpOn
+                CombustionModel.Window = New frmNORLETECModeInputs
                 ' ShowDialog blocks here until the window closes.
                 CombustionModel.Window.ShowDialog()
             Else

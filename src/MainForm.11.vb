@@ -82,15 +82,15 @@ Partial Public Class MainForm
                         OnPdDropChanged()
                         OnRfSuctionChanged()
                         OnRfDischChanged()
-                        UpdateTrackBarSteadyStatePs()
-                        UpdateTrackBarSteadyStatePd()
-                        UpdateTrackBarSteadyStateTs()
-                        UpdateTrackBarSpeed()
-                        UpdateTrackBarVlvTiming()
-                        UpdateTrackBarPktBalPressure()
-                        UpdateTrackBarPktClr()
+                        UpdateSuctionPressure()
+                        UpdateDischPressure()
+                        UpdateSuctionTemp()
+                        UpdateSpeed()
+                        UpdateValveTiming()
+                        UpdatePktBalPressure()
+                        UpdatePktClearance()
                         OnLinerChanged()
-                        UpdateTrackBarTDCOffset()
+                        UpdateTdcOffset()
                         ' UpdateBore runs a second time after IsReady is cleared, so it also runs
                         ' once with the flag False after every value is in place.
                         CombustionModel.IsReady = False
@@ -176,15 +176,15 @@ Partial Public Class MainForm
                         OnPdDropChanged()
                         OnRfSuctionChanged()
                         OnRfDischChanged()
-                        UpdateTrackBarSteadyStatePs()
-                        UpdateTrackBarSteadyStatePd()
-                        UpdateTrackBarSteadyStateTs()
-                        UpdateTrackBarSpeed()
-                        UpdateTrackBarVlvTiming()
-                        UpdateTrackBarPktBalPressure()
-                        UpdateTrackBarPktClr()
+                        UpdateSuctionPressure()
+                        UpdateDischPressure()
+                        UpdateSuctionTemp()
+                        UpdateSpeed()
+                        UpdateValveTiming()
+                        UpdatePktBalPressure()
+                        UpdatePktClearance()
                         OnLinerChanged()
-                        UpdateTrackBarTDCOffset()
+                        UpdateTdcOffset()
                         CombustionModel.IsReady = False
                         UpdateBore()
                     End If
@@ -246,7 +246,7 @@ Partial Public Class MainForm
         If Not ShowUnitRecycle.Checked Then
             If TrackOpenClosed.Value > 0 Then 'if values does not start at 0 to change to 0, then force to occur (when being switched back on)
                 TrackOpenClosed.Value = 0
-                UpdateTrackBarOpenClosed()
+                UpdateOpenClosed()
                 lblCombinedGasTemp.Text = "Basic Joule-Thompson Effect will be Applied"
             Else
                 lblCombinedGasTemp.Text = "Basic Joule-Thompson Effect will be Applied"
@@ -296,13 +296,13 @@ Partial Public Class MainForm
             ' range change.
             Me.TrackPs.Minimum = (_pressureQuarter - 50) * 10
             Me.TrackPs.Maximum = (_pressureQuarter + 50) * 10
-            UpdateTrackBarSteadyStatePs()
+            UpdateSuctionPressure()
             Me.TrackPd.Minimum = (_pressureThreeQuarters - 50) * 10
             Me.TrackPd.Maximum = (_pressureThreeQuarters + 50) * 10
-            UpdateTrackBarSteadyStatePd()
+            UpdateDischPressure()
             Me.TrackPktBalPrs.Minimum = (_pressureQuarter - 50) * 10
             Me.TrackPktBalPrs.Maximum = (_pressureThreeQuarters + 50) * 10
-            UpdateTrackBarPktBalPressure()
+            UpdatePktBalPressure()
 
             lblPressure0.Text = SpaceOutDigits(ymax)
             lblPressure1.Text = SpaceOutDigits(_pressureThreeQuarters)
@@ -313,11 +313,11 @@ Partial Public Class MainForm
             ' Ps and Pd are centred in their new windows, e.g. (7000+8000)\2 = 7500, and the
             ' pocket-balance pressure starts equal to Ps.
             Me.TrackPs.Value = CInt((0.0 + Me.TrackPs.Maximum + Me.TrackPs.Minimum) \ 2)
-            UpdateTrackBarSteadyStatePs()
+            UpdateSuctionPressure()
             Me.TrackPd.Value = CInt((0.0 + Me.TrackPd.Maximum + Me.TrackPd.Minimum) \ 2)
-            UpdateTrackBarSteadyStatePd()
+            UpdateDischPressure()
             Me.TrackPktBalPrs.Value = Me.TrackPs.Value
-            UpdateTrackBarPktBalPressure()
+            UpdatePktBalPressure()
             ' Cleared before the drawing scale, pulsations and redraw.
             CombustionModel.IsReady = False
 
@@ -371,13 +371,13 @@ Partial Public Class MainForm
 
             Me.TrackPs.Minimum = (_pressureQuarter - 50) * 10
             Me.TrackPs.Maximum = (_pressureQuarter + 50) * 10
-            UpdateTrackBarSteadyStatePs()
+            UpdateSuctionPressure()
             Me.TrackPd.Minimum = (_pressureThreeQuarters - 50) * 10
             Me.TrackPd.Maximum = (_pressureThreeQuarters + 50) * 10
-            UpdateTrackBarSteadyStatePd()
+            UpdateDischPressure()
             Me.TrackPktBalPrs.Minimum = (_pressureQuarter - 50) * 10
             Me.TrackPktBalPrs.Maximum = (_pressureThreeQuarters + 50) * 10
-            UpdateTrackBarPktBalPressure()
+            UpdatePktBalPressure()
 
             lblPressure0.Text = SpaceOutDigits(ymax)
             lblPressure1.Text = SpaceOutDigits(_pressureThreeQuarters)
@@ -386,13 +386,13 @@ Partial Public Class MainForm
             lblPressure4.Text = SpaceOutDigits(ymin)
 
             Me.TrackPs.Value = CInt((0.0 + Me.TrackPs.Maximum + Me.TrackPs.Minimum) \ 2)
-            UpdateTrackBarSteadyStatePs()
+            UpdateSuctionPressure()
             Me.TrackPd.Value = CInt((0.0 + Me.TrackPd.Maximum + Me.TrackPd.Minimum) \ 2)
-            UpdateTrackBarSteadyStatePd()
+            UpdateDischPressure()
 
             Me.TrackPktBalPrs.Value = Me.TrackPs.Value
 
-            UpdateTrackBarPktBalPressure()
+            UpdatePktBalPressure()
             CombustionModel.IsReady = False
 
             _maxPressure = ymax
@@ -445,13 +445,13 @@ Partial Public Class MainForm
 
             Me.TrackPs.Minimum = (_pressureQuarter - 50) * 10
             Me.TrackPs.Maximum = (_pressureQuarter + 50) * 10
-            UpdateTrackBarSteadyStatePs()
+            UpdateSuctionPressure()
             Me.TrackPd.Minimum = (_pressureThreeQuarters - 50) * 10
             Me.TrackPd.Maximum = (_pressureThreeQuarters + 50) * 10
-            UpdateTrackBarSteadyStatePd()
+            UpdateDischPressure()
             Me.TrackPktBalPrs.Minimum = (_pressureQuarter - 50) * 10
             Me.TrackPktBalPrs.Maximum = (_pressureThreeQuarters + 50) * 10
-            UpdateTrackBarPktBalPressure()
+            UpdatePktBalPressure()
 
 
             lblPressure0.Text = SpaceOutDigits(ymax)
@@ -461,12 +461,12 @@ Partial Public Class MainForm
             lblPressure4.Text = SpaceOutDigits(ymin)
 
             Me.TrackPs.Value = CInt((0.0 + Me.TrackPs.Maximum + Me.TrackPs.Minimum) \ 2)
-            UpdateTrackBarSteadyStatePs()
+            UpdateSuctionPressure()
             Me.TrackPd.Value = CInt((0.0 + Me.TrackPd.Maximum + Me.TrackPd.Minimum) \ 2)
-            UpdateTrackBarSteadyStatePd()
+            UpdateDischPressure()
             Me.TrackPktBalPrs.Value = Me.TrackPs.Value
 
-            UpdateTrackBarPktBalPressure()
+            UpdatePktBalPressure()
             CombustionModel.IsReady = False
 
             _maxPressure = ymax
@@ -519,13 +519,13 @@ Partial Public Class MainForm
 
             Me.TrackPs.Minimum = (_pressureQuarter - 25) * 10
             Me.TrackPs.Maximum = (_pressureQuarter + 25) * 10
-            UpdateTrackBarSteadyStatePs()
+            UpdateSuctionPressure()
             Me.TrackPd.Minimum = (_pressureThreeQuarters - 25) * 10
             Me.TrackPd.Maximum = (_pressureThreeQuarters + 25) * 10
-            UpdateTrackBarSteadyStatePd()
+            UpdateDischPressure()
             Me.TrackPktBalPrs.Minimum = (_pressureQuarter - 25) * 10
             Me.TrackPktBalPrs.Maximum = (_pressureThreeQuarters + 25) * 10
-            UpdateTrackBarPktBalPressure()
+            UpdatePktBalPressure()
 
             lblPressure0.Text = SpaceOutDigits(ymax)
             lblPressure1.Text = SpaceOutDigits(_pressureThreeQuarters)
@@ -534,12 +534,12 @@ Partial Public Class MainForm
             lblPressure4.Text = SpaceOutDigits(ymin)
 
             Me.TrackPs.Value = CInt((0.0 + Me.TrackPs.Maximum + Me.TrackPs.Minimum) \ 2)
-            UpdateTrackBarSteadyStatePs()
+            UpdateSuctionPressure()
             Me.TrackPd.Value = CInt((0.0 + Me.TrackPd.Maximum + Me.TrackPd.Minimum) \ 2)
-            UpdateTrackBarSteadyStatePd()
+            UpdateDischPressure()
             Me.TrackPktBalPrs.Value = Me.TrackPs.Value
 
-            UpdateTrackBarPktBalPressure()
+            UpdatePktBalPressure()
             CombustionModel.IsReady = False
 
             _maxPressure = ymax

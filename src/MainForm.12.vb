@@ -50,11 +50,11 @@ Partial Public Class MainForm
 
             TrackPd.Minimum = (_pressureThreeQuarters - 5) * 10
             TrackPd.Maximum = (_pressureThreeQuarters + 5) * 10
-            UpdateDischargePressure()
+            UpdateDischPressure()
 
             TrackPktBalPrs.Minimum = (_pressureQuarter - 5) * 10
             TrackPktBalPrs.Maximum = (_pressureThreeQuarters + 5) * 10
-            UpdatePocketBalancePressure()
+            UpdatePktBalPressure()
 
             lblPressure0.Text = SpaceOutDigits(Low)
             lblPressure1.Text = SpaceOutDigits(_pressureThreeQuarters)
@@ -66,12 +66,12 @@ Partial Public Class MainForm
             UpdateSuctionPressure()
 
             TrackPd.Value = (TrackPd.Maximum + TrackPd.Minimum) \ 2
-            UpdateDischargePressure()
+            UpdateDischPressure()
 
             ' Pocket balance starts at the suction value. Its range starts at the same minimum, so
             ' the value always fits.
             TrackPktBalPrs.Value = TrackPs.Value
-            UpdatePocketBalancePressure()
+            UpdatePktBalPressure()
 
             CombustionModel.IsReady = False
 
@@ -128,11 +128,11 @@ Partial Public Class MainForm
 
             TrackPd.Minimum = (_pressureThreeQuarters - 100) * 10
             TrackPd.Maximum = (_pressureThreeQuarters + 100) * 10
-            UpdateDischargePressure()
+            UpdateDischPressure()
 
             TrackPktBalPrs.Minimum = (_pressureQuarter - 100) * 10
             TrackPktBalPrs.Maximum = (_pressureThreeQuarters + 100) * 10
-            UpdatePocketBalancePressure()
+            UpdatePktBalPressure()
 
             lblPressure0.Text = SpaceOutDigits(Low)
             lblPressure1.Text = SpaceOutDigits(_pressureThreeQuarters)
@@ -144,10 +144,10 @@ Partial Public Class MainForm
             UpdateSuctionPressure()
 
             TrackPd.Value = (TrackPd.Maximum + TrackPd.Minimum) \ 2
-            UpdateDischargePressure()
+            UpdateDischPressure()
 
             TrackPktBalPrs.Value = TrackPs.Value
-            UpdatePocketBalancePressure()
+            UpdatePktBalPressure()
 
             CombustionModel.IsReady = False
 
@@ -182,11 +182,11 @@ Partial Public Class MainForm
 
         ' Reuses the shared message dialog as a read-only licence view, with no reject button or
         ' text box and an accept button reading "Ok".
-        My.Forms.MessageDialog.cmdReject.Visible = False
-        My.Forms.MessageDialog.TextBox1.Visible = False
-        My.Forms.MessageDialog.cmdAccept.Text = "Ok"
+        My.Forms.LicenseForm.cmdReject.Visible = False
+        My.Forms.LicenseForm.TextBox1.Visible = False
+        My.Forms.LicenseForm.cmdAccept.Text = "Ok"
 
-        My.Forms.MessageDialog.ShowDialog()
+        My.Forms.LicenseForm.ShowDialog()
 
     End Sub
 

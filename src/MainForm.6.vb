@@ -29,7 +29,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Only the value "1" skips the prompt. A missing or any other value shows it.
         If String.Equals(LicenseAccepted, "1") = False Then ' show license
-            MessageDialog.ShowDialog()
+            LicenseForm.ShowDialog()
         End If
 
         pbZoomedImg.Top = Me.ClientRectangle.Top
@@ -65,8 +65,8 @@ ByVal e As System.EventArgs) Handles MyBase.Load
 
         TrackPktBalPrs.Value = TrackPktBalPrs.Minimum  ' so dont get error
 
-        ShowPVTogFlag = False
-        ShowCyExtFlag = False
+        _curveHidden = False
+        _drawArrows = False
         CombustionModel.UseHarmonics = False
         _tooltipsEnabled = False
         ' gbResults2 sits exactly over gbResults1, so the view toggle swaps them in place.
@@ -94,22 +94,22 @@ ByVal e As System.EventArgs) Handles MyBase.Load
         UpdateNumValves()
         UpdateDeadVolume()
         UpdateConnRod()
-        UpdateCylinderGeometry()
+        UpdateSpeed()
         UpdateStroke()
         UpdateAtmPressure()
         OnGasKChanged()
         OnSpecGravityChanged()
         OnFixClrChanged()
-        PressBalanceDiameterCalc()
+        UpdatePktBalPressure()
         OnPsDropChanged()
         OnPdDropChanged()
         OnRfSuctionChanged()
-        UpdateGasConditions()
+        UpdateSuctionTemp()
         OnRfDischChanged()
         UpdateSuctionPressure()
-        UpdateDischargePressure()
-        PressBalanceTimingCalc()
-        RodDiskPktClrCalc()
+        UpdateDischPressure()
+        UpdateValveTiming()
+        UpdatePktClearance()
         OnLinerChanged()
         UpdateTdcOffset()
         CombustionModel.InitTrigTables()
@@ -147,7 +147,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
 
         Me.Opacity = 1
 
-        Splash.Close()
+        SplashForm.Close()
 
     End Sub
 
@@ -167,7 +167,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
 
             If TrackVlvTiming.Value > 0 Then
                 TrackVlvTiming.Value = 0
-                PressBalanceTimingCalc()
+                UpdateValveTiming()
             Else
                 TrackVlvTiming.Value = 0
             End If
@@ -175,15 +175,15 @@ ByVal e As System.EventArgs) Handles MyBase.Load
             ' On load TrackPs.Minimum and TrackPktBalPrs.Minimum are both 7000, so this value is
             ' in range.
             TrackPktBalPrs.Value = TrackPs.Minimum
-            PressBalanceDiameterCalc()
+            UpdatePktBalPressure()
 
             TrackPktClr.Value = 0
-            RodDiskPktClrCalc()
+            UpdatePktClearance()
             ' The recalculation may move pocket clearance above zero again. If it does, reset it
             ' and recompute once more.
             If TrackPktClr.Value > 0 Then
                 TrackPktClr.Value = 0
-                RodDiskPktClrCalc()
+                UpdatePktClearance()
             Else
                 TrackPktClr.Value = 0
             End If
@@ -215,20 +215,20 @@ ByVal e As System.EventArgs) Handles MyBase.Load
 
             If TrackVlvTiming.Value > 0 Then
                 TrackVlvTiming.Value = 0
-                PressBalanceTimingCalc()
+                UpdateValveTiming()
             Else
                 TrackVlvTiming.Value = 0
             End If
 
             TrackPktBalPrs.Value = TrackPs.Minimum
-            PressBalanceDiameterCalc()
+            UpdatePktBalPressure()
 
             TrackPktClr.Value = 0
-            RodDiskPktClrCalc()
+            UpdatePktClearance()
 
             If TrackPktClr.Value > 0 Then
                 TrackPktClr.Value = 0
-                RodDiskPktClrCalc()
+                UpdatePktClearance()
             Else
                 TrackPktClr.Value = 0
 
@@ -457,7 +457,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
                                            "", _
                                            Nothing, _
                                            Nothing) = MsgBoxResult.Yes Then
-            ShowPVTogFlag = Not ShowPVTogFlag
+            _curveHidden = Not _curveHidden
             DrawChart()
         End If
 
@@ -487,7 +487,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
     Private Sub HandleValveLossChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkValveLoss.CheckedChanged
 
 
-        ShowCyExtFlag = chkValveLoss.Checked
+        _drawArrows = chkValveLoss.Checked
         DrawChart()
 
         UpdateResults()
@@ -497,9 +497,9 @@ ByVal e As System.EventArgs) Handles MyBase.Load
 
     Private Sub HandleBaseCheckChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBase.CheckedChanged
 
-        ShowLevFlag = chkBase.Checked
+        _drawMarkers = chkBase.Checked
 
-        If ShowLevFlag = True Then
+        If _drawMarkers = True Then
 
             Dim Angle As Single
             For Angle = 0 To 3600

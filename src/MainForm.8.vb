@@ -82,20 +82,20 @@ Partial Public Class MainForm
 
 
             TrackPd.Value = TrackPs.Value + 10
-            Call UpdatePd()
+            Call UpdateDischPressure()
 
         ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And CombustionModel.IsReady = False Then
 
             If CombustionModel.Threshold < CombustionModel.InletTemperature Then
                 TrackPktBalPrs.Value = TrackPs.Value
-                Call UpdatePktBalPrs()
+                Call UpdatePktBalPressure()
 
             End If
 
             If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
 
                 TrackPktBalPrs.Value = TrackPd.Value
-                Call UpdatePktBalPrs()
+                Call UpdatePktBalPressure()
             End If
         End If
         Call DrawChart()
@@ -133,20 +133,20 @@ Partial Public Class MainForm
 
 
             TrackPd.Value = TrackPs.Value + 10
-            Call UpdatePd()
+            Call UpdateDischPressure()
 
         ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And CombustionModel.IsReady = False Then
 
             If CombustionModel.Threshold < CombustionModel.InletTemperature Then
                 TrackPktBalPrs.Value = TrackPs.Value
-                Call UpdatePktBalPrs()
+                Call UpdatePktBalPressure()
 
             End If
 
             If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
 
                 TrackPktBalPrs.Value = TrackPd.Value
-                Call UpdatePktBalPrs()
+                Call UpdatePktBalPressure()
             End If
         End If
 
@@ -171,20 +171,20 @@ Partial Public Class MainForm
 
 
             TrackPd.Value = TrackPs.Value + 10
-            Call UpdatePd()
+            Call UpdateDischPressure()
 
         ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And CombustionModel.IsReady = False Then
 
             If CombustionModel.Threshold < CombustionModel.InletTemperature Then
                 TrackPktBalPrs.Value = TrackPs.Value
-                Call UpdatePktBalPrs()
+                Call UpdatePktBalPressure()
 
             End If
 
             If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
 
                 TrackPktBalPrs.Value = TrackPd.Value
-                Call UpdatePktBalPrs()
+                Call UpdatePktBalPressure()
             End If
         End If
 
@@ -208,20 +208,20 @@ Partial Public Class MainForm
         If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And CombustionModel.IsReady = False Then
 
             TrackPd.Value = TrackPs.Value + 10
-            Call UpdatePd()
+            Call UpdateDischPressure()
 
         ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And CombustionModel.IsReady = False Then
 
             If CombustionModel.Threshold < CombustionModel.InletTemperature Then
                 TrackPktBalPrs.Value = TrackPs.Value
-                Call UpdatePktBalPrs()
+                Call UpdatePktBalPressure()
 
             End If
 
             If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
 
                 TrackPktBalPrs.Value = TrackPd.Value
-                Call UpdatePktBalPrs()
+                Call UpdatePktBalPressure()
             End If
         End If
 
@@ -253,20 +253,20 @@ Partial Public Class MainForm
         If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And CombustionModel.IsReady = False Then
 
             TrackPd.Value = TrackPs.Value + 10
-            Call UpdatePd()
+            Call UpdateDischPressure()
 
         ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And CombustionModel.IsReady = False Then
 
             If CombustionModel.Threshold < CombustionModel.InletTemperature Then
                 TrackPktBalPrs.Value = TrackPs.Value
-                Call UpdatePktBalPrs()
+                Call UpdatePktBalPressure()
 
             End If
 
             If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
 
                 TrackPktBalPrs.Value = TrackPd.Value
-                Call UpdatePktBalPrs()
+                Call UpdatePktBalPressure()
             End If
         End If
 
@@ -298,20 +298,20 @@ Partial Public Class MainForm
         If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And CombustionModel.IsReady = False Then
 
             TrackPd.Value = TrackPs.Value + 10
-            Call UpdatePd()
+            Call UpdateDischPressure()
 
         ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And CombustionModel.IsReady = False Then
 
             If CombustionModel.Threshold < CombustionModel.InletTemperature Then
                 TrackPktBalPrs.Value = TrackPs.Value
-                Call UpdatePktBalPrs()
+                Call UpdatePktBalPressure()
 
             End If
 
             If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
 
                 TrackPktBalPrs.Value = TrackPd.Value
-                Call UpdatePktBalPrs()
+                Call UpdatePktBalPressure()
             End If
         End If
 
@@ -335,18 +335,18 @@ Partial Public Class MainForm
         If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And CombustionModel.IsReady = False Then
 
             TrackPd.Value = TrackPs.Value + 10
-            Call UpdatePd()
+            Call UpdateDischPressure()
 
         ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And CombustionModel.IsReady = False Then
 
             If CombustionModel.Threshold < CombustionModel.InletTemperature Then
                 TrackPktBalPrs.Value = TrackPs.Value
-                Call UpdatePktBalPrs()
+                Call UpdatePktBalPressure()
             End If
 
             If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
                 TrackPktBalPrs.Value = TrackPd.Value
-                Call UpdatePktBalPrs()
+                Call UpdatePktBalPressure()
             End If
         End If
 

@@ -12,7 +12,7 @@ Partial Public Class MainForm
         sliderValue = (Int((TrackGasK.Value / TrackGasK.SmallChange) + 0.5) * TrackGasK.SmallChange) / 100
         ' Left keeps five characters, so a value of 100 or more loses its last digit ("100.00"
         ' becomes "100.0").
-        lblGasKVal.Text = Left(Format(sliderValue, "####0.00"), 5)
+        lblGasKVal.Text = Strings.Left(Format(sliderValue, "####0.00"), 5)
         ' Refresh repaints the label at once, before the heavier chart work below.
         lblGasKVal.Refresh()
 
@@ -27,15 +27,15 @@ Partial Public Class MainForm
         ' handler runs. None of these corrections run while IsReady is set.
         If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And Not CombustionModel.IsReady Then
             TrackPd.Value = TrackPs.Value + 10
-            OnPdChanged()
+            UpdateDischPressure()
         ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And Not CombustionModel.IsReady Then
             If CombustionModel.Threshold < CombustionModel.InletTemperature Then
                 TrackPktBalPrs.Value = TrackPs.Value
-                OnPktBalPrsChanged()
+                UpdatePktBalPressure()
             End If
             If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
                 TrackPktBalPrs.Value = TrackPd.Value
-                OnPktBalPrsChanged()
+                UpdatePktBalPressure()
             End If
         End If
 
@@ -51,7 +51,7 @@ Partial Public Class MainForm
 
         Dim sliderValue As Single
         sliderValue = (Int((TrackSpecGrav.Value / TrackSpecGrav.SmallChange) + 0.5) * TrackSpecGrav.SmallChange) / 100
-        lblSpecGravVal.Text = Left(Format(sliderValue, "####0.00"), 5)
+        lblSpecGravVal.Text = Strings.Left(Format(sliderValue, "####0.00"), 5)
         lblSpecGravVal.Refresh()
 
         CombustionModel.Efficiency = Val(lblSpecGravVal.Text)
@@ -61,15 +61,15 @@ Partial Public Class MainForm
 
         If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And Not CombustionModel.IsReady Then
             TrackPd.Value = TrackPs.Value + 10
-            OnPdChanged()
+            UpdateDischPressure()
         ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And Not CombustionModel.IsReady Then
             If CombustionModel.Threshold < CombustionModel.InletTemperature Then
                 TrackPktBalPrs.Value = TrackPs.Value
-                OnPktBalPrsChanged()
+                UpdatePktBalPressure()
             End If
             If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
                 TrackPktBalPrs.Value = TrackPd.Value
-                OnPktBalPrsChanged()
+                UpdatePktBalPressure()
             End If
         End If
 
@@ -86,7 +86,7 @@ Partial Public Class MainForm
         sliderValue = (Int((TrackFixClr.Value / TrackFixClr.SmallChange) + 0.5) * TrackFixClr.SmallChange) / 100
         ' Clearance shows one decimal only, so Value 1234 with SmallChange 1 gives 12.34, shown as
         ' 12.3.
-        lblFixClrVal.Text = Left(Format(sliderValue, "####0.0"), 5)
+        lblFixClrVal.Text = Strings.Left(Format(sliderValue, "####0.0"), 5)
         lblFixClrVal.Refresh()
 
         txtFixClr.Text = lblFixClrVal.Text
@@ -111,15 +111,15 @@ Partial Public Class MainForm
 
         If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And Not CombustionModel.IsReady Then
             TrackPd.Value = TrackPs.Value + 10
-            OnPdChanged()
+            UpdateDischPressure()
         ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And Not CombustionModel.IsReady Then
             If CombustionModel.Threshold < CombustionModel.InletTemperature Then
                 TrackPktBalPrs.Value = TrackPs.Value
-                OnPktBalPrsChanged()
+                UpdatePktBalPressure()
             End If
             If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
                 TrackPktBalPrs.Value = TrackPd.Value
-                OnPktBalPrsChanged()
+                UpdatePktBalPressure()
             End If
         End If
 
@@ -197,7 +197,7 @@ Partial Public Class MainForm
 
         Dim sliderValue As Single
         sliderValue = (Int((TrackPsDrop.Value / TrackPsDrop.SmallChange) + 0.5) * TrackPsDrop.SmallChange) / 100
-        lblPsDropVal.Text = Left(Format(sliderValue, "####0.0"), 5)
+        lblPsDropVal.Text = Strings.Left(Format(sliderValue, "####0.0"), 5)
         lblPsDropVal.Refresh()
 
         CombustionModel.ExtraCoefficient = CSng(Val(lblPsDropVal.Text)) / 100
@@ -207,15 +207,15 @@ Partial Public Class MainForm
 
         If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And Not CombustionModel.IsReady Then
             TrackPd.Value = TrackPs.Value + 10
-            OnPdChanged()
+            UpdateDischPressure()
         ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And Not CombustionModel.IsReady Then
             If CombustionModel.Threshold < CombustionModel.InletTemperature Then
                 TrackPktBalPrs.Value = TrackPs.Value
-                OnPktBalPrsChanged()
+                UpdatePktBalPressure()
             End If
             If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
                 TrackPktBalPrs.Value = TrackPd.Value
-                OnPktBalPrsChanged()
+                UpdatePktBalPressure()
             End If
         End If
 
@@ -230,7 +230,7 @@ Partial Public Class MainForm
 
         Dim sliderValue As Single
         sliderValue = (Int((TrackPdDrop.Value / TrackPdDrop.SmallChange) + 0.5) * TrackPdDrop.SmallChange) / 100
-        lblPdDropVal.Text = Left(Format(sliderValue, "####0.0"), 5)
+        lblPdDropVal.Text = Strings.Left(Format(sliderValue, "####0.0"), 5)
         lblPdDropVal.Refresh()
 
         CombustionModel.PressureGain = CSng(Val(lblPdDropVal.Text)) / 100
@@ -240,15 +240,15 @@ Partial Public Class MainForm
 
         If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And Not CombustionModel.IsReady Then
             TrackPd.Value = TrackPs.Value + 10
-            OnPdChanged()
+            UpdateDischPressure()
         ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And Not CombustionModel.IsReady Then
             If CombustionModel.Threshold < CombustionModel.InletTemperature Then
                 TrackPktBalPrs.Value = TrackPs.Value
-                OnPktBalPrsChanged()
+                UpdatePktBalPressure()
             End If
             If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
                 TrackPktBalPrs.Value = TrackPd.Value
-                OnPktBalPrsChanged()
+                UpdatePktBalPressure()
             End If
         End If
 
@@ -263,7 +263,7 @@ Partial Public Class MainForm
         Dim sliderValue As Single
         sliderValue = (Int((TrackRfSuct.Value / TrackRfSuct.SmallChange) + 0.5) * TrackRfSuct.SmallChange) / 100
         ' "####0" shows no decimals, so this factor reaches the model as a whole number.
-        lblRfSuctVal.Text = Left(Format(sliderValue, "####0"), 5)
+        lblRfSuctVal.Text = Strings.Left(Format(sliderValue, "####0"), 5)
         lblRfSuctVal.Refresh()
 
         'Now update the Rf
@@ -274,15 +274,15 @@ Partial Public Class MainForm
 
         If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And Not CombustionModel.IsReady Then
             TrackPd.Value = TrackPs.Value + 10
-            OnPdChanged()
+            UpdateDischPressure()
         ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And Not CombustionModel.IsReady Then
             If CombustionModel.Threshold < CombustionModel.InletTemperature Then
                 TrackPktBalPrs.Value = TrackPs.Value
-                OnPktBalPrsChanged()
+                UpdatePktBalPressure()
             End If
             If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
                 TrackPktBalPrs.Value = TrackPd.Value
-                OnPktBalPrsChanged()
+                UpdatePktBalPressure()
             End If
         End If
 
@@ -296,7 +296,7 @@ Partial Public Class MainForm
 
         Dim sliderValue As Single
         sliderValue = (Int((TrackRfDisch.Value / TrackRfDisch.SmallChange) + 0.5) * TrackRfDisch.SmallChange) / 100
-        lblRfDischVal.Text = Left(Format(sliderValue, "####0"), 5)
+        lblRfDischVal.Text = Strings.Left(Format(sliderValue, "####0"), 5)
         lblRfDischVal.Refresh()
 
         'Now update the Rf
@@ -307,15 +307,15 @@ Partial Public Class MainForm
 
         If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And Not CombustionModel.IsReady Then
             TrackPd.Value = TrackPs.Value + 10
-            OnPdChanged()
+            UpdateDischPressure()
         ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And Not CombustionModel.IsReady Then
             If CombustionModel.Threshold < CombustionModel.InletTemperature Then
                 TrackPktBalPrs.Value = TrackPs.Value
-                OnPktBalPrsChanged()
+                UpdatePktBalPressure()
             End If
             If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
                 TrackPktBalPrs.Value = TrackPd.Value
-                OnPktBalPrsChanged()
+                UpdatePktBalPressure()
             End If
         End If
 
@@ -332,7 +332,7 @@ Partial Public Class MainForm
         CaptureZoomView()
 
         sliderValue = (Int((TrackLiner.Value / TrackLiner.SmallChange) + 0.5) * TrackLiner.SmallChange) / 100
-        lblLinerVal.Text = Left(Format(sliderValue, "####0.00"), 5)
+        lblLinerVal.Text = Strings.Left(Format(sliderValue, "####0.00"), 5)
         lblLinerVal.Refresh()
 
         linerSize = Val(lblLinerVal.Text)
@@ -375,15 +375,15 @@ Partial Public Class MainForm
 
         If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And Not CombustionModel.IsReady Then
             TrackPd.Value = TrackPs.Value + 10
-            OnPdChanged()
+            UpdateDischPressure()
         ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And Not CombustionModel.IsReady Then
             If CombustionModel.Threshold < CombustionModel.InletTemperature Then
                 TrackPktBalPrs.Value = TrackPs.Value
-                OnPktBalPrsChanged()
+                UpdatePktBalPressure()
             End If
             If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
                 TrackPktBalPrs.Value = TrackPd.Value
-                OnPktBalPrsChanged()
+                UpdatePktBalPressure()
             End If
         End If
 

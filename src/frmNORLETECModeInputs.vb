@@ -25,7 +25,7 @@ Public Class frmNORLETECModeInputs
         Dim rod As Boolean
         Dim rodindex As Integer
 
-        If ApplicationHost.Forms2.GasTrack.chkBase.Checked = True Then
+        If My.Forms.MainForm.chkBase.Checked = True Then
             row1StartRod = -1
             Dim inc As Integer
             If optCondData.Checked = True Then
@@ -43,7 +43,7 @@ Public Class frmNORLETECModeInputs
             ' Condensed mode takes every tenth sample for 360 rows; full mode takes all 3600.
             For A = 0 To 3599 Step inc
 
-                angle = ApplicationHost.Forms2.GasTrack.GetDegreesFromSwept(A) * 100
+                angle = My.Forms.MainForm.ComputePistonPosition(A) * 100
                 xBase(ii) = angle
 
                 ' angle is scaled by 100, hence the tolerance. The last matching sample wins, and
@@ -53,7 +53,7 @@ Public Class frmNORLETECModeInputs
                 End If
 
                 'rod work
-                If CSng(ApplicationHost.Forms2.GasTrack.lblRodVal.Text) > 0 Then
+                If CSng(My.Forms.MainForm.lblRodVal.Text) > 0 Then
                     'backwards
                     If rod = False Then
                         ' 1800 is half of the 0 to 3599 range, giving the 180-degree shift
@@ -95,7 +95,7 @@ Public Class frmNORLETECModeInputs
 
         Dim NORLETECMsgBox As New NORLETECMsgBox
 
-        If (ApplicationHost.Forms2.GasTrack.chkBase.Checked = False) Then
+        If (My.Forms.MainForm.chkBase.Checked = False) Then
             NORLETECMsgBox.Display("'Show Base' must be checked on the main screen!", MsgBoxStyle.OkOnly, "NORLETEC")
         Else
             ' The arrays are sized to the row count before DoCalc so amax never passes their
@@ -113,9 +113,9 @@ Public Class frmNORLETECModeInputs
             End If
 
             msg = "NORLETEC P-V Cards" & vbCrLf
-            msg = msg & "Suction Pressure:" & vbTab & ApplicationHost.Forms2.GasTrack.lblPsVal.Text & vbTab & "psiG" & vbCrLf
-            msg = msg & "Discharge Pressure:" & vbTab & ApplicationHost.Forms2.GasTrack.lblPdVal.Text & vbTab & "psiG" & vbCrLf
-            msg = msg & "Suction Temperature:" & vbTab & ApplicationHost.Forms2.GasTrack.lblTsVal.Text & vbTab & "°F" & vbCrLf
+            msg = msg & "Suction Pressure:" & vbTab & My.Forms.MainForm.lblPsVal.Text & vbTab & "psiG" & vbCrLf
+            msg = msg & "Discharge Pressure:" & vbTab & My.Forms.MainForm.lblPdVal.Text & vbTab & "psiG" & vbCrLf
+            msg = msg & "Suction Temperature:" & vbTab & My.Forms.MainForm.lblTsVal.Text & vbTab & "°F" & vbCrLf
             msg = msg & vbCrLf
             msg = msg & "P-V Data" & vbCrLf
             msg = msg & "Swept Volume (%)" & vbTab & "Base Pressure (psiG)" & vbTab & "Actual Pressure (psiG)" & vbCrLf
@@ -136,7 +136,7 @@ Public Class frmNORLETECModeInputs
 
     Private Sub frmNORLETECModeInputs_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Keeps the main menu's check mark in step with this window being open.
-        ApplicationHost.Forms2.GasTrack.mnuNORLETECMode.Checked = False
+        My.Forms.MainForm.mnuNORLETECMode.Checked = False
     End Sub
     Private Sub optCondData_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optCondData.CheckedChanged
     End Sub
@@ -207,8 +207,8 @@ Public Class frmNORLETECModeInputs
         Dim curveFit As New PolynomialRegressor
         Dim yMBase(100) As Single
 
-        Ps = CSng(ApplicationHost.Forms2.GasTrack.lblPsVal.Text)
-        Pd = CSng(ApplicationHost.Forms2.GasTrack.lblPdVal.Text)
+        Ps = CSng(My.Forms.MainForm.lblPsVal.Text)
+        Pd = CSng(My.Forms.MainForm.lblPdVal.Text)
 
         ' Example: Ps 100, Pd 300, 10% down and 20% up give upperPBase 280, lowerPBase 140 and
         ' deltaP 1.4, so the 100 levels step from 280 toward 140.
@@ -228,7 +228,7 @@ Public Class frmNORLETECModeInputs
         pencilb.Color = Color.Magenta
         pencilb.Width = 2
 
-        If ApplicationHost.Forms2.GasTrack.chkBase.Checked = False Then
+        If My.Forms.MainForm.chkBase.Checked = False Then
             lblShowBase.Visible = True
             pb.Refresh()
             Exit Sub
@@ -427,24 +427,24 @@ Public Class frmNORLETECModeInputs
         If frmLoaded = True Then
             ' Main form data is updated first, DoCalc then reads its tables, and drawing uses the
             ' arrays DoCalc filled.
-            Call ApplicationHost.Forms2.GasTrack.UpdateDisplayData()
-            Call ApplicationHost.Forms2.GasTrack.UpdateDataNORLETEC()
+            Call My.Forms.MainForm.DrawChart()
+            Call My.Forms.MainForm.UpdateResults()
             Call DoCalc()
             Call DrawNORLETECData()
         End If
     End Sub
     Private Sub optType_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optPdLeak.CheckedChanged, optPsLeak.CheckedChanged, optRingLeak.CheckedChanged
         If frmLoaded = True Then
-            Call ApplicationHost.Forms2.GasTrack.UpdateDisplayData()
-            Call ApplicationHost.Forms2.GasTrack.UpdateDataNORLETEC()
+            Call My.Forms.MainForm.DrawChart()
+            Call My.Forms.MainForm.UpdateResults()
             Call DoCalc()
             Call DrawNORLETECData()
         End If
     End Sub
     Private Sub HScrollBar1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles HScrollBar1.ValueChanged
         If frmLoaded = True Then
-            Call ApplicationHost.Forms2.GasTrack.UpdateDisplayData()
-            Call ApplicationHost.Forms2.GasTrack.UpdateDataNORLETEC()
+            Call My.Forms.MainForm.DrawChart()
+            Call My.Forms.MainForm.UpdateResults()
             Call DoCalc()
             Call DrawNORLETECData()
         End If
