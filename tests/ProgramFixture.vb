@@ -1,0 +1,105 @@
+Imports System.Reflection
+Imports System.Threading
+Imports Microsoft.Win32
+
+''' <summary>
+''' Starts the program once for all tests on its own UI thread, as a user does: the licence
+''' acceptance is cleared, the splash opens the main window, and the licence dialog is accepted
+''' with its own Accept button. Test bodies then run on that thread through Run.
+''' </summary>
+Public Class ProgramFixture
+    Implements IDisposable
+
+    Public Const LicenceKey As String = "Software\NORLETEC's P-V Card Modeler\"
+    Public Shared Main As MainForm
+    Public Shared LicenceShown As Boolean
+    Private ReadOnly _uiThread As Thread
+
+    Public Sub New()
+        Registry.CurrentUser.DeleteSubKeyTree(LicenceKey, False)
+        Dim started As New ManualResetEvent(False)
+        _uiThread = New Thread(
+            Sub()
+                AnswerDialog(Function(f) TypeOf f Is LicenseForm,
+                             Sub(f)
+                                 LicenceShown = True
+                                 CType(f, LicenseForm).cmdAccept.PerformClick()
+                             End Sub)
+                App.My.MyProject.Forms.SplashForm.Show()
+                Main = App.My.MyProject.Forms.MainForm
+                started.Set()
+                Application.Run()
+            End Sub)
+        _uiThread.SetApartmentState(ApartmentState.STA)
+        _uiThread.Start()
+        started.WaitOne()
+    End Sub
+
+    ''' <summary>Runs body on the UI thread and hands back its exceptions.</summary>
+    Public Shared Sub Run(ByVal body As Action)
+        Main.Invoke(body)
+    End Sub
+
+    ''' <summary>
+    ''' Waits on the UI thread, while a modal dialog runs, for an open form that isDialog picks,
+    ''' and answers it.
+    ''' </summary>
+    Public Shared Sub AnswerDialog(ByVal isDialog As Func(Of Form, Boolean), ByVal answer As Action(Of Form))
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms
+                    If f.Visible AndAlso isDialog(f) Then
+                        t.Dispose()
+                        answer(f)
+                        Exit For
+                    End If
+                Next
+            End Sub
+        t.Start()
+    End Sub
+
+    ''' <summary>Answers the next dialog that has a button reading text by clicking it.</summary>
+    Public Shared Sub AnswerWith(ByVal text As String, Optional ByVal seen As Action(Of Form) = Nothing)
+        AnswerDialog(Function(f) FindButton(f, text) IsNot Nothing,
+                     Sub(f)
+                         If seen IsNot Nothing Then seen(f)
+                         FindButton(f, text).PerformClick()
+                     End Sub)
+    End Sub
+
+    Public Shared Function FindButton(ByVal parent As Control, ByVal text As String) As Button
+        For Each c As Control In parent.Controls
+            If TypeOf c Is Button AndAlso c.Visible AndAlso c.Text.Replace("&", "") = text Then Return c
+            Dim inner As Button = FindButton(c, text)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>Raises a control's event the way a user's action does, through its On... method.</summary>
+    Public Shared Sub Raise(ByVal target As Object, ByVal onMethod As String, Optional ByVal e As EventArgs = Nothing)
+        target.GetType().GetMethod(onMethod, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).
+            Invoke(target, New Object() {If(e, EventArgs.Empty)})
+    End Sub
+
+    ''' <summary>Moves a slider as a user drags it: the value changes, then Scroll is raised.</summary>
+    Public Shared Sub Slide(ByVal track As TrackBar, ByVal value As Integer)
+        track.Value = value
+        Raise(track, "OnScroll")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Run(Sub()
+                Main.Close()
+                Application.ExitThread()
+            End Sub)
+        _uiThread.Join(10000)
+    End Sub
+
+End Class
+
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of ProgramFixture)
+End Class
