@@ -89,6 +89,54 @@ Public Class ProgramFixture
         Raise(track, "OnScroll")
     End Sub
 
+    ''' <summary>The four large results, as the user reads them.</summary>
+    Public Shared Function Results() As String
+        Return String.Join(" ", Main.lblResults00Val.Text, Main.lblResults01Val.Text, Main.lblResults02Val.Text, Main.lblResults03Val.Text)
+    End Function
+
+    ''' <summary>The card's bitmap as text, to tell whether it was drawn differently.</summary>
+    Public Shared Function CardSnapshot() As String
+        Using stream As New IO.MemoryStream()
+            Main.CardPictureBox.Image.Save(stream, Imaging.ImageFormat.Png)
+            Return Convert.ToBase64String(stream.ToArray())
+        End Using
+    End Function
+
+    Public Shared Function CountPixels(ByVal color As Color) As Integer
+        Dim bmp As Bitmap = Main.CardPictureBox.Image
+        Dim count As Integer
+        For x As Integer = 0 To bmp.Width - 1 Step 2
+            For y As Integer = 0 To bmp.Height - 1 Step 2
+                If bmp.GetPixel(x, y).ToArgb() = color.ToArgb() Then count += 1
+            Next
+        Next
+        Return count
+    End Function
+
+    ''' <summary>Answers the next file dialog by typing path into its file name box.</summary>
+    Public Shared Sub AnswerFileDialog(ByVal path As String)
+        AnswerDialog(Function(f) FindButton(f, "Open") IsNot Nothing OrElse FindButton(f, "Save") IsNot Nothing,
+                     Sub(f)
+                         FindAll(Of ComboBox)(f).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                         Call If(FindButton(f, "Open"), FindButton(f, "Save")).PerformClick()
+                     End Sub)
+    End Sub
+
+    ''' <summary>A message box's title and text (Mono's draws its text itself, with no label).</summary>
+    Public Shared Function DialogText(ByVal dialog As Form) As String
+        Return dialog.Text & " " & String.Join(" ", dialog.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).
+            Where(Function(field) field.FieldType Is GetType(String)).Select(Function(field) CStr(field.GetValue(dialog))))
+    End Function
+
+    Public Shared Function FindAll(Of T As Control)(ByVal parent As Control) As List(Of T)
+        Dim found As New List(Of T)
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T Then found.Add(c)
+            found.AddRange(FindAll(Of T)(c))
+        Next
+        Return found
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Run(Sub()
                 Main.Close()
