@@ -44,7 +44,7 @@ Public Class ProgramFixture
     ''' Waits on the UI thread, while a modal dialog runs, for an open form that isDialog picks,
     ''' and answers it.
     ''' </summary>
-    Public Shared Sub AnswerDialog(ByVal isDialog As Func(Of Form, Boolean), ByVal answer As Action(Of Form))
+    Public Shared Function AnswerDialog(ByVal isDialog As Func(Of Form, Boolean), ByVal answer As Action(Of Form)) As System.Windows.Forms.Timer
         Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler t.Tick,
             Sub()
@@ -57,11 +57,12 @@ Public Class ProgramFixture
                 Next
             End Sub
         t.Start()
-    End Sub
+        Return t
+    End Function
 
     ''' <summary>Answers the next dialog that has a button reading text by clicking it.</summary>
     Public Shared Sub AnswerWith(ByVal text As String, Optional ByVal seen As Action(Of Form) = Nothing)
-        AnswerDialog(Function(f) FindButton(f, text) IsNot Nothing,
+        Call AnswerDialog(Function(f) FindButton(f, text) IsNot Nothing,
                      Sub(f)
                          If seen IsNot Nothing Then seen(f)
                          FindButton(f, text).PerformClick()
@@ -115,7 +116,7 @@ Public Class ProgramFixture
 
     ''' <summary>Answers the next file dialog by typing path into its file name box.</summary>
     Public Shared Sub AnswerFileDialog(ByVal path As String)
-        AnswerDialog(Function(f) FindButton(f, "Open") IsNot Nothing OrElse FindButton(f, "Save") IsNot Nothing,
+        Call AnswerDialog(Function(f) FindButton(f, "Open") IsNot Nothing OrElse FindButton(f, "Save") IsNot Nothing,
                      Sub(f)
                          FindAll(Of ComboBox)(f).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
                          Call If(FindButton(f, "Open"), FindButton(f, "Save")).PerformClick()
