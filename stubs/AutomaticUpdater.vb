@@ -8,7 +8,6 @@ Namespace wyDay.Controls
 
     Public Enum UpdateType
         DoNothing
-        CheckAndDownload
         Automatic
     End Enum
 

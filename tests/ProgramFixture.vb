@@ -13,6 +13,7 @@ Public Class ProgramFixture
     Public Const LicenceKey As String = "Software\NORLETEC's P-V Card Modeler\"
     Public Shared Main As MainForm
     Public Shared LicenceShown As Boolean
+    Public Shared SplashShown As Boolean
     Private ReadOnly _uiThread As Thread
 
     Public Sub New()
@@ -23,6 +24,7 @@ Public Class ProgramFixture
                 AnswerDialog(Function(f) TypeOf f Is LicenseForm,
                              Sub(f)
                                  LicenceShown = True
+                                 SplashShown = App.My.MyProject.Forms.SplashForm.Visible
                                  CType(f, LicenseForm).cmdAccept.PerformClick()
                              End Sub)
                 App.My.MyProject.Forms.SplashForm.Show()

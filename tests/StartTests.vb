@@ -7,6 +7,7 @@ Public Class StartTests
     <Fact>
     Public Sub StartShowsDefaultCardAndResults()
         Run(Sub()
+                Assert.True(SplashShown)
                 Assert.True(Main.Visible)
                 Assert.False(App.My.MyProject.Forms.SplashForm.Visible)
                 Assert.Equal("289.7", Main.lblResults00Val.Text)

@@ -91,7 +91,10 @@ Public Class ViewTests
         Run(Sub()
                 Main.mnuZoom.PerformClick()
                 Assert.True(Main.pbZoomedImg.Visible And Main.RepaintTimer.Enabled)
+                Cursor.Position = Main.PointToScreen(New Point(200, 200))
                 Raise(Main.RepaintTimer, "OnTick")
+                Dim shown As Bitmap = CombustionModel.CaptureControl(Main.pbZoomedImg, False)
+                Assert.NotEqual(Color.Black.ToArgb(), shown.GetPixel(5, 5).ToArgb())
                 Dim left As Integer = Main.pbZoomedImg.Left
                 Raise(Main.pbZoomedImg, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 10, 10, 0))
                 Raise(Main.pbZoomedImg, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 40, 10, 0))
