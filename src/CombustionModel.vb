@@ -278,7 +278,7 @@ Module CombustionModel
 
     End Sub
     ''' <summary>
-    ''' Reads and writes module globals and the GasTrack controls, and rewrites the combined gas
+    ''' Reads and writes module globals and the main window's recycle controls, and rewrites the combined gas
     ''' temperature label as a side effect.
     ''' </summary>
     Sub UpdateStep(ByVal stageIndex As Long)

@@ -180,7 +180,7 @@ Partial Public Class MainForm
 
     Private Sub ShowInfoDialog(sender As Object, e As EventArgs) Handles mnuLicenseAgreement.Click
 
-        ' Reuses the shared message dialog as a read-only licence view, with no reject button or
+        ' Reuses the licence dialog as a read-only licence view, with no reject button or
         ' text box and an accept button reading "Ok".
         My.Forms.LicenseForm.cmdReject.Visible = False
         My.Forms.LicenseForm.TextBox1.Visible = False

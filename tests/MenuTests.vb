@@ -87,24 +87,20 @@ Public Class MenuTests
 
     <Fact>
     Public Sub RealCardPulsationsRegenerateOnP()
-        Run(Sub()
-                Try
-                    Dim plain As String = CardSnapshot()
-                    Main.mnuNormalPulsations.PerformClick()
-                    Assert.True(CombustionModel.UseHarmonics)
-                    Dim normal As String = CardSnapshot()
-                    Assert.NotEqual(plain, normal)
-                    Raise(Main, "OnKeyDown", New KeyEventArgs(Keys.P))
-                    Assert.NotEqual(normal, CardSnapshot())
-                    Main.mnuHighPulsations.PerformClick()
-                    Assert.False(Main.mnuNormalPulsations.Checked)
-                    Assert.True(CombustionModel.HarmonicAmplitudes.Max() <= 45 * 29 / 30 / 2)
-                    Main.mnuHighPulsations.PerformClick()
-                    Assert.False(CombustionModel.UseHarmonics)
-                    Assert.Equal(plain, CardSnapshot())
-                Finally
-                    Main.cmdReset.PerformClick()
-                End Try
+        RunAndReset(Sub()
+                Dim plain As String = CardSnapshot()
+                Main.mnuNormalPulsations.PerformClick()
+                Assert.True(CombustionModel.UseHarmonics)
+                Dim normal As String = CardSnapshot()
+                Assert.NotEqual(plain, normal)
+                Raise(Main, "OnKeyDown", New KeyEventArgs(Keys.P))
+                Assert.NotEqual(normal, CardSnapshot())
+                Main.mnuHighPulsations.PerformClick()
+                Assert.False(Main.mnuNormalPulsations.Checked)
+                Assert.True(CombustionModel.HarmonicAmplitudes.Max() <= 45 * 29 / 30 / 2)
+                Main.mnuHighPulsations.PerformClick()
+                Assert.False(CombustionModel.UseHarmonics)
+                Assert.Equal(plain, CardSnapshot())
             End Sub)
     End Sub
 

@@ -49,22 +49,18 @@ Public Class ModelTests
 
     <Fact>
     Public Sub AdvanceTimestepRestoresItsInputs()
-        Run(Sub()
-                Try
-                    CombustionModel.StepSize = 0.05F
-                    CombustionModel.Threshold = 1000
-                    CombustionModel.PressureGain = 0.02F
-                    CombustionModel.ExtraCoefficient = 0.03F
-                    Dim inputs = Function() String.Join(" ", CombustionModel.BaseValue, CombustionModel.InletTemperature, CombustionModel.OutletTemperature,
-                                                        CombustionModel.AmbientTemperature, CombustionModel.PressureGain, CombustionModel.ExtraCoefficient)
-                    Dim before As String = inputs()
-                    CombustionModel.AdvanceTimestep()
-                    Assert.Equal(before, inputs())
-                    Assert.True(CombustionModel.UpperPressure(4) < CombustionModel.UpperPressure(1))
-                    Assert.True(CombustionModel.LeakCoefficient(3) > CombustionModel.LeakCoefficient(4))
-                Finally
-                    Main.cmdReset.PerformClick()
-                End Try
+        RunAndReset(Sub()
+                CombustionModel.StepSize = 0.05F
+                CombustionModel.Threshold = 1000
+                CombustionModel.PressureGain = 0.02F
+                CombustionModel.ExtraCoefficient = 0.03F
+                Dim inputs = Function() String.Join(" ", CombustionModel.BaseValue, CombustionModel.InletTemperature, CombustionModel.OutletTemperature,
+                                                    CombustionModel.AmbientTemperature, CombustionModel.PressureGain, CombustionModel.ExtraCoefficient)
+                Dim before As String = inputs()
+                CombustionModel.AdvanceTimestep()
+                Assert.Equal(before, inputs())
+                Assert.True(CombustionModel.UpperPressure(4) < CombustionModel.UpperPressure(1))
+                Assert.True(CombustionModel.LeakCoefficient(3) > CombustionModel.LeakCoefficient(4))
             End Sub)
     End Sub
 

@@ -62,6 +62,17 @@ Public Class ProgramFixture
         Return t
     End Function
 
+    ''' <summary>Runs body on the UI thread, then Reset puts the sliders back as they started.</summary>
+    Public Shared Sub RunAndReset(ByVal body As Action)
+        Run(Sub()
+                Try
+                    body()
+                Finally
+                    Main.cmdReset.PerformClick()
+                End Try
+            End Sub)
+    End Sub
+
     ''' <summary>Answers the next dialog that has a button reading text by clicking it.</summary>
     Public Shared Sub AnswerWith(ByVal text As String, Optional ByVal seen As Action(Of Form) = Nothing)
         Call AnswerDialog(Function(f) FindButton(f, text) IsNot Nothing,

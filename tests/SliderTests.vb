@@ -4,16 +4,12 @@ Imports App.Tests.ProgramFixture
 Public Class SliderTests
 
     Private Shared Sub EachSliderMovesTheCard(ByVal ParamArray tracks As TrackBar())
-        Run(Sub()
-                Try
-                    For Each track As TrackBar In tracks
-                        Dim before As String = Results() & CardSnapshot()
-                        Slide(track, track.Value + Math.Max(track.SmallChange, (track.Maximum - track.Value) \ 3))
-                        Assert.True(before <> Results() & CardSnapshot(), track.Name & " left the card as it was")
-                    Next
-                Finally
-                    Main.cmdReset.PerformClick()
-                End Try
+        RunAndReset(Sub()
+                For Each track As TrackBar In tracks
+                    Dim before As String = Results() & CardSnapshot()
+                    Slide(track, track.Value + Math.Max(track.SmallChange, (track.Maximum - track.Value) \ 3))
+                    Assert.True(before <> Results() & CardSnapshot(), track.Name & " left the card as it was")
+                Next
             End Sub)
     End Sub
 
@@ -36,68 +32,52 @@ Public Class SliderTests
 
     <Fact>
     Public Sub OperatingItemsShowTheirValues()
-        Run(Sub()
-                Try
-                    Slide(Main.TrackPs, 7600)
-                    Slide(Main.TrackPd, 12300)
-                    Slide(Main.TrackTs, 804)
-                    Slide(Main.TrackSpeed, 12030)
-                    Slide(Main.TrackPktClr, 53)
-                    Assert.Equal({"760", "1230", "80", "1205", "5.5"},
-                                 {Main.lblPsVal.Text, Main.lblPdVal.Text, Main.lblTsVal.Text, Main.lblSpeedVal.Text, Main.lblPktClrVal.Text})
-                    Assert.Equal(0.055F, CombustionModel.StepSize, 4)
-                Finally
-                    Main.cmdReset.PerformClick()
-                End Try
+        RunAndReset(Sub()
+                Slide(Main.TrackPs, 7600)
+                Slide(Main.TrackPd, 12300)
+                Slide(Main.TrackTs, 804)
+                Slide(Main.TrackSpeed, 12030)
+                Slide(Main.TrackPktClr, 53)
+                Assert.Equal({"760", "1230", "80", "1205", "5.5"},
+                             {Main.lblPsVal.Text, Main.lblPdVal.Text, Main.lblTsVal.Text, Main.lblSpeedVal.Text, Main.lblPktClrVal.Text})
+                Assert.Equal(0.055F, CombustionModel.StepSize, 4)
             End Sub)
     End Sub
 
     <Fact>
     Public Sub PocketBalanceStaysBetweenPsAndPd()
-        Run(Sub()
-                Try
-                    Slide(Main.TrackPktClr, 100)
-                    Slide(Main.TrackPktBalPrs, Main.TrackPktBalPrs.Minimum)
-                    Assert.Equal(Main.lblPsVal.Text, Main.lblPktBalPrsVal.Text)
-                    Slide(Main.TrackPktBalPrs, Main.TrackPktBalPrs.Maximum)
-                    Assert.Equal(Main.lblPdVal.Text, Main.lblPktBalPrsVal.Text)
-                    Slide(Main.TrackPktBalPrs, 10000)
-                    Assert.Equal("1000", Main.lblPktBalPrsVal.Text)
-                Finally
-                    Main.cmdReset.PerformClick()
-                End Try
+        RunAndReset(Sub()
+                Slide(Main.TrackPktClr, 100)
+                Slide(Main.TrackPktBalPrs, Main.TrackPktBalPrs.Minimum)
+                Assert.Equal(Main.lblPsVal.Text, Main.lblPktBalPrsVal.Text)
+                Slide(Main.TrackPktBalPrs, Main.TrackPktBalPrs.Maximum)
+                Assert.Equal(Main.lblPdVal.Text, Main.lblPktBalPrsVal.Text)
+                Slide(Main.TrackPktBalPrs, 10000)
+                Assert.Equal("1000", Main.lblPktBalPrsVal.Text)
             End Sub)
     End Sub
 
     <Fact>
     Public Sub StrokeIsKeptAtMostHalfTheConnectingRod()
-        Run(Sub()
-                Try
-                    Slide(Main.TrackConnRod, Main.TrackConnRod.Minimum)
-                    Assert.True(Val(Main.lblConnRodVal.Text) >= 2 * Val(Main.lblStrokeVal.Text))
-                    Slide(Main.TrackStroke, Main.TrackStroke.Maximum)
-                    Assert.True(Val(Main.lblStrokeVal.Text) <= Val(Main.lblConnRodVal.Text) / 2)
-                Finally
-                    Main.cmdReset.PerformClick()
-                End Try
+        RunAndReset(Sub()
+                Slide(Main.TrackConnRod, Main.TrackConnRod.Minimum)
+                Assert.True(Val(Main.lblConnRodVal.Text) >= 2 * Val(Main.lblStrokeVal.Text))
+                Slide(Main.TrackStroke, Main.TrackStroke.Maximum)
+                Assert.True(Val(Main.lblStrokeVal.Text) <= Val(Main.lblConnRodVal.Text) / 2)
             End Sub)
     End Sub
 
     <Fact>
     Public Sub FixedClearanceBoxIsClampedOnLeaving()
-        Run(Sub()
-                Try
-                    Main.txtFixClr.Text = "250"
-                    Raise(Main.txtFixClr, "OnLeave")
-                    Assert.Equal("200", Main.lblFixClrVal.Text)
-                    Assert.Equal(2.0F, CombustionModel.BaseValue)
-                    Main.txtFixClr.Text = "0.5"
-                    Raise(Main.txtFixClr, "OnLeave")
-                    Assert.Equal("1", Main.txtFixClr.Text)
-                    Assert.Equal(0.01F, CombustionModel.BaseValue)
-                Finally
-                    Main.cmdReset.PerformClick()
-                End Try
+        RunAndReset(Sub()
+                Main.txtFixClr.Text = "250"
+                Raise(Main.txtFixClr, "OnLeave")
+                Assert.Equal("200", Main.lblFixClrVal.Text)
+                Assert.Equal(2.0F, CombustionModel.BaseValue)
+                Main.txtFixClr.Text = "0.5"
+                Raise(Main.txtFixClr, "OnLeave")
+                Assert.Equal("1", Main.txtFixClr.Text)
+                Assert.Equal(0.01F, CombustionModel.BaseValue)
             End Sub)
     End Sub
 

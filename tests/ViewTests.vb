@@ -20,18 +20,14 @@ Public Class ViewTests
     <Fact>
     Public Sub ShowBaseKeepsTheSnapshotAsMarkers()
         Dim marker As Color = Color.FromArgb(205, 201, 201)
-        Run(Sub()
-                Try
-                    Assert.Equal(0, CountPixels(marker))
-                    Main.chkBase.Checked = True
-                    Slide(Main.TrackPs, 7000)
-                    Assert.True(CountPixels(marker) > 100)
-                    Assert.Equal(CombustionModel.PairTable(900, 1), CombustionModel.PairTable(900, 1))
-                    Main.chkBase.Checked = False
-                    Assert.Equal(0, CountPixels(marker))
-                Finally
-                    Main.cmdReset.PerformClick()
-                End Try
+        RunAndReset(Sub()
+                Assert.Equal(0, CountPixels(marker))
+                Main.chkBase.Checked = True
+                Slide(Main.TrackPs, 7000)
+                Assert.True(CountPixels(marker) > 100)
+                Assert.Equal(CombustionModel.PairTable(900, 1), CombustionModel.PairTable(900, 1))
+                Main.chkBase.Checked = False
+                Assert.Equal(0, CountPixels(marker))
             End Sub)
     End Sub
 
@@ -54,22 +50,18 @@ Public Class ViewTests
 
     <Fact>
     Public Sub DeactivateEndIsOneSideAtATime()
-        Run(Sub()
-                Try
-                    Raise(Main.chkDeactivateEnd1, "OnClick")
-                    Assert.True(CombustionModel.IsOverridden)
-                    Assert.False(Main.TrackVlvTiming.Enabled Or Main.TrackPktClr.Enabled Or Main.TrackPktBalPrs.Enabled)
-                    Assert.Equal("0", Main.lblResults02Val.Text)
-                    Raise(Main.chkDeactivateEnd2, "OnClick")
-                    Assert.True(Main.chkDeactivateEnd2.Checked And Not Main.chkDeactivateEnd1.Checked)
-                    Assert.Equal(1.0F, CombustionModel.Mode)
-                    Raise(Main.chkDeactivateEnd2, "OnClick")
-                    Assert.False(CombustionModel.IsOverridden)
-                    Assert.True(Main.TrackVlvTiming.Enabled)
-                    Assert.NotEqual("0", Main.lblResults02Val.Text)
-                Finally
-                    Main.cmdReset.PerformClick()
-                End Try
+        RunAndReset(Sub()
+                Raise(Main.chkDeactivateEnd1, "OnClick")
+                Assert.True(CombustionModel.IsOverridden)
+                Assert.False(Main.TrackVlvTiming.Enabled Or Main.TrackPktClr.Enabled Or Main.TrackPktBalPrs.Enabled)
+                Assert.Equal("0", Main.lblResults02Val.Text)
+                Raise(Main.chkDeactivateEnd2, "OnClick")
+                Assert.True(Main.chkDeactivateEnd2.Checked And Not Main.chkDeactivateEnd1.Checked)
+                Assert.Equal(1.0F, CombustionModel.Mode)
+                Raise(Main.chkDeactivateEnd2, "OnClick")
+                Assert.False(CombustionModel.IsOverridden)
+                Assert.True(Main.TrackVlvTiming.Enabled)
+                Assert.NotEqual("0", Main.lblResults02Val.Text)
             End Sub)
     End Sub
 
