@@ -6,7 +6,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Loads a saved parameter set into the sliders, then rebuilds the dependent values and
     ''' redraws. Files ending ".txt" use the line-per-value text layout and anything else uses the
-    ''' binary layout; the extension test is case-sensitive, so ".TXT" goes down the binary path.
+    ''' binary layout; the extension test ignores case, so ".TXT" is read as text too.
     ''' </summary>
     Private Sub LoadFileClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadFile.Click
 
@@ -20,7 +20,7 @@ Partial Public Class MainForm
                 ' fails below.
                 _defaultFileName = .FileName
 
-                If IO.Path.GetExtension(.FileName) = ".txt" Then
+                If LCase(IO.Path.GetExtension(.FileName)) = ".txt" Then
                     Dim loadStream As IO.Stream
                     loadStream = .OpenFile()
                     If (loadStream IsNot Nothing) Then
@@ -109,55 +109,62 @@ Partial Public Class MainForm
                         ' Single.
                         Using str As New BinaryReader(loadStream)
                             CombustionModel.IsReady = True
-                            _maxPressure = str.ReadSingle
-                            _minPressure = str.ReadSingle
-                            ' The scale is switched before any slider is set, because the scale
-                            ' handler sets the Ps, Pd and pocket-balance slider ranges that the
-                            ' stored values must fall within. A maximum not listed here leaves the
-                            ' current scale and ranges as they are.
-                            Select Case _maxPressure
-                                Case 2500
-                                    Scale6.PerformClick()
-                                Case 1500
-                                    Scale1.PerformClick()
-                                Case 1000
-                                    Scale2.PerformClick()
-                                Case 500
-                                    Scale3.PerformClick()
-                                Case 250
-                                    Scale4.PerformClick()
-                                Case 50
-                                    Scale5.PerformClick()
-                            End Select
+                            Try
+                                _maxPressure = str.ReadSingle
+                                _minPressure = str.ReadSingle
+                                ' The scale is switched before any slider is set, because the scale
+                                ' handler sets the Ps, Pd and pocket-balance slider ranges that the
+                                ' stored values must fall within. A maximum not listed here leaves the
+                                ' current scale and ranges as they are.
+                                Select Case _maxPressure
+                                    Case 2500
+                                        Scale6.PerformClick()
+                                    Case 1500
+                                        Scale1.PerformClick()
+                                    Case 1000
+                                        Scale2.PerformClick()
+                                    Case 500
+                                        Scale3.PerformClick()
+                                    Case 250
+                                        Scale4.PerformClick()
+                                    Case 50
+                                        Scale5.PerformClick()
+                                End Select
 
-                            ' Set again because the scale handlers clear IsReady when they finish.
-                            CombustionModel.IsReady = True
-                            ' CInt rounds halves to even, so a stored 2.5 becomes 2. There is no
-                            ' Try here, so a value outside its slider's range throws out of this
-                            ' handler.
-                            Me.TrackBore.Value = CInt(str.ReadSingle)
-                            Me.TrackRod.Value = CInt(str.ReadSingle)
-                            Me.TrackNumValves.Value = CInt(str.ReadSingle)
-                            Me.TrackVND.Value = CInt(str.ReadSingle)
-                            Me.TrackConnRod.Value = CInt(str.ReadSingle)
-                            Me.TrackStroke.Value = CInt(str.ReadSingle)
-                            Me.TrackAtmPress.Value = CInt(str.ReadSingle)
-                            Me.TrackGasK.Value = CInt(str.ReadSingle)
-                            Me.TrackSpecGrav.Value = CInt(str.ReadSingle)
-                            Me.TrackFixClr.Value = CInt(str.ReadSingle)
-                            Me.TrackPsDrop.Value = CInt(str.ReadSingle)
-                            Me.TrackPdDrop.Value = CInt(str.ReadSingle)
-                            Me.TrackRfSuct.Value = CInt(str.ReadSingle)
-                            Me.TrackRfDisch.Value = CInt(str.ReadSingle)
-                            Me.TrackPs.Value = CInt(str.ReadSingle)
-                            Me.TrackPd.Value = CInt(str.ReadSingle)
-                            Me.TrackTs.Value = CInt(str.ReadSingle)
-                            Me.TrackSpeed.Value = CInt(str.ReadSingle)
-                            Me.TrackVlvTiming.Value = CInt(str.ReadSingle)
-                            Me.TrackPktBalPrs.Value = CInt(str.ReadSingle)
-                            Me.TrackPktClr.Value = CInt(str.ReadSingle)
-                            Me.TrackLiner.Value = CInt(str.ReadSingle)
-                            Me.TrackTDCOffSet.Value = CInt(str.ReadSingle)
+                                ' Set again because the scale handlers clear IsReady when they finish.
+                                CombustionModel.IsReady = True
+                                ' CInt rounds halves to even, so a stored 2.5 becomes 2. A value
+                                ' outside its slider's range, or a file cut short, runs the Catch
+                                ' below, as in the text layout.
+                                Me.TrackBore.Value = CInt(str.ReadSingle)
+                                Me.TrackRod.Value = CInt(str.ReadSingle)
+                                Me.TrackNumValves.Value = CInt(str.ReadSingle)
+                                Me.TrackVND.Value = CInt(str.ReadSingle)
+                                Me.TrackConnRod.Value = CInt(str.ReadSingle)
+                                Me.TrackStroke.Value = CInt(str.ReadSingle)
+                                Me.TrackAtmPress.Value = CInt(str.ReadSingle)
+                                Me.TrackGasK.Value = CInt(str.ReadSingle)
+                                Me.TrackSpecGrav.Value = CInt(str.ReadSingle)
+                                Me.TrackFixClr.Value = CInt(str.ReadSingle)
+                                Me.TrackPsDrop.Value = CInt(str.ReadSingle)
+                                Me.TrackPdDrop.Value = CInt(str.ReadSingle)
+                                Me.TrackRfSuct.Value = CInt(str.ReadSingle)
+                                Me.TrackRfDisch.Value = CInt(str.ReadSingle)
+                                Me.TrackPs.Value = CInt(str.ReadSingle)
+                                Me.TrackPd.Value = CInt(str.ReadSingle)
+                                Me.TrackTs.Value = CInt(str.ReadSingle)
+                                Me.TrackSpeed.Value = CInt(str.ReadSingle)
+                                Me.TrackVlvTiming.Value = CInt(str.ReadSingle)
+                                Me.TrackPktBalPrs.Value = CInt(str.ReadSingle)
+                                Me.TrackPktClr.Value = CInt(str.ReadSingle)
+                                Me.TrackLiner.Value = CInt(str.ReadSingle)
+                                Me.TrackTDCOffSet.Value = CInt(str.ReadSingle)
+                            Catch ex As Exception
+                                MsgBox("An error has occured loading in the file.")
+                                loadStream.Close()
+                                CombustionModel.IsReady = False
+                                Exit Sub
+                            End Try
                         End Using
 
                         loadStream.Close()

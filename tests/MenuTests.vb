@@ -26,6 +26,16 @@ Public Class MenuTests
             End Sub)
     End Sub
 
+    ''' <summary>Loads file and checks that the load says it failed and clears the ready flag.</summary>
+    Private Shared Sub LoadSaysItFailed(ByVal file As String)
+        Dim message As String = ""
+        AnswerFileDialog(file)
+        AnswerWith("OK", Sub(f) message = DialogText(f))
+        Main.LoadFile.PerformClick()
+        Assert.Contains("error has occured loading in the file", message)
+        Assert.False(CombustionModel.IsReady)
+    End Sub
+
     <Fact>
     Public Sub SaveAndLoadRoundTrip()
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".apvm")
@@ -44,6 +54,9 @@ Public Class MenuTests
                     Assert.Equal(1500, Main.TrackBore.Value)
                     Assert.Equal(7300, Main.TrackPs.Value)
                     Assert.Equal(saved, Results())
+
+                    IO.File.WriteAllBytes(file, IO.File.ReadAllBytes(file).Take(40).ToArray())
+                    LoadSaysItFailed(file)
                 Finally
                     Main.cmdReset.PerformClick()
                     IO.File.Delete(file)
@@ -72,12 +85,7 @@ Public Class MenuTests
 
                     values(14) = 3000
                     IO.File.WriteAllLines(file, values.Select(Function(v) v.ToString()))
-                    Dim message As String = ""
-                    AnswerFileDialog(file)
-                    AnswerWith("OK", Sub(f) message = DialogText(f))
-                    Main.LoadFile.PerformClick()
-                    Assert.Contains("error has occured loading in the file", message)
-                    Assert.False(CombustionModel.IsReady)
+                    LoadSaysItFailed(file)
                 Finally
                     Main.cmdReset.PerformClick()
                     IO.File.Delete(file)
