@@ -58,13 +58,13 @@ Public Class frmNORLETECModeInputs
                     If rod = False Then
                         ' 1800 is half of the 0 to 3599 range, giving the 180-degree shift
                         ' described on the form. Past 3599 the index wraps to 0 and then advances
-                        ' with the step.
+                        ' with the step, 10 or 1.
                         rodindex = 1800 + A
                     Else
                         If optCondData.Checked = True Then
                             rodindex = rodindex + 10
                         Else
-                            rodindex = rodindex
+                            rodindex = rodindex + 1
                         End If
                     End If
                     If rodindex > 3599 Then
@@ -137,6 +137,11 @@ Public Class frmNORLETECModeInputs
     Private Sub frmNORLETECModeInputs_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Keeps the main menu's check mark in step with this window being open.
         My.Forms.MainForm.mnuNORLETECMode.Checked = False
+        ' The drawing surface made in Load is released; nothing draws on a closed window.
+        frmLoaded = False
+        pb.Image = Nothing
+        G.Dispose()
+        bmp.Dispose()
     End Sub
     Private Sub optCondData_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optCondData.CheckedChanged
     End Sub
@@ -336,10 +341,9 @@ Public Class frmNORLETECModeInputs
             yMBase(ii) = ratio
 
             upperPBase = upperPBase - deltaP
-            ' Leaves the whole Sub, so the axis, plot and diagnosis stay as they were. When the
-            ' two percentages add to more than 100, upperPBase starts below lowerPBase and this
-            ' fires after the first level.
-            If upperPBase < lowerPBase Then Exit Sub
+            ' Stops once the level passes the lower pressure; the axis, plot and diagnosis below
+            ' still run.
+            If upperPBase < lowerPBase Then Exit For
         Next
 
         'Get max min for Y-Axis values
@@ -354,11 +358,10 @@ Public Class frmNORLETECModeInputs
         ' stays 120 and 87.5 gives 80.
         yMax = 10 * Int(yMBaseMax / 10 + 0.9999)
         yMin = 10 * Int(yMBaseMin / 10)
-        ' Unless the range reaches both 110 and 90, it is replaced by 90 to 110, even if points
-        ' fall outside it.
+        ' Unless the range reaches both 110 and 90, it is widened to take in 90 to 110 as well.
         If yMax < 110 Or yMin > 90 Then
-            yMax = 110
-            yMin = 90
+            yMax = Math.Max(yMax, 110)
+            yMin = Math.Min(yMin, 90)
         End If
         lblYMid.Text = ((yMax + yMin) / 2) & "%"
         lblYMax.Text = yMax & "%"

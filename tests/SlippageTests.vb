@@ -63,6 +63,24 @@ Public Class SlippageTests
                 Assert.Equal("Unknown", diagnosis(w.ucRSqrMin, "0.6"))
                 Assert.Equal("Ring Leak", diagnosis(w.ucFlatSlopeVal, "5"))
                 Assert.Equal("1.000", w.ucFlatSlopeVal.ActualText)
+                ' At 1.5 % the last level falls a rounding error below the lower pressure.
+                w.lblLeakType.Text = ""
+                Assert.Equal("Ring Leak", diagnosis(w.ucPercDownFromPdToe, "1.5"))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ProfileAxisTakesInRatiosFarFromTheBase()
+        InSlippageWindow(
+            Sub(w)
+                Slide(Main.TrackFixClr, Main.TrackFixClr.Maximum)
+                w.optPsLeak.Checked = True
+                w.ucPercUpFromPsToe.ActualText = "40"
+                w.HScrollBar1.Value = 55
+                Assert.Equal("0%", w.lblYMin.Text)
+                Dim plot As Bitmap = w.pb.Image
+                Assert.Contains(Enumerable.Range(0, plot.Width * plot.Height),
+                                Function(i) plot.GetPixel(i Mod plot.Width, i \ plot.Width).ToArgb() = Color.Magenta.ToArgb())
             End Sub)
     End Sub
 
@@ -83,6 +101,15 @@ Public Class SlippageTests
                 Dim first As String() = rows(6).Split(vbTab)
                 Dim start As Integer = If(Val(Main.lblRodVal.Text) > 0, 1800, 0)
                 Assert.Equal({"0.0000", CombustionModel.PairTable(start, 1).ToString("0.000"), CombustionModel.ResultTable(start).ToString("0.000")}, first)
+
+                ' With a rod the rows start half a turn on, then go on from the turn's start.
+                Slide(Main.TrackRod, 200)
+                w.optFullData.Checked = True
+                AnswerWith("OK")
+                w.cmdCaptureData.PerformClick()
+                rows = Clipboard.GetText().Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
+                Assert.Equal(6 + 3600, rows.Length)
+                Assert.Equal(CombustionModel.PairTable(900, 1).ToString("0.000"), rows(6 + 2700).Split(vbTab)(1))
 
                 Main.chkBase.Checked = False
                 w.HScrollBar1.Value = 11
