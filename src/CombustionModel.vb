@@ -436,13 +436,13 @@ Module CombustionModel
         UpdateStep(1)
         BaseValue = savedBaseValue + StepSize * stepScale
         OutletTemperature = savedOutletTemperature
-        AmbientTemperature = ((savedAmbientTemperature + RankineOffset) * ((OutletTemperature + Offset) / (InletTemperature + Offset) ^ 1 / GasConstant)) - RankineOffset
+        AmbientTemperature = ((savedAmbientTemperature + RankineOffset) * ((OutletTemperature + Offset) / (InletTemperature + Offset)) ^ (1 / GasConstant)) - RankineOffset
         PressureGain = savedPressureGain
         ExtraCoefficient = 0
         UpdateStep(2)
         BaseValue = savedBaseValue + StepSize
         OutletTemperature = savedOutletTemperature
-        AmbientTemperature = ((savedAmbientTemperature + RankineOffset) * ((OutletTemperature + Offset) / (InletTemperature + Offset) ^ 1 / GasConstant)) - RankineOffset
+        AmbientTemperature = ((savedAmbientTemperature + RankineOffset) * ((OutletTemperature + Offset) / (InletTemperature + Offset)) ^ (1 / GasConstant)) - RankineOffset
         PressureGain = savedPressureGain
         ExtraCoefficient = 0
         UpdateStep(3)
@@ -540,7 +540,7 @@ Module CombustionModel
             targetGraphics.ReleaseHdc(targetDc)
             sourceGraphics.Dispose()
             targetGraphics.Dispose()
-            targetGraphics.Dispose()
+            image.Dispose()
         Catch ex As Exception
             CaptureRegion = Nothing
         End Try

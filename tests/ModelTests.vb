@@ -61,6 +61,10 @@ Public Class ModelTests
                 Assert.Equal(before, inputs())
                 Assert.True(CombustionModel.UpperPressure(4) < CombustionModel.UpperPressure(1))
                 Assert.True(CombustionModel.LeakCoefficient(3) > CombustionModel.LeakCoefficient(4))
+                ' Stages 2 and 3 take in gas heated by the pressure ratio to the power 1/k.
+                Dim ratio As Single = (CombustionModel.OutletTemperature + CombustionModel.Offset) / (CombustionModel.InletTemperature + CombustionModel.Offset)
+                Assert.Equal((CombustionModel.AmbientTemperature + CombustionModel.RankineOffset) * ratio ^ (1 / CombustionModel.GasConstant),
+                             CombustionModel.GasTemperature(2), 1)
             End Sub)
     End Sub
 
