@@ -89,6 +89,8 @@ Partial Public Class MainForm
                 gScreen.DrawImage(bmpZoom, 0, 0)
                 gZoom.Dispose()
                 gScreen.Dispose()
+                bmpZoom.Dispose()
+                bmpWindow.Dispose()
                 _zoomRendering = False
             End If
         End If
@@ -241,8 +243,9 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub ValidateFixClr(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFixClr.Leave
-        ' CSng raises an exception if the text is not a number. Values are clamped to 1..200
-        ' before the label and the recalculation use them.
+        ' Text that is not a number is put back to the clearance in use. Values are clamped to
+        ' 1..200 before the label and the recalculation use them.
+        If Not IsNumeric(Me.txtFixClr.Text) Then Me.txtFixClr.Text = Me.lblFixClrVal.Text
         If CSng(Me.txtFixClr.Text) < 1 Then
             Me.txtFixClr.Text = 1
         End If

@@ -19,8 +19,9 @@ Partial Public Class MainForm
         _drawingSurface.ScaleTransform(
             width / (xMax - xMin),
             height / (yMax - yMin))
-        ' This is prepended to the scale, so yMin is subtracted in data units before scaling.
-        _drawingSurface.TranslateTransform(0, -(yMin))
+        ' This is prepended to the scale, so xMin and yMin are subtracted in data units before
+        ' scaling.
+        _drawingSurface.TranslateTransform(-(xMin), -(yMin))
 
         _bluePen.ResetTransform()
         _greenPen.ResetTransform()

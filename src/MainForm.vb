@@ -21,6 +21,9 @@ Partial Public Class MainForm
     Dim _compressorMain As New Compressor_Resources.frmCompressorResourcesMain
 
     Public Sub New()
+        ' The labels are formatted and read back with Val, which takes only a period as the
+        ' decimal separator, so numbers use the invariant culture on every system.
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
         InitializeComponent()
     End Sub
 
@@ -32,6 +35,11 @@ Partial Public Class MainForm
             ' path where disposing is False.
             If disposing AndAlso _components IsNot Nothing Then
                 _components.Dispose()
+            End If
+            If disposing Then
+                For Each pen As Pen In {_bluePen, _greenPen, _penStrokeTrace, _grayPen, _darkRedPen, _darkOliveGreenPen, _fuchsiaPen, _lemonChiffonPen, _lightGrayPen}
+                    pen.Dispose()
+                Next
             End If
         Finally
             ' Runs in Finally so the base form's cleanup still happens if disposing the components

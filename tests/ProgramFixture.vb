@@ -5,7 +5,8 @@ Imports Microsoft.Win32
 ''' <summary>
 ''' Starts the program once for all tests on its own UI thread, as a user does: the licence
 ''' acceptance is cleared, the splash opens the main window, and the licence dialog is accepted
-''' with its own Accept button. Test bodies then run on that thread through Run.
+''' with its own Accept button. Test bodies then run on that thread through Run. The thread
+''' starts with a comma as its decimal separator, as a German system has it.
 ''' </summary>
 Public Class ProgramFixture
     Implements IDisposable
@@ -21,6 +22,7 @@ Public Class ProgramFixture
         Dim started As New ManualResetEvent(False)
         _uiThread = New Thread(
             Sub()
+                Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
                 AnswerDialog(Function(f) TypeOf f Is LicenseForm,
                              Sub(f)
                                  LicenceShown = True

@@ -78,6 +78,9 @@ Public Class SliderTests
                 Raise(Main.txtFixClr, "OnLeave")
                 Assert.Equal("1", Main.txtFixClr.Text)
                 Assert.Equal(0.01F, CombustionModel.BaseValue)
+                Main.txtFixClr.Text = ""
+                Raise(Main.txtFixClr, "OnLeave")
+                Assert.Equal("1", Main.txtFixClr.Text)
             End Sub)
     End Sub
 
