@@ -118,8 +118,9 @@ Public Class ProgramFixture
         End Using
     End Function
 
-    Public Shared Function CountPixels(ByVal color As Color) As Integer
-        Dim bmp As Bitmap = Main.CardPictureBox.Image
+    ''' <summary>Counts every other pixel of a colour in image, the card's by default.</summary>
+    Public Shared Function CountPixels(ByVal color As Color, Optional ByVal image As Image = Nothing) As Integer
+        Dim bmp As Bitmap = If(image, Main.CardPictureBox.Image)
         Dim count As Integer
         For x As Integer = 0 To bmp.Width - 1 Step 2
             For y As Integer = 0 To bmp.Height - 1 Step 2

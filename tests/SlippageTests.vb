@@ -78,9 +78,7 @@ Public Class SlippageTests
                 w.ucPercUpFromPsToe.ActualText = "40"
                 w.HScrollBar1.Value = 55
                 Assert.Equal("0%", w.lblYMin.Text)
-                Dim plot As Bitmap = w.pb.Image
-                Assert.Contains(Enumerable.Range(0, plot.Width * plot.Height),
-                                Function(i) plot.GetPixel(i Mod plot.Width, i \ plot.Width).ToArgb() = Color.Magenta.ToArgb())
+                Assert.True(CountPixels(Color.Magenta, w.pb.Image) > 0)
             End Sub)
     End Sub
 
