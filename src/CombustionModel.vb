@@ -13,37 +13,37 @@ Module CombustionModel
     Public Const SmallEpsilon As Single = 0.001
     Public Const DegreeToRadian As Single = Pi / 180
 
-    Public IsReady As Boolean
+    Public UpdatesSuspended As Boolean
 
-    Public StartAngle, Length As Single
-    Public Diameter, OuterRadius As Single
-    Public InnerRadius, BoreFactor As Single
-    Public BoreRadius As Single
-    Public BaseValue, ExtraCoefficient As Single
-    Public ScaleFactor As Single
-    Public PressureGain, ReferenceSpeed As Single
-    Public FrictionFactor, Offset As Single
-    Public GasConstant As Single
-    Public Efficiency As Single
-    Public InletTemperature, OutletTemperature As Single
-    Public AmbientTemperature As Single
-    Public Wavelength, CycleLength As Single
-    Public Threshold As Single
-    Public StepSize As Single
-    Public IsOverridden As Boolean
-    Public Mode, LengthToDiameter As Single
+    Public StartAngle, ConnRodLength As Single
+    Public Stroke, Bore As Single
+    Public RodDiameter, HalfValveCount As Single
+    Public ValveNoseDiameter As Single
+    Public FixedClearance, SuctionDrop As Single
+    Public CompressionRatio As Single
+    Public DischargeDrop, SuctionRf As Single
+    Public DischargeRf, AtmPressure As Single
+    Public GasK As Single
+    Public SpecificGravity As Single
+    Public SuctionPressure, DischargePressure As Single
+    Public SuctionTemperature As Single
+    Public Speed, ValveTiming As Single
+    Public PocketBalancePressure As Single
+    Public PocketClearance As Single
+    Public IsEndDeactivated As Boolean
+    Public DeactivatedEnd, RodToStrokeRatio As Single
     Public Reciprocal, ReciprocalSquared As Single
-    Public ThermalFactor As Single
+    Public HorsepowerFactor As Single
     Public UseHarmonics As Boolean
 
     ''' <summary>
-    ''' Stage arrays are indexed 1 to 4; AdvanceTimestep fills each stage through UpdateStep, and
+    ''' Stage arrays are indexed 1 to 4; UpdatePocketStages fills each stage through UpdateStage, and
     ''' element 0 is not written here.
     ''' </summary>
-    Public TempRatio(4), Area(4), Velocity(4) As Single
-    Public Effectiveness(4), Pressure(4) As Single
-    Public UpperPressure(4), GasTemperature(4), Exponent(4), LeakCoefficient(4) As Single
-    Public HeatFlux(4), MassFlux(4) As Single
+    Public DischargeTemperature(4), SuctionZ(4), DischargeZ(4) As Single
+    Public VolumetricEfficiency(4), Pressure(4) As Single
+    Public UpperPressure(4), GasTemperature(4), Exponent(4), EffectiveClearance(4) As Single
+    Public SuctionValveLoss(4), DischargeValveLoss(4) As Single
     ''' <summary>
     ''' Crank tables hold 3601 entries, one per 0.1 degree from 0 to 360 inclusive, so index 3600 is
     ''' the same angle as index 0.
@@ -51,12 +51,12 @@ Module CombustionModel
     Public CosTable(3600), SinSquaredTable(3600) As Single
     Public SinTable(3600), SinDoubleTable(3600) As Single
     Public RootTable(3600), CoefficientTable(3600) As Single
-    Public ResultTable(3600), PairTable(3600, 1) As Single
-    Public Buffer(3600), RatioTable(3600) As Single
+    Public ResultTable(3600), BaseCardTable(3600, 1) As Single
+    Public Buffer(3600), PositionTable(3600) As Single
     ''' <summary>
     ''' Harmonic arrays are read at indices 1 to 30 only.
     ''' </summary>
-    Public HarmonicAmplitudes(30), HarmonicPhases(30) As Single
+    Public SuctionHarmonics(30), DischargeHarmonics(30) As Single
 
 
     Public Window As New frmNORLETECModeInputs
@@ -112,7 +112,7 @@ Module CombustionModel
         End Select
     End Function
     ''' <summary>
-    ''' Must run before InitCoefficients and InitCoefficientTable, which read these tables. Index
+    ''' Must run before InitPositionTable and InitCoefficientTable, which read these tables. Index
     ''' 900 with StartAngle 0 is 90 degrees.
     ''' </summary>
     Sub InitTrigTables()
@@ -126,14 +126,14 @@ Module CombustionModel
             SinSquaredTable(angleIndex) = SinTable(angleIndex) * SinTable(angleIndex)
         Next angleIndex
     End Sub
-    Sub InitCoefficients()
+    Sub InitPositionTable()
         Dim angleIndex As Long
         Dim rootArgument As Single
 
-        ' Needs InitTrigTables first. Negative root arguments (very short Length) are clamped to
+        ' Needs InitTrigTables first. Negative root arguments (very short ConnRodLength) are clamped to
         ' zero, and zero roots become 0.01 because InitCoefficientTable divides by RootTable.
-        LengthToDiameter = Length / Diameter
-        Reciprocal = 1 / (2 * LengthToDiameter)
+        RodToStrokeRatio = ConnRodLength / Stroke
+        Reciprocal = 1 / (2 * RodToStrokeRatio)
         ReciprocalSquared = Reciprocal * Reciprocal
         For angleIndex = 0 To 3600 Step 1
             rootArgument = 1 - ReciprocalSquared * SinSquaredTable(angleIndex)
@@ -142,15 +142,15 @@ Module CombustionModel
             If RootTable(angleIndex) <= 0 Then RootTable(angleIndex) = 0.01
             ' Fraction of stroke swept, from 0 to 1. With StartAngle 0: index 0 gives (1-1)/2 + 0
             ' = 0; index 1800 gives (1+1)/2 + 0 = 1.
-            RatioTable(angleIndex) = (1 - CosTable(angleIndex)) * 0.5 + LengthToDiameter * (1 - RootTable(angleIndex))
+            PositionTable(angleIndex) = (1 - CosTable(angleIndex)) * 0.5 + RodToStrokeRatio * (1 - RootTable(angleIndex))
         Next angleIndex
     End Sub
     Sub InitCoefficientTable()
         Dim angleIndex As Long
         Dim velocityTerm As Single
 
-        Dim strokeFactor As Single = 0.2618 * Diameter
-        Dim flowFactor As Single = Efficiency * Wavelength * Wavelength
+        Dim strokeFactor As Single = 0.2618 * Stroke
+        Dim flowFactor As Single = SpecificGravity * Speed * Speed
 
         ' Needs SinTable, SinDoubleTable and RootTable filled. The velocity term is squared, so
         ' its sign does not reach the table.
@@ -181,8 +181,8 @@ Module CombustionModel
                 forcedLeak = Window.HScrollBar1.Value * 0.05
             End If
         End If
-        dischargeLeak = LeakCoefficient(1) * (pdLeak + forcedLeak)
-        suctionLeak = (-LeakCoefficient(1)) * (psLeak + forcedLeak)
+        dischargeLeak = EffectiveClearance(1) * (pdLeak + forcedLeak)
+        suctionLeak = (-EffectiveClearance(1)) * (psLeak + forcedLeak)
         ' These lines force the leak that was not chosen to zero, so only the selected fault
         ' changes the curve.
         If pdLeak = 0 And psLeak = 0 And forcedLeak = 0 Then dischargeLeak = 0 : suctionLeak = 0
@@ -203,7 +203,7 @@ Module CombustionModel
             If angleIndex <= 1800 Then
 
                 If forcedLeak > 0 Then
-                    pressureValue = UpperPressure(1) * (LeakCoefficient(1) / (RatioTable(angleIndex) + LeakCoefficient(1))) ^ Exponent(1)
+                    pressureValue = UpperPressure(1) * (EffectiveClearance(1) / (PositionTable(angleIndex) + EffectiveClearance(1))) ^ Exponent(1)
 
                     ' The multiplier stays between 0.96 and 1.04 inside the pressure band. The
                     ' next line blends it in by forcedLeak; a slider value of 10 gives a 0.5
@@ -211,15 +211,15 @@ Module CombustionModel
                     rootPressure = ((pressureValue - UpperPressure(1)) * (pressureValue - midPressure) * (pressureValue - Pressure(1)) / normalizer + 1) * pressureValue
                     pressureValue = pressureValue * (1 - forcedLeak) + rootPressure * forcedLeak
                 Else
-                    pressureValue = UpperPressure(1) * ((LeakCoefficient(1) + dischargeLeak + suctionLeak) / (RatioTable(angleIndex) + LeakCoefficient(1) + dischargeLeak + suctionLeak)) ^ Exponent(1)
+                    pressureValue = UpperPressure(1) * ((EffectiveClearance(1) + dischargeLeak + suctionLeak) / (PositionTable(angleIndex) + EffectiveClearance(1) + dischargeLeak + suctionLeak)) ^ Exponent(1)
                 End If
 
-                pressureRise = CoefficientTable(angleIndex) * HeatFlux(1) - HarmonicLeadSum(angleIndex)
+                pressureRise = CoefficientTable(angleIndex) * SuctionValveLoss(1) - HarmonicLeadSum(angleIndex)
 
-                ' While IsOverridden is set, the clamp applies at every angle, not only past the
+                ' While IsEndDeactivated is set, the clamp applies at every angle, not only past the
                 ' floor.
-                If pressureValue <= Pressure(1) - pressureRise Or IsOverridden = True Then
-                    If IsOverridden = True And Mode = 1 Then
+                If pressureValue <= Pressure(1) - pressureRise Or IsEndDeactivated = True Then
+                    If IsEndDeactivated = True And DeactivatedEnd = 1 Then
                         pressureValue = UpperPressure(1) - pressureRise
                     Else
                         pressureValue = Pressure(1) - pressureRise
@@ -227,28 +227,28 @@ Module CombustionModel
                 End If
 
             Else
-                If CycleLength = 0 Then
+                If ValveTiming = 0 Then
                     If forcedLeak > 0 Then
-                        pressureValue = Pressure(1) * ((1 + LeakCoefficient(1)) / (RatioTable(angleIndex) + LeakCoefficient(1))) ^ Exponent(1)
+                        pressureValue = Pressure(1) * ((1 + EffectiveClearance(1)) / (PositionTable(angleIndex) + EffectiveClearance(1))) ^ Exponent(1)
 
                         rootPressure = ((pressureValue - UpperPressure(1)) * (pressureValue - midPressure) * (pressureValue - Pressure(1)) / normalizer + 1) * pressureValue
                         pressureValue = pressureValue * (1 - forcedLeak) + rootPressure * forcedLeak
                     Else
-                        pressureValue = Pressure(1) * ((1 + LeakCoefficient(1) - dischargeLeak - suctionLeak) / (RatioTable(angleIndex) + LeakCoefficient(1) - dischargeLeak - suctionLeak)) ^ Exponent(1)
+                        pressureValue = Pressure(1) * ((1 + EffectiveClearance(1) - dischargeLeak - suctionLeak) / (PositionTable(angleIndex) + EffectiveClearance(1) - dischargeLeak - suctionLeak)) ^ Exponent(1)
                     End If
 
-                    pressureRise = CoefficientTable(angleIndex) * MassFlux(1) + HarmonicLagSum(angleIndex)
+                    pressureRise = CoefficientTable(angleIndex) * DischargeValveLoss(1) + HarmonicLagSum(angleIndex)
 
-                    If pressureValue >= UpperPressure(1) + pressureRise Or IsOverridden = True Then
-                        If IsOverridden = True And Mode = 0 Then
+                    If pressureValue >= UpperPressure(1) + pressureRise Or IsEndDeactivated = True Then
+                        If IsEndDeactivated = True And DeactivatedEnd = 0 Then
                             pressureValue = Pressure(1) + pressureRise
                         Else
                             pressureValue = UpperPressure(1) + pressureRise
                         End If
                     End If
-                ElseIf angleIndex <= 1800 + CycleLength Then
-                    pressureRise = OuterRadius * OuterRadius - InnerRadius * InnerRadius
-                    pressureRise = Pressure(1) * 40 / (Area(1) * GasTemperature(1)) * (pressureRise / (BoreFactor * BoreRadius * BoreRadius)) ^ 2
+                ElseIf angleIndex <= 1800 + ValveTiming Then
+                    pressureRise = Bore * Bore - RodDiameter * RodDiameter
+                    pressureRise = Pressure(1) * 40 / (SuctionZ(1) * GasTemperature(1)) * (pressureRise / (HalfValveCount * ValveNoseDiameter * ValveNoseDiameter)) ^ 2
                     pressureRise = CoefficientTable(angleIndex) * pressureRise - HarmonicLeadSum(angleIndex)
                     pressureValue = Pressure(1) + pressureRise
                     portPressure = pressureValue
@@ -256,23 +256,23 @@ Module CombustionModel
                     ' portPressure and pressureStep carry over between iterations. pressureStep is
                     ' zero on the first index past the port section; there it is measured and the
                     ' previous stored point is repeated, so the curve continues without a jump.
-                    pressureValue = portPressure * ((1 + LeakCoefficient(1)) / (RatioTable(angleIndex - CycleLength / 2) + LeakCoefficient(1))) ^ Exponent(1) - pressureStep
+                    pressureValue = portPressure * ((1 + EffectiveClearance(1)) / (PositionTable(angleIndex - ValveTiming / 2) + EffectiveClearance(1))) ^ Exponent(1) - pressureStep
 
                     If pressureStep <> 0 Then
-                        pressureRise = CoefficientTable(angleIndex) * MassFlux(1) + HarmonicLagSum(angleIndex)
+                        pressureRise = CoefficientTable(angleIndex) * DischargeValveLoss(1) + HarmonicLagSum(angleIndex)
                         If pressureValue >= UpperPressure(1) + pressureRise Then pressureValue = UpperPressure(1) + pressureRise
                     Else
                         pressureStep = pressureValue - portPressure
-                        pressureValue = ResultTable(angleIndex - 1) + Offset
+                        pressureValue = ResultTable(angleIndex - 1) + AtmPressure
                     End If
                 End If
             End If
             If pressureValue > Pressure(1) And 0 Then
                 pressureValue = pressureValue * 0.95 + 0.05 * Pressure(1)
             End If
-            ' UpdateStep adds Offset to the inputs; subtracting it here returns the table to the
-            ' scale of InletTemperature and OutletTemperature.
-            ResultTable(angleIndex) = pressureValue - Offset
+            ' UpdateStage adds AtmPressure to the inputs; subtracting it here returns the table to the
+            ' scale of SuctionPressure and DischargePressure.
+            ResultTable(angleIndex) = pressureValue - AtmPressure
 
         Next angleIndex
 
@@ -281,16 +281,16 @@ Module CombustionModel
     ''' Reads and writes module globals and the main window's recycle controls, and rewrites the combined gas
     ''' temperature label as a side effect.
     ''' </summary>
-    Sub UpdateStep(ByVal stageIndex As Long)
+    Sub UpdateStage(ByVal stageIndex As Long)
         Dim workValue As Single
         Dim temperatureDrop As Single
-        Dim inverseGasConstant As Single = 1 / GasConstant
-        Pressure(stageIndex) = InletTemperature + Offset
-        Pressure(stageIndex) = Pressure(stageIndex) * (1 - ExtraCoefficient)
-        UpperPressure(stageIndex) = OutletTemperature + Offset
-        UpperPressure(stageIndex) = UpperPressure(stageIndex) * (1 + PressureGain)
-        If IsOverridden = True Then
-            If Mode = 0 Then
+        Dim inverseGasK As Single = 1 / GasK
+        Pressure(stageIndex) = SuctionPressure + AtmPressure
+        Pressure(stageIndex) = Pressure(stageIndex) * (1 - SuctionDrop)
+        UpperPressure(stageIndex) = DischargePressure + AtmPressure
+        UpperPressure(stageIndex) = UpperPressure(stageIndex) * (1 + DischargeDrop)
+        If IsEndDeactivated = True Then
+            If DeactivatedEnd = 0 Then
                 UpperPressure(stageIndex) = Pressure(stageIndex) + 0.1
             Else
                 Pressure(stageIndex) = UpperPressure(stageIndex) - 0.1
@@ -299,76 +299,76 @@ Module CombustionModel
         workValue = My.Forms.MainForm.TrackGasTemp.Value
         temperatureDrop = 7 * ((UpperPressure(stageIndex) - Pressure(stageIndex)) / 100)
         workValue = workValue - temperatureDrop
-        ' Mixes ambient and track temperature by the open percentage, then adds RankineOffset. At
-        ' 25 percent open the result is 75 percent ambient and 25 percent track.
-        GasTemperature(stageIndex) = AmbientTemperature * (1 - My.Forms.MainForm.TrackOpenClosed.Value / 100) + (workValue * My.Forms.MainForm.TrackOpenClosed.Value / 100) + RankineOffset
+        ' Mixes suction and recycle temperature by the open percentage, then adds RankineOffset. At
+        ' 25 percent open the result is 75 percent suction and 25 percent recycle.
+        GasTemperature(stageIndex) = SuctionTemperature * (1 - My.Forms.MainForm.TrackOpenClosed.Value / 100) + (workValue * My.Forms.MainForm.TrackOpenClosed.Value / 100) + RankineOffset
         'This updates the combined gas temperature for when the bypass valve is open.
         My.Forms.MainForm.lblCombinedGasTemp.Text = "Combined Gas Temperature = " + Format(GasTemperature(stageIndex) - RankineOffset, "##0.0") + " "
         If UpperPressure(stageIndex) < Pressure(stageIndex) Then UpperPressure(stageIndex) = Pressure(stageIndex) + 0.1
         workValue = UpperPressure(stageIndex) / Pressure(stageIndex)
         'This eliminates the possibility of infinity.
         If workValue <= 1 Then workValue = 1.005
-        TempRatio(stageIndex) = GasTemperature(stageIndex) * workValue ^ (1 - inverseGasConstant)
-        Area(stageIndex) = SolveCubic(Pressure(stageIndex), GasTemperature(stageIndex))
-        Velocity(stageIndex) = SolveCubic(UpperPressure(stageIndex), TempRatio(stageIndex))
-        If Math.Abs(Area(stageIndex) / Velocity(stageIndex) - 1) < 0.01 Or IsOverridden = True Then
-            ' If the two cubic roots agree within 1 percent, the exponent is GasConstant itself.
-            Exponent(stageIndex) = 1 / inverseGasConstant
+        DischargeTemperature(stageIndex) = GasTemperature(stageIndex) * workValue ^ (1 - inverseGasK)
+        SuctionZ(stageIndex) = SolveCubic(Pressure(stageIndex), GasTemperature(stageIndex))
+        DischargeZ(stageIndex) = SolveCubic(UpperPressure(stageIndex), DischargeTemperature(stageIndex))
+        If Math.Abs(SuctionZ(stageIndex) / DischargeZ(stageIndex) - 1) < 0.01 Or IsEndDeactivated = True Then
+            ' If the two cubic roots agree within 1 percent, the exponent is GasK itself.
+            Exponent(stageIndex) = 1 / inverseGasK
         Else
-            Exponent(stageIndex) = Math.Log(workValue) / Math.Log(((workValue ^ inverseGasConstant) * Area(stageIndex) / Velocity(stageIndex)))
+            Exponent(stageIndex) = Math.Log(workValue) / Math.Log(((workValue ^ inverseGasK) * SuctionZ(stageIndex) / DischargeZ(stageIndex)))
         End If
 
-        If BaseValue > 0.00002 And IsOverridden = False Then
-            LeakCoefficient(stageIndex) = workValue * 0.025 / (workValue ^ (1 / Exponent(stageIndex)) - 1) + BaseValue
+        If FixedClearance > 0.00002 And IsEndDeactivated = False Then
+            EffectiveClearance(stageIndex) = workValue * 0.025 / (workValue ^ (1 / Exponent(stageIndex)) - 1) + FixedClearance
         Else
-            LeakCoefficient(stageIndex) = BaseValue
+            EffectiveClearance(stageIndex) = FixedClearance
         End If
         Dim pressureRatio As Single
         pressureRatio = UpperPressure(stageIndex) / Pressure(stageIndex)
-        Effectiveness(stageIndex) = pressureRatio ^ inverseGasConstant * Area(stageIndex) / Velocity(stageIndex) - 1
+        VolumetricEfficiency(stageIndex) = pressureRatio ^ inverseGasK * SuctionZ(stageIndex) / DischargeZ(stageIndex) - 1
 
         ' Guards the division in the next assignment to workValue.
-        If Effectiveness(stageIndex) = 0 Then Effectiveness(stageIndex) = 0.01
+        If VolumetricEfficiency(stageIndex) = 0 Then VolumetricEfficiency(stageIndex) = 0.01
 
-        workValue = (0.98 - (pressureRatio * 0.01)) / Effectiveness(stageIndex)
+        workValue = (0.98 - (pressureRatio * 0.01)) / VolumetricEfficiency(stageIndex)
 
-        Effectiveness(stageIndex) = 0.98 - (pressureRatio * 0.01) - BaseValue * Effectiveness(stageIndex)
-        If IsOverridden = True Then Effectiveness(stageIndex) = 1
+        VolumetricEfficiency(stageIndex) = 0.98 - (pressureRatio * 0.01) - FixedClearance * VolumetricEfficiency(stageIndex)
+        If IsEndDeactivated = True Then VolumetricEfficiency(stageIndex) = 1
 
         ' The upper limit is applied before the lower one, so 0.0001 wins when workValue is
         ' smaller.
-        If LeakCoefficient(stageIndex) > workValue Then LeakCoefficient(stageIndex) = workValue
-        If LeakCoefficient(stageIndex) < 0.0001 Then LeakCoefficient(stageIndex) = 0.0001
+        If EffectiveClearance(stageIndex) > workValue Then EffectiveClearance(stageIndex) = workValue
+        If EffectiveClearance(stageIndex) < 0.0001 Then EffectiveClearance(stageIndex) = 0.0001
 
-        workValue = OuterRadius * OuterRadius - InnerRadius * InnerRadius
+        workValue = Bore * Bore - RodDiameter * RodDiameter
 
         If workValue <= 0.0001 Then
             workValue = 0.0001
-            HeatFlux(stageIndex) = Pressure(stageIndex) * ReferenceSpeed / (Area(stageIndex) * GasTemperature(stageIndex)) * 0.0001
-            MassFlux(stageIndex) = UpperPressure(stageIndex) * FrictionFactor / (Velocity(stageIndex) * TempRatio(stageIndex)) * 0.0001
-            ' Leaving here means the override equalisation of HeatFlux and MassFlux below is not
+            SuctionValveLoss(stageIndex) = Pressure(stageIndex) * SuctionRf / (SuctionZ(stageIndex) * GasTemperature(stageIndex)) * 0.0001
+            DischargeValveLoss(stageIndex) = UpperPressure(stageIndex) * DischargeRf / (DischargeZ(stageIndex) * DischargeTemperature(stageIndex)) * 0.0001
+            ' Leaving here means the override equalisation of SuctionValveLoss and DischargeValveLoss below is not
             ' applied in this case.
             Exit Sub
         Else
-            HeatFlux(stageIndex) = Pressure(stageIndex) * ReferenceSpeed / (Area(stageIndex) * GasTemperature(stageIndex)) * (workValue / (BoreFactor * BoreRadius * BoreRadius)) ^ 2
-            MassFlux(stageIndex) = UpperPressure(stageIndex) * FrictionFactor / (Velocity(stageIndex) * TempRatio(stageIndex)) * (workValue / (BoreFactor * BoreRadius * BoreRadius)) ^ 2
+            SuctionValveLoss(stageIndex) = Pressure(stageIndex) * SuctionRf / (SuctionZ(stageIndex) * GasTemperature(stageIndex)) * (workValue / (HalfValveCount * ValveNoseDiameter * ValveNoseDiameter)) ^ 2
+            DischargeValveLoss(stageIndex) = UpperPressure(stageIndex) * DischargeRf / (DischargeZ(stageIndex) * DischargeTemperature(stageIndex)) * (workValue / (HalfValveCount * ValveNoseDiameter * ValveNoseDiameter)) ^ 2
         End If
 
-        If IsOverridden = True Then
-            If Mode = 0 Then
-                MassFlux(stageIndex) = HeatFlux(stageIndex)
+        If IsEndDeactivated = True Then
+            If DeactivatedEnd = 0 Then
+                DischargeValveLoss(stageIndex) = SuctionValveLoss(stageIndex)
             Else
-                HeatFlux(stageIndex) = MassFlux(stageIndex)
+                SuctionValveLoss(stageIndex) = DischargeValveLoss(stageIndex)
             End If
         End If
     End Sub
 
     ''' <summary>
     ''' Uses stages 3 and 4 for the first half turn and stages 1 and 2 for the second, so
-    ''' AdvanceTimestep must have run. Index 1800 is written by both loops, and the second loop's
+    ''' UpdatePocketStages must have run. Index 1800 is written by both loops, and the second loop's
     ''' value is kept.
     ''' </summary>
-    Sub ComputeBoundaryProfiles()
+    Sub RunPocketSimulation()
         Dim angleIndex As Long
         Dim pressureValue As Single
         Dim pressureRise As Single
@@ -377,16 +377,16 @@ Module CombustionModel
         Dim decayOffset As Single = 0.0
 
         For angleIndex = 0 To 1800 Step 1
-            pressureValue = UpperPressure(3) * ((LeakCoefficient(3) / (RatioTable(angleIndex) + LeakCoefficient(3))) ^ Exponent(3))
+            pressureValue = UpperPressure(3) * ((EffectiveClearance(3) / (PositionTable(angleIndex) + EffectiveClearance(3))) ^ Exponent(3))
 
-            If pressureValue <= Threshold + Offset Or decayOffset <> 0 Then
-                pressureValue = UpperPressure(4) * ((LeakCoefficient(4) / (RatioTable(angleIndex) + LeakCoefficient(4))) ^ Exponent(4)) - decayOffset
-                ' Once the Threshold crossing is seen, decayOffset becomes nonzero and keeps later
-                ' angles on the stage 4 curve. It is set so that curve starts exactly at Threshold
-                ' + Offset.
-                If decayOffset = 0 Then decayOffset = pressureValue - (Threshold + Offset) : pressureValue = pressureValue - decayOffset
+            If pressureValue <= PocketBalancePressure + AtmPressure Or decayOffset <> 0 Then
+                pressureValue = UpperPressure(4) * ((EffectiveClearance(4) / (PositionTable(angleIndex) + EffectiveClearance(4))) ^ Exponent(4)) - decayOffset
+                ' Once the PocketBalancePressure crossing is seen, decayOffset becomes nonzero and keeps later
+                ' angles on the stage 4 curve. It is set so that curve starts exactly at PocketBalancePressure
+                ' + AtmPressure.
+                If decayOffset = 0 Then decayOffset = pressureValue - (PocketBalancePressure + AtmPressure) : pressureValue = pressureValue - decayOffset
 
-                pressureRise = CoefficientTable(angleIndex) * HeatFlux(4) - HarmonicLeadSum(angleIndex)
+                pressureRise = CoefficientTable(angleIndex) * SuctionValveLoss(4) - HarmonicLeadSum(angleIndex)
 
                 If pressureValue <= Pressure(4) - pressureRise Then
                     pressureValue = Pressure(4) - pressureRise
@@ -396,70 +396,70 @@ Module CombustionModel
                 decayOffset = decayOffset * 0.999 'Pressure decay recovery.
             End If
 
-            ResultTable(angleIndex) = pressureValue - Offset
+            ResultTable(angleIndex) = pressureValue - AtmPressure
         Next angleIndex
 
         For angleIndex = 1800 To 3600 Step 1
-            pressureValue = Pressure(1) * ((1 + LeakCoefficient(1)) / (RatioTable(angleIndex) + LeakCoefficient(1))) ^ Exponent(1)
+            pressureValue = Pressure(1) * ((1 + EffectiveClearance(1)) / (PositionTable(angleIndex) + EffectiveClearance(1))) ^ Exponent(1)
 
-            If pressureValue >= Threshold + Offset Or riseOffset <> 0 Then
-                pressureValue = Pressure(2) * ((1 + LeakCoefficient(2)) / (RatioTable(angleIndex) + LeakCoefficient(2))) ^ Exponent(2) - riseOffset
+            If pressureValue >= PocketBalancePressure + AtmPressure Or riseOffset <> 0 Then
+                pressureValue = Pressure(2) * ((1 + EffectiveClearance(2)) / (PositionTable(angleIndex) + EffectiveClearance(2))) ^ Exponent(2) - riseOffset
 
-                If riseOffset = 0 Then riseOffset = pressureValue - (Threshold + Offset) : pressureValue = pressureValue - riseOffset
-                pressureRise = CoefficientTable(angleIndex) * MassFlux(1) + HarmonicLagSum(angleIndex)
+                If riseOffset = 0 Then riseOffset = pressureValue - (PocketBalancePressure + AtmPressure) : pressureValue = pressureValue - riseOffset
+                pressureRise = CoefficientTable(angleIndex) * DischargeValveLoss(1) + HarmonicLagSum(angleIndex)
                 If pressureValue >= UpperPressure(1) + pressureRise Then pressureValue = UpperPressure(1) + pressureRise
                 riseOffset = riseOffset * 1.001 'Pressure rise recovery.
             End If
 
-            ResultTable(angleIndex) = pressureValue - Offset
+            ResultTable(angleIndex) = pressureValue - AtmPressure
         Next angleIndex
 
     End Sub
     ''' <summary>
-    ''' Saves the shared inputs, runs UpdateStep for stages 1 to 4 with altered copies, and restores
+    ''' Saves the shared inputs, runs UpdateStage for stages 1 to 4 with altered copies, and restores
     ''' every saved value at the end, so callers see the inputs unchanged.
     ''' </summary>
-    Sub AdvanceTimestep()
-        Dim savedBaseValue As Single = BaseValue
-        Dim savedInletTemperature As Single = InletTemperature
-        Dim savedOutletTemperature As Single = OutletTemperature
-        Dim savedAmbientTemperature As Single = AmbientTemperature
-        Dim savedExtraCoefficient As Single = ExtraCoefficient
-        Dim savedPressureGain As Single = PressureGain
-        Dim stepScale As Single = Math.Abs(savedOutletTemperature - Threshold) / (savedOutletTemperature - savedInletTemperature)
+    Sub UpdatePocketStages()
+        Dim savedBaseValue As Single = FixedClearance
+        Dim savedInletTemperature As Single = SuctionPressure
+        Dim savedOutletTemperature As Single = DischargePressure
+        Dim savedAmbientTemperature As Single = SuctionTemperature
+        Dim savedExtraCoefficient As Single = SuctionDrop
+        Dim savedPressureGain As Single = DischargeDrop
+        Dim stepScale As Single = Math.Abs(savedOutletTemperature - PocketBalancePressure) / (savedOutletTemperature - savedInletTemperature)
         stepScale = 1
 
-        BaseValue = savedBaseValue
-        InletTemperature = savedInletTemperature
-        AmbientTemperature = savedAmbientTemperature
+        FixedClearance = savedBaseValue
+        SuctionPressure = savedInletTemperature
+        SuctionTemperature = savedAmbientTemperature
 
-        UpdateStep(1)
-        BaseValue = savedBaseValue + StepSize * stepScale
-        OutletTemperature = savedOutletTemperature
-        AmbientTemperature = ((savedAmbientTemperature + RankineOffset) * ((OutletTemperature + Offset) / (InletTemperature + Offset)) ^ (1 / GasConstant)) - RankineOffset
-        PressureGain = savedPressureGain
-        ExtraCoefficient = 0
-        UpdateStep(2)
-        BaseValue = savedBaseValue + StepSize
-        OutletTemperature = savedOutletTemperature
-        AmbientTemperature = ((savedAmbientTemperature + RankineOffset) * ((OutletTemperature + Offset) / (InletTemperature + Offset)) ^ (1 / GasConstant)) - RankineOffset
-        PressureGain = savedPressureGain
-        ExtraCoefficient = 0
-        UpdateStep(3)
-        BaseValue = savedBaseValue
-        InletTemperature = savedInletTemperature
-        ' Stage 4 discharges to Threshold, with no PressureGain.
-        OutletTemperature = Threshold
-        AmbientTemperature = savedAmbientTemperature
-        PressureGain = 0
-        ExtraCoefficient = savedExtraCoefficient
-        UpdateStep(4)
-        BaseValue = savedBaseValue
-        AmbientTemperature = savedAmbientTemperature
-        InletTemperature = savedInletTemperature
-        OutletTemperature = savedOutletTemperature
-        PressureGain = savedPressureGain
-        ExtraCoefficient = savedExtraCoefficient
+        UpdateStage(1)
+        FixedClearance = savedBaseValue + PocketClearance * stepScale
+        DischargePressure = savedOutletTemperature
+        SuctionTemperature = ((savedAmbientTemperature + RankineOffset) * ((DischargePressure + AtmPressure) / (SuctionPressure + AtmPressure)) ^ (1 / GasK)) - RankineOffset
+        DischargeDrop = savedPressureGain
+        SuctionDrop = 0
+        UpdateStage(2)
+        FixedClearance = savedBaseValue + PocketClearance
+        DischargePressure = savedOutletTemperature
+        SuctionTemperature = ((savedAmbientTemperature + RankineOffset) * ((DischargePressure + AtmPressure) / (SuctionPressure + AtmPressure)) ^ (1 / GasK)) - RankineOffset
+        DischargeDrop = savedPressureGain
+        SuctionDrop = 0
+        UpdateStage(3)
+        FixedClearance = savedBaseValue
+        SuctionPressure = savedInletTemperature
+        ' Stage 4 discharges to PocketBalancePressure, with no DischargeDrop.
+        DischargePressure = PocketBalancePressure
+        SuctionTemperature = savedAmbientTemperature
+        DischargeDrop = 0
+        SuctionDrop = savedExtraCoefficient
+        UpdateStage(4)
+        FixedClearance = savedBaseValue
+        SuctionTemperature = savedAmbientTemperature
+        SuctionPressure = savedInletTemperature
+        DischargePressure = savedOutletTemperature
+        DischargeDrop = savedPressureGain
+        SuctionDrop = savedExtraCoefficient
     End Sub
 
     ''' <summary>
@@ -470,8 +470,8 @@ Module CombustionModel
         Dim harmonicSum As Single = 0
         If UseHarmonics = True Then
             For harmonic As Long = 1 To 30 Step 1
-                If HarmonicAmplitudes(harmonic) <> 0 Then
-                    harmonicSum = harmonicSum + HarmonicAmplitudes(harmonic) * Math.Cos((CSng((2 * harmonic * angleIndex) / 10) + StartAngle - 90) * RadiansPerDegree) * Function_TurbStallFactor(harmonic)
+                If SuctionHarmonics(harmonic) <> 0 Then
+                    harmonicSum = harmonicSum + SuctionHarmonics(harmonic) * Math.Cos((CSng((2 * harmonic * angleIndex) / 10) + StartAngle - 90) * RadiansPerDegree) * TurbulentStallFactor(harmonic)
                 End If
             Next harmonic
         End If
@@ -481,31 +481,31 @@ Module CombustionModel
         Dim harmonicSum As Single = 0
         If UseHarmonics = True Then
             For harmonic As Long = 1 To 30 Step 1
-                If HarmonicPhases(harmonic) <> 0 Then
-                    harmonicSum = harmonicSum + HarmonicPhases(harmonic) * Math.Cos((CSng((2 * harmonic * angleIndex) / 10) + StartAngle + 90) * RadiansPerDegree) * Function_TurbStallFactor(harmonic)
+                If DischargeHarmonics(harmonic) <> 0 Then
+                    harmonicSum = harmonicSum + DischargeHarmonics(harmonic) * Math.Cos((CSng((2 * harmonic * angleIndex) / 10) + StartAngle + 90) * RadiansPerDegree) * TurbulentStallFactor(harmonic)
                 End If
             Next harmonic
         End If
         HarmonicLagSum = harmonicSum
     End Function
     '-----------------------------------------------------------------------
-    '*  Function Name: Function_TurbStallFactor
+    '*  Function Name: TurbulentStallFactor
     '*  Description: This function uses an exponential equation
     '*  to scale each harmonic in order to account for
     '*  turbulent stall and flow separation.
     '*
-    Private Function Function_TurbStallFactor(ByVal CounterLinked As Long) As Single
+    Private Function TurbulentStallFactor(ByVal harmonic As Long) As Single
 
-        ' Scaling applies only when Wavelength is strictly between 900 and 1000, with a peak at
+        ' Scaling applies only when Speed is strictly between 900 and 1000, with a peak at
         ' 950 of 2 x (1 + 1/h): 4 for h = 1. At 925 the factor is 2^0.75, about 1.68, times (1 +
         ' 1/h).
-        If Wavelength <= 900 Or Wavelength >= 1000 Then
-            Function_TurbStallFactor = 1
+        If Speed <= 900 Or Speed >= 1000 Then
+            TurbulentStallFactor = 1
         Else
-            Dim Speed50 As Single
-            Speed50 = (Wavelength - 950) / 50
-            Speed50 = 2 ^ (1 - Speed50 * Speed50)
-            Function_TurbStallFactor = (1 + (1 / CSng(CounterLinked))) * Speed50
+            Dim speedTerm As Single
+            speedTerm = (Speed - 950) / 50
+            speedTerm = 2 ^ (1 - speedTerm * speedTerm)
+            TurbulentStallFactor = (1 + (1 / CSng(harmonic))) * speedTerm
         End If
     End Function
 

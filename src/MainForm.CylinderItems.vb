@@ -69,31 +69,31 @@ Partial Public Class MainForm
         lblRodVal.Refresh()
 
 
-        CombustionModel.InnerRadius = Val(lblRodVal.Text)
+        CombustionModel.RodDiameter = Val(lblRodVal.Text)
 
-        ' Uses the annular area, so OuterRadius must exceed InnerRadius or the result goes
-        ' negative. Example: radii 6 and 2, Diameter 4 and Wavelength 1000 give about 0.267. The
+        ' Uses the annular area, so Bore must exceed RodDiameter or the result goes
+        ' negative. Example: bore 6, rod 2, stroke 4 and speed 1000 give about 0.267. The
         ' same formula appears in every slider routine, so all copies must change together.
-        CombustionModel.ThermalFactor = CSng(Math.PI) / 4 * (CombustionModel.OuterRadius ^ 2 - CombustionModel.InnerRadius ^ 2) * CombustionModel.Diameter / 12 * CombustionModel.Wavelength / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CSng(Math.PI) / 4 * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
-        ' Applies only while IsReady is False. TrackBar rejects a value outside Minimum..Maximum,
+        ' Applies only while UpdatesSuspended is False. TrackBar rejects a value outside Minimum..Maximum,
         ' so TrackPs.Value + 10 must stay within TrackPd's range.
-        If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And CombustionModel.IsReady = False Then
+        If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And CombustionModel.UpdatesSuspended = False Then
 
 
 
             TrackPd.Value = TrackPs.Value + 10
             Call UpdateDischPressure()
 
-        ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And CombustionModel.IsReady = False Then
+        ElseIf (CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Or CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure) And CombustionModel.UpdatesSuspended = False Then
 
-            If CombustionModel.Threshold < CombustionModel.InletTemperature Then
+            If CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Then
                 TrackPktBalPrs.Value = TrackPs.Value
                 Call UpdatePktBalPressure()
 
             End If
 
-            If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
+            If CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure Then
 
                 TrackPktBalPrs.Value = TrackPd.Value
                 Call UpdatePktBalPressure()
@@ -116,7 +116,7 @@ Partial Public Class MainForm
         CurrValue = Val(lblBoreVal.Text)
 
 
-        ' The liner is cleared before the bore is stored, so OuterRadius ends up as the label
+        ' The liner is cleared before the bore is stored, so Bore ends up as the label
         ' value whatever OnLinerChanged does. When the liner is already 0, the handler is skipped.
         If TrackLiner.Value > 0 Then
             TrackLiner.Value = 0
@@ -126,25 +126,25 @@ Partial Public Class MainForm
             TrackLiner.Value = 0
         End If
 
-        CombustionModel.OuterRadius = CurrValue
+        CombustionModel.Bore = CurrValue
         _boreOffset = 0
-        CombustionModel.ThermalFactor = CSng(Math.PI) / 4 * (CombustionModel.OuterRadius ^ 2 - CombustionModel.InnerRadius ^ 2) * CombustionModel.Diameter / 12 * CombustionModel.Wavelength / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CSng(Math.PI) / 4 * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
-        If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And CombustionModel.IsReady = False Then
+        If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And CombustionModel.UpdatesSuspended = False Then
 
 
             TrackPd.Value = TrackPs.Value + 10
             Call UpdateDischPressure()
 
-        ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And CombustionModel.IsReady = False Then
+        ElseIf (CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Or CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure) And CombustionModel.UpdatesSuspended = False Then
 
-            If CombustionModel.Threshold < CombustionModel.InletTemperature Then
+            If CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Then
                 TrackPktBalPrs.Value = TrackPs.Value
                 Call UpdatePktBalPressure()
 
             End If
 
-            If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
+            If CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure Then
 
                 TrackPktBalPrs.Value = TrackPd.Value
                 Call UpdatePktBalPressure()
@@ -163,26 +163,26 @@ Partial Public Class MainForm
         lblVNDVal.Refresh()
 
 
-        CombustionModel.BoreRadius = Val(lblVNDVal.Text)
+        CombustionModel.ValveNoseDiameter = Val(lblVNDVal.Text)
 
 
-        CombustionModel.ThermalFactor = CSng(Math.PI) / 4 * (CombustionModel.OuterRadius ^ 2 - CombustionModel.InnerRadius ^ 2) * CombustionModel.Diameter / 12 * CombustionModel.Wavelength / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CSng(Math.PI) / 4 * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
-        If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And CombustionModel.IsReady = False Then
+        If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And CombustionModel.UpdatesSuspended = False Then
 
 
             TrackPd.Value = TrackPs.Value + 10
             Call UpdateDischPressure()
 
-        ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And CombustionModel.IsReady = False Then
+        ElseIf (CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Or CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure) And CombustionModel.UpdatesSuspended = False Then
 
-            If CombustionModel.Threshold < CombustionModel.InletTemperature Then
+            If CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Then
                 TrackPktBalPrs.Value = TrackPs.Value
                 Call UpdatePktBalPressure()
 
             End If
 
-            If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
+            If CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure Then
 
                 TrackPktBalPrs.Value = TrackPd.Value
                 Call UpdatePktBalPressure()
@@ -197,29 +197,29 @@ Partial Public Class MainForm
         Call CaptureZoomView()
         Dim NewValue As Single
         NewValue = Int(TrackNumValves.Value / TrackNumValves.SmallChange + 0.5) * TrackNumValves.SmallChange / 100
-        ' No decimals here. The count is halved into BoreFactor, e.g. 6 valves give 3.
+        ' No decimals here. The count is halved into HalfValveCount, e.g. 6 valves give 3.
         lblNumValvesVal.Text = Strings.Left(Format(NewValue, "####0"), 5)
         lblNumValvesVal.Refresh()
 
 
-        CombustionModel.BoreFactor = CSng(Val(lblNumValvesVal.Text)) / 2
+        CombustionModel.HalfValveCount = CSng(Val(lblNumValvesVal.Text)) / 2
 
-        CombustionModel.ThermalFactor = CSng(Math.PI) / 4 * (CombustionModel.OuterRadius ^ 2 - CombustionModel.InnerRadius ^ 2) * CombustionModel.Diameter / 12 * CombustionModel.Wavelength / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CSng(Math.PI) / 4 * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
-        If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And CombustionModel.IsReady = False Then
+        If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And CombustionModel.UpdatesSuspended = False Then
 
             TrackPd.Value = TrackPs.Value + 10
             Call UpdateDischPressure()
 
-        ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And CombustionModel.IsReady = False Then
+        ElseIf (CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Or CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure) And CombustionModel.UpdatesSuspended = False Then
 
-            If CombustionModel.Threshold < CombustionModel.InletTemperature Then
+            If CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Then
                 TrackPktBalPrs.Value = TrackPs.Value
                 Call UpdatePktBalPressure()
 
             End If
 
-            If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
+            If CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure Then
 
                 TrackPktBalPrs.Value = TrackPd.Value
                 Call UpdatePktBalPressure()
@@ -238,33 +238,33 @@ Partial Public Class MainForm
         lblConnRodVal.Refresh()
 
 
-        CombustionModel.Length = Val(lblConnRodVal.Text)
+        CombustionModel.ConnRodLength = Val(lblConnRodVal.Text)
 
         ' Keeps the rod at least twice the stroke. The slider is moved to 200 times the stroke and
         ' this routine runs again, e.g. stroke 3.50 gives slider 700 and rod 7.00. The rest of
         ' this call still runs after the nested call returns, so the chart is drawn twice.
-        If CombustionModel.Length < 2 * CombustionModel.Diameter Then
-            TrackConnRod.Value = CInt(200 * CombustionModel.Diameter)
+        If CombustionModel.ConnRodLength < 2 * CombustionModel.Stroke Then
+            TrackConnRod.Value = CInt(200 * CombustionModel.Stroke)
             Call UpdateConnRod()
 
         End If
 
-        CombustionModel.ThermalFactor = CSng(Math.PI) / 4 * (CombustionModel.OuterRadius ^ 2 - CombustionModel.InnerRadius ^ 2) * CombustionModel.Diameter / 12 * CombustionModel.Wavelength / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CSng(Math.PI) / 4 * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
-        If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And CombustionModel.IsReady = False Then
+        If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And CombustionModel.UpdatesSuspended = False Then
 
             TrackPd.Value = TrackPs.Value + 10
             Call UpdateDischPressure()
 
-        ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And CombustionModel.IsReady = False Then
+        ElseIf (CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Or CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure) And CombustionModel.UpdatesSuspended = False Then
 
-            If CombustionModel.Threshold < CombustionModel.InletTemperature Then
+            If CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Then
                 TrackPktBalPrs.Value = TrackPs.Value
                 Call UpdatePktBalPressure()
 
             End If
 
-            If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
+            If CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure Then
 
                 TrackPktBalPrs.Value = TrackPd.Value
                 Call UpdatePktBalPressure()
@@ -283,33 +283,33 @@ Partial Public Class MainForm
         lblStrokeVal.Refresh()
 
 
-        CombustionModel.Diameter = Val(lblStrokeVal.Text)
+        CombustionModel.Stroke = Val(lblStrokeVal.Text)
 
         ' Same rule from the stroke side: the stroke is capped at half the rod, e.g. rod 7.00
         ' gives slider 350 and stroke 3.50. This routine then runs again before the outer call
         ' finishes.
-        If ((0.5) * CombustionModel.Length) < CombustionModel.Diameter Then
-            TrackStroke.Value = CInt(50 * CombustionModel.Length)
+        If ((0.5) * CombustionModel.ConnRodLength) < CombustionModel.Stroke Then
+            TrackStroke.Value = CInt(50 * CombustionModel.ConnRodLength)
             Call UpdateStroke()
 
         End If
 
-        CombustionModel.ThermalFactor = CSng(Math.PI) / 4 * (CombustionModel.OuterRadius ^ 2 - CombustionModel.InnerRadius ^ 2) * CombustionModel.Diameter / 12 * CombustionModel.Wavelength / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CSng(Math.PI) / 4 * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
-        If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And CombustionModel.IsReady = False Then
+        If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And CombustionModel.UpdatesSuspended = False Then
 
             TrackPd.Value = TrackPs.Value + 10
             Call UpdateDischPressure()
 
-        ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And CombustionModel.IsReady = False Then
+        ElseIf (CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Or CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure) And CombustionModel.UpdatesSuspended = False Then
 
-            If CombustionModel.Threshold < CombustionModel.InletTemperature Then
+            If CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Then
                 TrackPktBalPrs.Value = TrackPs.Value
                 Call UpdatePktBalPressure()
 
             End If
 
-            If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
+            If CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure Then
 
                 TrackPktBalPrs.Value = TrackPd.Value
                 Call UpdatePktBalPressure()
@@ -328,24 +328,24 @@ Partial Public Class MainForm
         lblAtmPressVal.Refresh()
 
 
-        CombustionModel.Offset = Val(lblAtmPressVal.Text)
+        CombustionModel.AtmPressure = Val(lblAtmPressVal.Text)
 
 
-        CombustionModel.ThermalFactor = CSng(Math.PI) / 4 * (CombustionModel.OuterRadius ^ 2 - CombustionModel.InnerRadius ^ 2) * CombustionModel.Diameter / 12 * CombustionModel.Wavelength / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CSng(Math.PI) / 4 * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
-        If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And CombustionModel.IsReady = False Then
+        If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And CombustionModel.UpdatesSuspended = False Then
 
             TrackPd.Value = TrackPs.Value + 10
             Call UpdateDischPressure()
 
-        ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And CombustionModel.IsReady = False Then
+        ElseIf (CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Or CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure) And CombustionModel.UpdatesSuspended = False Then
 
-            If CombustionModel.Threshold < CombustionModel.InletTemperature Then
+            If CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Then
                 TrackPktBalPrs.Value = TrackPs.Value
                 Call UpdatePktBalPressure()
             End If
 
-            If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
+            If CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure Then
                 TrackPktBalPrs.Value = TrackPd.Value
                 Call UpdatePktBalPressure()
             End If

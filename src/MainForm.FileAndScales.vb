@@ -25,9 +25,9 @@ Partial Public Class MainForm
                     loadStream = .OpenFile()
                     If (loadStream IsNot Nothing) Then
                         Using str As New IO.StreamReader(loadStream)
-                            ' IsReady stays True while the sliders are filled and the Update/On
+                            ' UpdatesSuspended stays True while the sliders are filled and the Update/On
                             ' calls run, and is cleared only before the last UpdateBore.
-                            CombustionModel.IsReady = True
+                            CombustionModel.UpdatesSuspended = True
                             Try
                                 ' The text layout holds 23 values, one per line, in exactly this
                                 ' order and without the pressure scale. Each value must fit the
@@ -61,7 +61,7 @@ Partial Public Class MainForm
                                 ' only the rebuild calls below are skipped.
                                 MsgBox("An error has occured loading in the file. Most likely this was caused by the old Pressure Scale of 1500-300, which this program does not support any longer.")
                                 loadStream.Close()
-                                CombustionModel.IsReady = False
+                                CombustionModel.UpdatesSuspended = False
                                 Exit Sub
                             End Try
                         End Using
@@ -91,9 +91,9 @@ Partial Public Class MainForm
                         UpdatePktClearance()
                         OnLinerChanged()
                         UpdateTdcOffset()
-                        ' UpdateBore runs a second time after IsReady is cleared, so it also runs
+                        ' UpdateBore runs a second time after UpdatesSuspended is cleared, so it also runs
                         ' once with the flag False after every value is in place.
-                        CombustionModel.IsReady = False
+                        CombustionModel.UpdatesSuspended = False
                         UpdateBore()
                         If MsgBox("You loaded in an old file format. It is recommended you save these values using the .apvm file format before you continue. Would you like to save now?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                             SaveFile.PerformClick()
@@ -108,7 +108,7 @@ Partial Public Class MainForm
                         ' followed by the same 23 slider values as the text layout, all stored as
                         ' Single.
                         Using str As New BinaryReader(loadStream)
-                            CombustionModel.IsReady = True
+                            CombustionModel.UpdatesSuspended = True
                             Try
                                 _maxPressure = str.ReadSingle
                                 _minPressure = str.ReadSingle
@@ -131,8 +131,8 @@ Partial Public Class MainForm
                                         Scale5.PerformClick()
                                 End Select
 
-                                ' Set again because the scale handlers clear IsReady when they finish.
-                                CombustionModel.IsReady = True
+                                ' Set again because the scale handlers clear UpdatesSuspended when they finish.
+                                CombustionModel.UpdatesSuspended = True
                                 ' CInt rounds halves to even, so a stored 2.5 becomes 2. A value
                                 ' outside its slider's range, or a file cut short, runs the Catch
                                 ' below, as in the text layout.
@@ -162,7 +162,7 @@ Partial Public Class MainForm
                             Catch ex As Exception
                                 MsgBox("An error has occured loading in the file.")
                                 loadStream.Close()
-                                CombustionModel.IsReady = False
+                                CombustionModel.UpdatesSuspended = False
                                 Exit Sub
                             End Try
                         End Using
@@ -192,7 +192,7 @@ Partial Public Class MainForm
                         UpdatePktClearance()
                         OnLinerChanged()
                         UpdateTdcOffset()
-                        CombustionModel.IsReady = False
+                        CombustionModel.UpdatesSuspended = False
                         UpdateBore()
                     End If
                 End If
@@ -228,14 +228,14 @@ Partial Public Class MainForm
             ' Harmonic 30 is always 0.
             For i As Long = 1 To 30
                 If Rnd() < 0.15 Then
-                    CombustionModel.HarmonicAmplitudes(i) = _pressureStep * (30 - i) / 30 * Rnd() / 2
+                    CombustionModel.SuctionHarmonics(i) = _pressureStep * (30 - i) / 30 * Rnd() / 2
                 Else
-                    CombustionModel.HarmonicAmplitudes(i) = 0
+                    CombustionModel.SuctionHarmonics(i) = 0
                 End If
                 If Rnd() < 0.15 Then
-                    CombustionModel.HarmonicPhases(i) = _pressureStep * 1.5 * (30 - i) / 30 * Rnd()
+                    CombustionModel.DischargeHarmonics(i) = _pressureStep * 1.5 * (30 - i) / 30 * Rnd()
                 Else
-                    CombustionModel.HarmonicPhases(i) = 0
+                    CombustionModel.DischargeHarmonics(i) = 0
                 End If
             Next
         End If
@@ -295,7 +295,7 @@ Partial Public Class MainForm
             _pressureQuarter = ymin + 1 * step1
             _pressureThreeQuarters = ymin + 3 * step1
 
-            CombustionModel.IsReady = True
+            CombustionModel.UpdatesSuspended = True
 
             ' Slider units are tenths of a pressure unit, with a ±50 window: Ps 7000..8000, Pd
             ' 12000..13000, pocket balance 7000..13000. Minimum is set before Maximum on each
@@ -326,7 +326,7 @@ Partial Public Class MainForm
             Me.TrackPktBalPrs.Value = Me.TrackPs.Value
             UpdatePktBalPressure()
             ' Cleared before the drawing scale, pulsations and redraw.
-            CombustionModel.IsReady = False
+            CombustionModel.UpdatesSuspended = False
 
             _maxPressure = ymax
             _minPressure = ymin
@@ -374,7 +374,7 @@ Partial Public Class MainForm
             _pressureQuarter = ymin + 1 * step1
             _pressureThreeQuarters = ymin + 3 * step1
 
-            CombustionModel.IsReady = True
+            CombustionModel.UpdatesSuspended = True
 
             Me.TrackPs.Minimum = (_pressureQuarter - 50) * 10
             Me.TrackPs.Maximum = (_pressureQuarter + 50) * 10
@@ -400,7 +400,7 @@ Partial Public Class MainForm
             Me.TrackPktBalPrs.Value = Me.TrackPs.Value
 
             UpdatePktBalPressure()
-            CombustionModel.IsReady = False
+            CombustionModel.UpdatesSuspended = False
 
             _maxPressure = ymax
             _minPressure = ymin
@@ -447,7 +447,7 @@ Partial Public Class MainForm
             _pressureQuarter = ymin + 1 * step1
             _pressureThreeQuarters = ymin + 3 * step1
 
-            CombustionModel.IsReady = True
+            CombustionModel.UpdatesSuspended = True
 
 
             Me.TrackPs.Minimum = (_pressureQuarter - 50) * 10
@@ -474,7 +474,7 @@ Partial Public Class MainForm
             Me.TrackPktBalPrs.Value = Me.TrackPs.Value
 
             UpdatePktBalPressure()
-            CombustionModel.IsReady = False
+            CombustionModel.UpdatesSuspended = False
 
             _maxPressure = ymax
             _minPressure = ymin
@@ -521,7 +521,7 @@ Partial Public Class MainForm
             _pressureQuarter = ymin + 1 * step1
             _pressureThreeQuarters = ymin + 3 * step1
 
-            CombustionModel.IsReady = True
+            CombustionModel.UpdatesSuspended = True
 
 
             Me.TrackPs.Minimum = (_pressureQuarter - 25) * 10
@@ -547,7 +547,7 @@ Partial Public Class MainForm
             Me.TrackPktBalPrs.Value = Me.TrackPs.Value
 
             UpdatePktBalPressure()
-            CombustionModel.IsReady = False
+            CombustionModel.UpdatesSuspended = False
 
             _maxPressure = ymax
             _minPressure = ymin

@@ -18,22 +18,22 @@ Partial Public Class MainForm
 
         ' The model takes the value parsed back from the label, so it gets the same rounding and
         ' truncation as the display.
-        CombustionModel.GasConstant = Val(lblGasKVal.Text)
+        CombustionModel.GasK = Val(lblGasKVal.Text)
 
         'Calculate the different positions from this new value
-        CombustionModel.ThermalFactor = 0.7853982F * ((CombustionModel.OuterRadius ^ 2) - (CombustionModel.InnerRadius ^ 2)) * CombustionModel.Diameter / 12 * CombustionModel.Wavelength / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = 0.7853982F * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
         ' When inlet exceeds outlet, discharge is reset to ten slider units above suction and its
-        ' handler runs. None of these corrections run while IsReady is set.
-        If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And Not CombustionModel.IsReady Then
+        ' handler runs. None of these corrections run while UpdatesSuspended is set.
+        If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And Not CombustionModel.UpdatesSuspended Then
             TrackPd.Value = TrackPs.Value + 10
             UpdateDischPressure()
-        ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And Not CombustionModel.IsReady Then
-            If CombustionModel.Threshold < CombustionModel.InletTemperature Then
+        ElseIf (CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Or CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure) And Not CombustionModel.UpdatesSuspended Then
+            If CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Then
                 TrackPktBalPrs.Value = TrackPs.Value
                 UpdatePktBalPressure()
             End If
-            If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
+            If CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure Then
                 TrackPktBalPrs.Value = TrackPd.Value
                 UpdatePktBalPressure()
             End If
@@ -54,20 +54,20 @@ Partial Public Class MainForm
         lblSpecGravVal.Text = Strings.Left(Format(sliderValue, "####0.00"), 5)
         lblSpecGravVal.Refresh()
 
-        CombustionModel.Efficiency = Val(lblSpecGravVal.Text)
+        CombustionModel.SpecificGravity = Val(lblSpecGravVal.Text)
 
         'Calculate the different positions from this new value
-        CombustionModel.ThermalFactor = 0.7853982F * ((CombustionModel.OuterRadius ^ 2) - (CombustionModel.InnerRadius ^ 2)) * CombustionModel.Diameter / 12 * CombustionModel.Wavelength / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = 0.7853982F * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
-        If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And Not CombustionModel.IsReady Then
+        If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And Not CombustionModel.UpdatesSuspended Then
             TrackPd.Value = TrackPs.Value + 10
             UpdateDischPressure()
-        ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And Not CombustionModel.IsReady Then
-            If CombustionModel.Threshold < CombustionModel.InletTemperature Then
+        ElseIf (CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Or CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure) And Not CombustionModel.UpdatesSuspended Then
+            If CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Then
                 TrackPktBalPrs.Value = TrackPs.Value
                 UpdatePktBalPressure()
             End If
-            If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
+            If CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure Then
                 TrackPktBalPrs.Value = TrackPd.Value
                 UpdatePktBalPressure()
             End If
@@ -102,22 +102,22 @@ Partial Public Class MainForm
     Private Sub RecalculateFixClr()
 
         ' The label is in percent, so dividing by 100 stores a fraction; 12.5 becomes 0.125.
-        CombustionModel.BaseValue = CSng(Val(lblFixClrVal.Text)) / 100
+        CombustionModel.FixedClearance = CSng(Val(lblFixClrVal.Text)) / 100
 
-        _fixedClearanceText = CombustionModel.BaseValue
+        _fixedClearanceText = CombustionModel.FixedClearance
 
         'Calculate the different positions from this new value
-        CombustionModel.ThermalFactor = 0.7853982F * ((CombustionModel.OuterRadius ^ 2) - (CombustionModel.InnerRadius ^ 2)) * CombustionModel.Diameter / 12 * CombustionModel.Wavelength / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = 0.7853982F * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
-        If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And Not CombustionModel.IsReady Then
+        If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And Not CombustionModel.UpdatesSuspended Then
             TrackPd.Value = TrackPs.Value + 10
             UpdateDischPressure()
-        ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And Not CombustionModel.IsReady Then
-            If CombustionModel.Threshold < CombustionModel.InletTemperature Then
+        ElseIf (CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Or CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure) And Not CombustionModel.UpdatesSuspended Then
+            If CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Then
                 TrackPktBalPrs.Value = TrackPs.Value
                 UpdatePktBalPressure()
             End If
-            If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
+            If CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure Then
                 TrackPktBalPrs.Value = TrackPd.Value
                 UpdatePktBalPressure()
             End If
@@ -200,20 +200,20 @@ Partial Public Class MainForm
         lblPsDropVal.Text = Strings.Left(Format(sliderValue, "####0.0"), 5)
         lblPsDropVal.Refresh()
 
-        CombustionModel.ExtraCoefficient = CSng(Val(lblPsDropVal.Text)) / 100
+        CombustionModel.SuctionDrop = CSng(Val(lblPsDropVal.Text)) / 100
 
         'Calculate the different positions from this new value
-        CombustionModel.ThermalFactor = 0.7853982F * ((CombustionModel.OuterRadius ^ 2) - (CombustionModel.InnerRadius ^ 2)) * CombustionModel.Diameter / 12 * CombustionModel.Wavelength / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = 0.7853982F * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
-        If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And Not CombustionModel.IsReady Then
+        If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And Not CombustionModel.UpdatesSuspended Then
             TrackPd.Value = TrackPs.Value + 10
             UpdateDischPressure()
-        ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And Not CombustionModel.IsReady Then
-            If CombustionModel.Threshold < CombustionModel.InletTemperature Then
+        ElseIf (CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Or CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure) And Not CombustionModel.UpdatesSuspended Then
+            If CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Then
                 TrackPktBalPrs.Value = TrackPs.Value
                 UpdatePktBalPressure()
             End If
-            If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
+            If CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure Then
                 TrackPktBalPrs.Value = TrackPd.Value
                 UpdatePktBalPressure()
             End If
@@ -233,20 +233,20 @@ Partial Public Class MainForm
         lblPdDropVal.Text = Strings.Left(Format(sliderValue, "####0.0"), 5)
         lblPdDropVal.Refresh()
 
-        CombustionModel.PressureGain = CSng(Val(lblPdDropVal.Text)) / 100
+        CombustionModel.DischargeDrop = CSng(Val(lblPdDropVal.Text)) / 100
 
         'Calculate the different positions from this new value
-        CombustionModel.ThermalFactor = 0.7853982F * ((CombustionModel.OuterRadius ^ 2) - (CombustionModel.InnerRadius ^ 2)) * CombustionModel.Diameter / 12 * CombustionModel.Wavelength / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = 0.7853982F * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
-        If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And Not CombustionModel.IsReady Then
+        If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And Not CombustionModel.UpdatesSuspended Then
             TrackPd.Value = TrackPs.Value + 10
             UpdateDischPressure()
-        ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And Not CombustionModel.IsReady Then
-            If CombustionModel.Threshold < CombustionModel.InletTemperature Then
+        ElseIf (CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Or CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure) And Not CombustionModel.UpdatesSuspended Then
+            If CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Then
                 TrackPktBalPrs.Value = TrackPs.Value
                 UpdatePktBalPressure()
             End If
-            If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
+            If CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure Then
                 TrackPktBalPrs.Value = TrackPd.Value
                 UpdatePktBalPressure()
             End If
@@ -267,20 +267,20 @@ Partial Public Class MainForm
         lblRfSuctVal.Refresh()
 
         'Now update the Rf
-        CombustionModel.ReferenceSpeed = Val(lblRfSuctVal.Text)
+        CombustionModel.SuctionRf = Val(lblRfSuctVal.Text)
 
         'Calculate the different positions from this new value
-        CombustionModel.ThermalFactor = 0.7853982F * ((CombustionModel.OuterRadius ^ 2) - (CombustionModel.InnerRadius ^ 2)) * CombustionModel.Diameter / 12 * CombustionModel.Wavelength / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = 0.7853982F * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
-        If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And Not CombustionModel.IsReady Then
+        If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And Not CombustionModel.UpdatesSuspended Then
             TrackPd.Value = TrackPs.Value + 10
             UpdateDischPressure()
-        ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And Not CombustionModel.IsReady Then
-            If CombustionModel.Threshold < CombustionModel.InletTemperature Then
+        ElseIf (CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Or CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure) And Not CombustionModel.UpdatesSuspended Then
+            If CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Then
                 TrackPktBalPrs.Value = TrackPs.Value
                 UpdatePktBalPressure()
             End If
-            If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
+            If CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure Then
                 TrackPktBalPrs.Value = TrackPd.Value
                 UpdatePktBalPressure()
             End If
@@ -300,20 +300,20 @@ Partial Public Class MainForm
         lblRfDischVal.Refresh()
 
         'Now update the Rf
-        CombustionModel.FrictionFactor = Val(lblRfDischVal.Text)
+        CombustionModel.DischargeRf = Val(lblRfDischVal.Text)
 
         'Calculate the different positions from this new value
-        CombustionModel.ThermalFactor = 0.7853982F * ((CombustionModel.OuterRadius ^ 2) - (CombustionModel.InnerRadius ^ 2)) * CombustionModel.Diameter / 12 * CombustionModel.Wavelength / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = 0.7853982F * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
-        If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And Not CombustionModel.IsReady Then
+        If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And Not CombustionModel.UpdatesSuspended Then
             TrackPd.Value = TrackPs.Value + 10
             UpdateDischPressure()
-        ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And Not CombustionModel.IsReady Then
-            If CombustionModel.Threshold < CombustionModel.InletTemperature Then
+        ElseIf (CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Or CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure) And Not CombustionModel.UpdatesSuspended Then
+            If CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Then
                 TrackPktBalPrs.Value = TrackPs.Value
                 UpdatePktBalPressure()
             End If
-            If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
+            If CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure Then
                 TrackPktBalPrs.Value = TrackPd.Value
                 UpdatePktBalPressure()
             End If
@@ -340,48 +340,48 @@ Partial Public Class MainForm
         ' This is the swept volume added or removed by the change in liner size since the last
         ' call. _boreOffset must still hold the previous liner size here, because it is only
         ' updated further down.
-        sliderValue = CombustionModel.BoreFactor * (CombustionModel.BoreRadius ^ 2) * (linerSize - _boreOffset)
+        sliderValue = CombustionModel.HalfValveCount * (CombustionModel.ValveNoseDiameter ^ 2) * (linerSize - _boreOffset)
         ' The new clearance fraction is the old clearance volume plus that change, divided by the
-        ' annulus of the new bore (lblBoreVal less twice the liner). OuterRadius still holds the
-        ' old bore here, so this line must stay ahead of the OuterRadius assignment below.
-        CombustionModel.BaseValue = (Val(lblFixClrVal.Text) / 100 * ((CombustionModel.OuterRadius ^ 2) - (CombustionModel.InnerRadius ^ 2)) * CombustionModel.Diameter + sliderValue) / ((((Val(lblBoreVal.Text) - 2 * linerSize) ^ 2) - (CombustionModel.InnerRadius ^ 2)) * CombustionModel.Diameter)
+        ' annulus of the new bore (lblBoreVal less twice the liner). Bore still holds the
+        ' old bore here, so this line must stay ahead of the Bore assignment below.
+        CombustionModel.FixedClearance = (Val(lblFixClrVal.Text) / 100 * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke + sliderValue) / ((((Val(lblBoreVal.Text) - 2 * linerSize) ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke)
         ' This converts the fraction to slider units, so 0.1234 becomes 1234, which the clearance
         ' handler shows as 12.3. Results under 100 are raised to 100, which is 1.0 percent.
-        sliderValue = Int(CombustionModel.BaseValue * 10000)
+        sliderValue = Int(CombustionModel.FixedClearance * 10000)
         If sliderValue < 100 Then sliderValue = 100
-        ' IsReady is forced on so the nested clearance handler skips its pressure corrections,
+        ' UpdatesSuspended is forced on so the nested clearance handler skips its pressure corrections,
         ' which would otherwise run against the old bore. The saved value is restored afterwards,
         ' and the corrections then run once below with the new bore.
-        Dim wasReady As Boolean = CombustionModel.IsReady
-        CombustionModel.IsReady = True
+        Dim wasReady As Boolean = CombustionModel.UpdatesSuspended
+        CombustionModel.UpdatesSuspended = True
         ' At or above the slider maximum, the slider and its label keep their old value, while
-        ' BaseValue keeps the figure computed above.
+        ' FixedClearance keeps the figure computed above.
         If sliderValue < TrackFixClr.Maximum Then
             TrackFixClr.Value = sliderValue
             OnFixClrChanged()
 
         End If
-        CombustionModel.IsReady = wasReady
+        CombustionModel.UpdatesSuspended = wasReady
 
         'set _boreOffset for next time.
 
         _boreOffset = linerSize
 
         'set boresize based on linersize and set clearance
-        CombustionModel.OuterRadius = Val(lblBoreVal.Text) - (2 * linerSize)
+        CombustionModel.Bore = Val(lblBoreVal.Text) - (2 * linerSize)
 
         'Calculate the different positions from this new value
-        CombustionModel.ThermalFactor = 0.7853982F * ((CombustionModel.OuterRadius ^ 2) - (CombustionModel.InnerRadius ^ 2)) * CombustionModel.Diameter / 12 * CombustionModel.Wavelength / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = 0.7853982F * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
-        If CombustionModel.InletTemperature > CombustionModel.OutletTemperature And Not CombustionModel.IsReady Then
+        If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And Not CombustionModel.UpdatesSuspended Then
             TrackPd.Value = TrackPs.Value + 10
             UpdateDischPressure()
-        ElseIf (CombustionModel.Threshold < CombustionModel.InletTemperature Or CombustionModel.Threshold > CombustionModel.OutletTemperature) And Not CombustionModel.IsReady Then
-            If CombustionModel.Threshold < CombustionModel.InletTemperature Then
+        ElseIf (CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Or CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure) And Not CombustionModel.UpdatesSuspended Then
+            If CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Then
                 TrackPktBalPrs.Value = TrackPs.Value
                 UpdatePktBalPressure()
             End If
-            If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
+            If CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure Then
                 TrackPktBalPrs.Value = TrackPd.Value
                 UpdatePktBalPressure()
             End If

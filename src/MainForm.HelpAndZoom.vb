@@ -39,7 +39,7 @@ Partial Public Class MainForm
 
             ' Held True only while the track bars are reset below, and set back to False before
             ' drawing.
-            CombustionModel.IsReady = True
+            CombustionModel.UpdatesSuspended = True
 
             ' Track bars work in tenths of the pressure unit: (20 - 5) * 10 = 150. A Minimum above
             ' the old Maximum raises Maximum to match, so setting Minimum first still leaves a
@@ -73,7 +73,7 @@ Partial Public Class MainForm
             TrackPktBalPrs.Value = TrackPs.Value
             UpdatePktBalPressure()
 
-            CombustionModel.IsReady = False
+            CombustionModel.UpdatesSuspended = False
 
             ' Low holds the larger bound and becomes the top of the card.
             _maxPressure = Low
@@ -119,7 +119,7 @@ Partial Public Class MainForm
             _pressureQuarter = High + 1 * interval
             _pressureThreeQuarters = High + 3 * interval
 
-            CombustionModel.IsReady = True
+            CombustionModel.UpdatesSuspended = True
 
             ' The margin is 100 here against 5 on the R22 scale: (1000 - 100) * 10 = 9000.
             TrackPs.Minimum = (_pressureQuarter - 100) * 10
@@ -149,7 +149,7 @@ Partial Public Class MainForm
             TrackPktBalPrs.Value = TrackPs.Value
             UpdatePktBalPressure()
 
-            CombustionModel.IsReady = False
+            CombustionModel.UpdatesSuspended = False
 
             _maxPressure = Low
             _minPressure = High

@@ -39,10 +39,10 @@ ByVal e As System.EventArgs) Handles MyBase.Load
         TempPress = 1500 : TempPress2 = 500 : _pressureStep = 15 : BigSpace = (TempPress - TempPress2) \ 4
         _pressureQuarter = TempPress2 + 1 * BigSpace
         _pressureThreeQuarters = TempPress2 + 3 * BigSpace
-        ' UpdateResults returns at once while IsReady is True, so the update calls below run
+        ' UpdateResults returns at once while UpdatesSuspended is True, so the update calls below run
         ' without computing results. The flag is cleared after the slider tags are stored, and the
         ' UpdateBore that follows runs with results enabled.
-        CombustionModel.IsReady = True
+        CombustionModel.UpdatesSuspended = True
         TrackPs.Minimum = ((_pressureQuarter - 50) * 10)
         TrackPs.Maximum = ((_pressureQuarter + 50) * 10)
 
@@ -139,7 +139,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
         TrackPktClr.Tag = TrackPktClr.Value
         TrackLiner.Tag = TrackLiner.Value
         TrackTDCOffSet.Tag = TrackTDCOffSet.Value
-        CombustionModel.IsReady = False
+        CombustionModel.UpdatesSuspended = False
 
         UpdateBore()
 
@@ -157,13 +157,13 @@ ByVal e As System.EventArgs) Handles MyBase.Load
         ' run its handler. Only one end can be deactivated at a time.
         chkDeactivateEnd2.Checked = False
         If chkDeactivateEnd1.Checked = True Then
-            CombustionModel.IsOverridden = True
+            CombustionModel.IsEndDeactivated = True
         Else
-            CombustionModel.IsOverridden = False
+            CombustionModel.IsEndDeactivated = False
         End If
 
-        If CombustionModel.IsOverridden = True Then
-            CombustionModel.Mode = 0
+        If CombustionModel.IsEndDeactivated = True Then
+            CombustionModel.DeactivatedEnd = 0
 
             If TrackVlvTiming.Value > 0 Then
                 TrackVlvTiming.Value = 0
@@ -193,10 +193,10 @@ ByVal e As System.EventArgs) Handles MyBase.Load
         UpdateBore()
         ' Sliders stay disabled while overridden. Unchecking re-enables them but leaves the zeroed
         ' values.
-        TrackVlvTiming.Enabled = Not CombustionModel.IsOverridden
-        TrackPktBalPrs.Enabled = Not CombustionModel.IsOverridden
+        TrackVlvTiming.Enabled = Not CombustionModel.IsEndDeactivated
+        TrackPktBalPrs.Enabled = Not CombustionModel.IsEndDeactivated
 
-        TrackPktClr.Enabled = Not CombustionModel.IsOverridden
+        TrackPktClr.Enabled = Not CombustionModel.IsEndDeactivated
 
     End Sub
 
@@ -204,13 +204,13 @@ ByVal e As System.EventArgs) Handles MyBase.Load
         chkDeactivateEnd1.Checked = False
 
         If chkDeactivateEnd2.Checked = True Then
-            CombustionModel.IsOverridden = True
+            CombustionModel.IsEndDeactivated = True
         Else
-            CombustionModel.IsOverridden = False
+            CombustionModel.IsEndDeactivated = False
         End If
 
-        If CombustionModel.IsOverridden = True Then
-            CombustionModel.Mode = 1
+        If CombustionModel.IsEndDeactivated = True Then
+            CombustionModel.DeactivatedEnd = 1
 
 
             If TrackVlvTiming.Value > 0 Then
@@ -238,10 +238,10 @@ ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         UpdateBore()
-        TrackVlvTiming.Enabled = Not CombustionModel.IsOverridden
-        TrackPktBalPrs.Enabled = Not CombustionModel.IsOverridden
+        TrackVlvTiming.Enabled = Not CombustionModel.IsEndDeactivated
+        TrackPktBalPrs.Enabled = Not CombustionModel.IsEndDeactivated
 
-        TrackPktClr.Enabled = Not CombustionModel.IsOverridden
+        TrackPktClr.Enabled = Not CombustionModel.IsEndDeactivated
 
     End Sub
 
@@ -254,14 +254,14 @@ ByVal e As System.EventArgs) Handles MyBase.Load
         Dim WorkValue As Single, SweptVolume As Single, Angle As Single
         Dim CappedHp As Single, ClampedPressure As Single, TotalHp As Single, Capacity As Single
 
-        If CombustionModel.IsReady = True Then
+        If CombustionModel.UpdatesSuspended = True Then
             Exit Sub
         End If
 
         ' 0.7853982 is pi/4 and 1728 converts cubic inches to cubic feet. For example, 10 and 2
-        ' give 96 * 0.7854 / 1728, about 0.0436, times Diameter. When this is not positive, no
+        ' give 96 * 0.7854 / 1728, about 0.0436, times Stroke. When this is not positive, no
         ' label changes and the previous results stay.
-        SweptVolume = (CombustionModel.OuterRadius ^ 2 - CombustionModel.InnerRadius ^ 2) * 0.7853982F / 1728 * CombustionModel.Diameter
+        SweptVolume = (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * 0.7853982F / 1728 * CombustionModel.Stroke
         If SweptVolume > 0 Then
             lblResultsValues0.Text = ""
             lblResultsValues1.Text = ""
@@ -272,11 +272,11 @@ ByVal e As System.EventArgs) Handles MyBase.Load
             lblResultsValues6.Text = ""
             lblResultsValues7.Text = ""
 
-            ' ComputeCutoffValue reads ScaleFactor before this method sets it further down, so it
+            ' ComputeCutoffValue reads CompressionRatio before this method sets it further down, so it
             ' uses the value left by the previous run.
-            CombustionModel.Effectiveness(1) = ComputeCutoffValue()
+            CombustionModel.VolumetricEfficiency(1) = ComputeCutoffValue()
 
-            WorkValue = CombustionModel.Wavelength * SweptVolume * CombustionModel.Pressure(1) / CombustionModel.Area(1) * CombustionModel.Effectiveness(1) / CombustionModel.GasTemperature(1) * 0.05078438
+            WorkValue = CombustionModel.Speed * SweptVolume * CombustionModel.Pressure(1) / CombustionModel.SuctionZ(1) * CombustionModel.VolumetricEfficiency(1) / CombustionModel.GasTemperature(1) * 0.05078438
 
             ' TrackOpenClosed is a percentage taken off. A value of 20 leaves 80 percent, and
             ' anything over 100 is clamped to zero.
@@ -295,7 +295,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
                 WorkValue += CombustionModel.ResultTable(CInt(Angle)) * Math.Abs(ComputePistonPosition(Angle) - ComputePistonPosition(Angle - 1))
                 WorkValue -= CombustionModel.ResultTable(CInt(3600 - Angle)) * Math.Abs(ComputePistonPosition(3600 - Angle) - ComputePistonPosition(3601 - Angle))
             Next
-            TotalHp = WorkValue * CombustionModel.ThermalFactor
+            TotalHp = WorkValue * CombustionModel.HorsepowerFactor
 
             lblResults00Val.Text = Format(TotalHp, "###0.0")
             lblResults00Val.Refresh()
@@ -309,13 +309,13 @@ ByVal e As System.EventArgs) Handles MyBase.Load
                 lblResults01Val.Refresh()
             End If
 
-            CombustionModel.ScaleFactor = CombustionModel.UpperPressure(1) / CombustionModel.Pressure(1)
-            lblResultsValues5.Text = Format(CombustionModel.ScaleFactor, "#0.000")
+            CombustionModel.CompressionRatio = CombustionModel.UpperPressure(1) / CombustionModel.Pressure(1)
+            lblResultsValues5.Text = Format(CombustionModel.CompressionRatio, "#0.000")
             lblResultsValues5.Refresh()
             ' Converts Rankine to Fahrenheit.
-            lblResultsValues6.Text = Format(CombustionModel.TempRatio(1) - 459.67F, "##0.0")
+            lblResultsValues6.Text = Format(CombustionModel.DischargeTemperature(1) - 459.67F, "##0.0")
             lblResultsValues6.Refresh()
-            lblResultsValues7.Text = Format(CombustionModel.Effectiveness(1), "##0.0%")
+            lblResultsValues7.Text = Format(CombustionModel.VolumetricEfficiency(1), "##0.0%")
             lblResultsValues7.Refresh()
 
             ' Same integral, but second-half pressures above discharge are cut to discharge and
@@ -323,7 +323,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
             ' this stays zero.
             CappedHp = 0
             WorkValue = 0
-            If Not CombustionModel.IsOverridden Then
+            If Not CombustionModel.IsEndDeactivated Then
                 For Angle = 1800 To 3600
                     ClampedPressure = CombustionModel.ResultTable(CInt(Angle))
                     If ClampedPressure > _dischargePressure Then
@@ -336,10 +336,10 @@ ByVal e As System.EventArgs) Handles MyBase.Load
                     End If
                     WorkValue -= ClampedPressure * Math.Abs(ComputePistonPosition(3600 - Angle) - ComputePistonPosition(3601 - Angle))
                 Next
-                CappedHp = WorkValue * CombustionModel.ThermalFactor
+                CappedHp = WorkValue * CombustionModel.HorsepowerFactor
             End If
 
-            If Not CombustionModel.IsOverridden Then
+            If Not CombustionModel.IsEndDeactivated Then
                 ' Tests the rounded capacity text, so anything under 0.005 counts as no capacity
                 ' and all horsepower goes to lblResultsValues2.
                 If Val(lblResultsValues4.Text) < 0.01 Then
@@ -405,8 +405,8 @@ ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim CutoffPosition As Single, Angle As Single
 
-        ' A zero ScaleFactor returns 0 without scanning.
-        If CombustionModel.ScaleFactor = 0 Then
+        ' A zero CompressionRatio returns 0 without scanning.
+        If CombustionModel.CompressionRatio = 0 Then
             ComputeCutoffValue = 0
         Else
             ' Finds the first angle from the half turn at which pressure reaches discharge. If
@@ -417,7 +417,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
                     Exit For
                 End If
             Next
-            ComputeCutoffValue = CutoffPosition * CombustionModel.ScaleFactor ^ (1 / CombustionModel.GasConstant) * CombustionModel.Area(1) / CombustionModel.Velocity(1)
+            ComputeCutoffValue = CutoffPosition * CombustionModel.CompressionRatio ^ (1 / CombustionModel.GasK) * CombustionModel.SuctionZ(1) / CombustionModel.DischargeZ(1)
         End If
 
     End Function
@@ -426,8 +426,8 @@ ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Gives position as a fraction of stroke with crank radius 0.5. A cos entry of 1 and a sin
         ' entry of 0 give 0; a cos entry of -1 and a sin entry of 0 give 1. The index wraps at
-        ' 3600, and a LengthToDiameter below 0.5 can make the square root NaN.
-        ComputePistonPosition = 0.5 + CombustionModel.LengthToDiameter - 0.5 * CombustionModel.CosTable(CInt((CrankAngle + CombustionModel.StartAngle) Mod 3600)) - Math.Sqrt(CombustionModel.LengthToDiameter ^ 2 - 0.25 * CombustionModel.SinTable(CInt((CrankAngle + CombustionModel.StartAngle) Mod 3600)) ^ 2)
+        ' 3600, and a RodToStrokeRatio below 0.5 can make the square root NaN.
+        ComputePistonPosition = 0.5 + CombustionModel.RodToStrokeRatio - 0.5 * CombustionModel.CosTable(CInt((CrankAngle + CombustionModel.StartAngle) Mod 3600)) - Math.Sqrt(CombustionModel.RodToStrokeRatio ^ 2 - 0.25 * CombustionModel.SinTable(CInt((CrankAngle + CombustionModel.StartAngle) Mod 3600)) ^ 2)
 
     End Function
 
@@ -503,10 +503,10 @@ ByVal e As System.EventArgs) Handles MyBase.Load
 
             Dim Angle As Single
             For Angle = 0 To 3600
-                ' Snapshots the current card into PairTable for rows 0 to 3600. Unchecking keeps
+                ' Snapshots the current card into BaseCardTable for rows 0 to 3600. Unchecking keeps
                 ' the snapshot.
-                CombustionModel.PairTable(CInt(Angle), 0) = ComputePistonPosition(Angle)
-                CombustionModel.PairTable(CInt(Angle), 1) = CombustionModel.ResultTable(CInt(Angle))
+                CombustionModel.BaseCardTable(CInt(Angle), 0) = ComputePistonPosition(Angle)
+                CombustionModel.BaseCardTable(CInt(Angle), 1) = CombustionModel.ResultTable(CInt(Angle))
             Next
 
         End If

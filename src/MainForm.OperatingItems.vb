@@ -16,42 +16,42 @@ Partial Public Class MainForm
 
     Private Sub UpdateSuctionPressure()
         ' The pressure sliders hold tenths, e.g. 7500 shows as 750 psig.
-        CombustionModel.InletTemperature = ShowSliderValue(TrackPs, lblPsVal, 10, "####0")
-        _suctionPressure = CombustionModel.InletTemperature
+        CombustionModel.SuctionPressure = ShowSliderValue(TrackPs, lblPsVal, 10, "####0")
+        _suctionPressure = CombustionModel.SuctionPressure
         ApplyOperatingChange(True)
     End Sub
 
     Private Sub UpdateDischPressure()
-        CombustionModel.OutletTemperature = ShowSliderValue(TrackPd, lblPdVal, 10, "####0")
-        _dischargePressure = CombustionModel.OutletTemperature
+        CombustionModel.DischargePressure = ShowSliderValue(TrackPd, lblPdVal, 10, "####0")
+        _dischargePressure = CombustionModel.DischargePressure
         ApplyOperatingChange(True)
     End Sub
 
     Private Sub UpdatePktBalPressure()
-        CombustionModel.Threshold = ShowSliderValue(TrackPktBalPrs, lblPktBalPrsVal, 10, "####0")
+        CombustionModel.PocketBalancePressure = ShowSliderValue(TrackPktBalPrs, lblPktBalPrsVal, 10, "####0")
         ApplyOperatingChange(True)
     End Sub
 
     Private Sub UpdateSuctionTemp()
-        CombustionModel.AmbientTemperature = ShowSliderValue(TrackTs, lblTsVal, 10, "####0")
+        CombustionModel.SuctionTemperature = ShowSliderValue(TrackTs, lblTsVal, 10, "####0")
         ApplyOperatingChange(False)
     End Sub
 
     Private Sub UpdateSpeed()
-        CombustionModel.Wavelength = ShowSliderValue(TrackSpeed, lblSpeedVal, 10, "####0")
+        CombustionModel.Speed = ShowSliderValue(TrackSpeed, lblSpeedVal, 10, "####0")
         UpdateThermalFactor()
         ApplyOperatingChange(False)
     End Sub
 
     Private Sub UpdateValveTiming()
         ' RunSimulation counts the timing in 0.1-degree steps.
-        CombustionModel.CycleLength = ShowSliderValue(TrackVlvTiming, lblVlvTimingVal, 10, "####0") * 10
+        CombustionModel.ValveTiming = ShowSliderValue(TrackVlvTiming, lblVlvTimingVal, 10, "####0") * 10
         ApplyOperatingChange(False)
     End Sub
 
     Private Sub UpdatePktClearance()
         ' Percent of swept volume, stored as a fraction.
-        CombustionModel.StepSize = ShowSliderValue(TrackPktClr, lblPktClrVal, 10, "####0.0") / 100
+        CombustionModel.PocketClearance = ShowSliderValue(TrackPktClr, lblPktClrVal, 10, "####0.0") / 100
         ApplyOperatingChange(False)
     End Sub
 
@@ -62,7 +62,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub UpdateOpenClosed()
-        ' UpdateStep reads the recycle sliders directly, so only the label changes here.
+        ' UpdateStage reads the recycle sliders directly, so only the label changes here.
         lblRecycleVal1.Text = ShowSliderValue(TrackOpenClosed, lblRecycleVal1, 1, "##0") & "%"
         ApplyOperatingChange(False)
     End Sub
@@ -75,7 +75,7 @@ Partial Public Class MainForm
     Private Sub UpdateVarStroke()
         CaptureZoomView()
         ' The stroke in use is the Stroke label's value times the percentage; Reset restores it.
-        CombustionModel.Diameter = CSng(Val(lblStrokeVal.Text)) * TrackVarStroke.Value / 100
+        CombustionModel.Stroke = CSng(Val(lblStrokeVal.Text)) * TrackVarStroke.Value / 100
         UpdateThermalFactor()
         ApplyOperatingChange(False)
     End Sub
@@ -92,7 +92,7 @@ Partial Public Class MainForm
     End Function
 
     Private Sub UpdateThermalFactor()
-        CombustionModel.ThermalFactor = 0.7853982F * ((CombustionModel.OuterRadius ^ 2) - (CombustionModel.InnerRadius ^ 2)) * CombustionModel.Diameter / 12 * CombustionModel.Wavelength / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = 0.7853982F * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
     End Sub
 
     ''' <summary>
@@ -100,16 +100,16 @@ Partial Public Class MainForm
     ''' slider handlers do; then redraws the card and the results.
     ''' </summary>
     Private Sub ApplyOperatingChange(ByVal correctPressures As Boolean)
-        If correctPressures And Not CombustionModel.IsReady Then
-            If CombustionModel.InletTemperature > CombustionModel.OutletTemperature Then
+        If correctPressures And Not CombustionModel.UpdatesSuspended Then
+            If CombustionModel.SuctionPressure > CombustionModel.DischargePressure Then
                 TrackPd.Value = TrackPs.Value + 10
                 UpdateDischPressure()
             Else
-                If CombustionModel.Threshold < CombustionModel.InletTemperature Then
+                If CombustionModel.PocketBalancePressure < CombustionModel.SuctionPressure Then
                     TrackPktBalPrs.Value = TrackPs.Value
                     UpdatePktBalPressure()
                 End If
-                If CombustionModel.Threshold > CombustionModel.OutletTemperature Then
+                If CombustionModel.PocketBalancePressure > CombustionModel.DischargePressure Then
                     TrackPktBalPrs.Value = TrackPd.Value
                     UpdatePktBalPressure()
                 End If

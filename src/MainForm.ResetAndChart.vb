@@ -4,12 +4,12 @@ Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' DrawChart draws nothing while IsReady is True, so the updates below run without drawing.
-    ''' Drawing resumes only for the UpdateBore call after IsReady is cleared.
+    ''' DrawChart draws nothing while UpdatesSuspended is True, so the updates below run without drawing.
+    ''' Drawing resumes only for the UpdateBore call after UpdatesSuspended is cleared.
     ''' </summary>
     Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReset.Click
-        CombustionModel.Diameter = CSng(Val(lblStrokeVal.Text))
-        CombustionModel.IsReady = True
+        CombustionModel.Stroke = CSng(Val(lblStrokeVal.Text))
+        CombustionModel.UpdatesSuspended = True
         ' These sliders hold the pressure times 10, e.g. 12.5 becomes 125.
         TrackPs.Value = _pressureQuarter * 10
         TrackPd.Value = _pressureThreeQuarters * 10
@@ -65,7 +65,7 @@ Partial Public Class MainForm
         OnLinerChanged()
         UpdateTdcOffset()
         ' StartAngle returns to 0 so the reset card starts from the first sample.
-        CombustionModel.IsReady = False
+        CombustionModel.UpdatesSuspended = False
         CombustionModel.StartAngle = 0
         UpdateBore()
     End Sub
@@ -232,7 +232,7 @@ Partial Public Class MainForm
         Dim foo() As Single = {0.005F, 0.005F, 0.005F, 0.005F}
         Dim Step2 As Integer
 
-        If Not CombustionModel.IsReady Then
+        If Not CombustionModel.UpdatesSuspended Then
             _drawingSurface.Clear(CardPictureBox.BackColor)
             ' Integer rounding of the quarter step, e.g. range 0..10 gives 2.5, which rounds to 2.
             Step2 = (_maxPressure - _minPressure) / 4
@@ -246,77 +246,77 @@ Partial Public Class MainForm
                 DrawDataMarkers()
             End If
 
-            If CombustionModel.ExtraCoefficient > 0 Then
-                ' Scales the offset-shifted value, then shifts back, e.g. inlet 100, Offset 460,
-                ' coefficient 0.1 gives 560 * 0.9 - 460 = 44.
-                _lowerBound = ((CombustionModel.InletTemperature + CombustionModel.Offset) * (1 - CombustionModel.ExtraCoefficient)) - CombustionModel.Offset
+            If CombustionModel.SuctionDrop > 0 Then
+                ' Scales the offset-shifted value, then shifts back, e.g. suction 100, AtmPressure 460,
+                ' drop 0.1 gives 560 * 0.9 - 460 = 44.
+                _lowerBound = ((CombustionModel.SuctionPressure + CombustionModel.AtmPressure) * (1 - CombustionModel.SuctionDrop)) - CombustionModel.AtmPressure
                 _drawingSurface.DrawLine(_bluePen, 0, _lowerBound, 1, _lowerBound)
                 ' The dash pattern is set after the bound line, so the bound stays solid and the
                 ' inlet line below is dashed. The style is reset to solid afterwards.
                 _bluePen.DashPattern = foo
             Else
-                _lowerBound = CombustionModel.InletTemperature
+                _lowerBound = CombustionModel.SuctionPressure
             End If
-            _drawingSurface.DrawLine(_bluePen, 0, CombustionModel.InletTemperature, 1, CombustionModel.InletTemperature)
+            _drawingSurface.DrawLine(_bluePen, 0, CombustionModel.SuctionPressure, 1, CombustionModel.SuctionPressure)
             _bluePen.DashStyle = Drawing2D.DashStyle.Solid
 
-            If CombustionModel.PressureGain > 0 Then
-                ' Same shift as the lower bound, e.g. outlet 200, Offset 460, gain 0.05 gives 660
+            If CombustionModel.DischargeDrop > 0 Then
+                ' Same shift as the lower bound, e.g. discharge 200, AtmPressure 460, drop 0.05 gives 660
                 ' * 1.05 - 460 = 233.
-                _upperBound = ((CombustionModel.OutletTemperature + CombustionModel.Offset) * (1 + CombustionModel.PressureGain)) - CombustionModel.Offset
+                _upperBound = ((CombustionModel.DischargePressure + CombustionModel.AtmPressure) * (1 + CombustionModel.DischargeDrop)) - CombustionModel.AtmPressure
                 _drawingSurface.DrawLine(_penStrokeTrace, 0, _upperBound, 1, _upperBound)
                 _penStrokeTrace.DashPattern = foo
             Else
-                _upperBound = CombustionModel.OutletTemperature
+                _upperBound = CombustionModel.DischargePressure
             End If
-            _drawingSurface.DrawLine(_penStrokeTrace, 0, CombustionModel.OutletTemperature, 1, CombustionModel.OutletTemperature)
+            _drawingSurface.DrawLine(_penStrokeTrace, 0, CombustionModel.DischargePressure, 1, CombustionModel.DischargePressure)
             _penStrokeTrace.DashStyle = Drawing2D.DashStyle.Solid
 
-            If CombustionModel.StepSize > 0 Then
-                _drawingSurface.DrawLine(_greenPen, 0, CombustionModel.Threshold, 1, CombustionModel.Threshold)
+            If CombustionModel.PocketClearance > 0 Then
+                _drawingSurface.DrawLine(_greenPen, 0, CombustionModel.PocketBalancePressure, 1, CombustionModel.PocketBalancePressure)
             End If
             ' Coefficients are rebuilt before every branch below, since each one reads them.
-            CombustionModel.InitCoefficients()
+            CombustionModel.InitPositionTable()
             CombustionModel.InitCoefficientTable()
 
-            ' StepSize 0 means a plain run. Otherwise the branch depends on where Threshold sits
+            ' PocketClearance 0 means a plain run. Otherwise the branch depends on where PocketBalancePressure sits
             ' between the inlet and outlet levels.
-            If CombustionModel.StepSize = 0 Then
-                CombustionModel.UpdateStep(1)
+            If CombustionModel.PocketClearance = 0 Then
+                CombustionModel.UpdateStage(1)
                 CombustionModel.RunSimulation()
             Else
-                ' Threshold within 2% of InletTemperature runs once with BaseValue raised by
-                ' StepSize. The saved value is restored so later draws start from the original.
-                If CombustionModel.Threshold <= 1.02 * CombustionModel.InletTemperature Then
-                    Dim SaveBaseValue As Single = CombustionModel.BaseValue
-                    CombustionModel.BaseValue += CombustionModel.StepSize
-                    CombustionModel.UpdateStep(1)
+                ' PocketBalancePressure within 2% of SuctionPressure runs once with FixedClearance raised by
+                ' PocketClearance. The saved value is restored so later draws start from the original.
+                If CombustionModel.PocketBalancePressure <= 1.02 * CombustionModel.SuctionPressure Then
+                    Dim SaveBaseValue As Single = CombustionModel.FixedClearance
+                    CombustionModel.FixedClearance += CombustionModel.PocketClearance
+                    CombustionModel.UpdateStage(1)
                     CombustionModel.RunSimulation()
-                    CombustionModel.BaseValue = SaveBaseValue
-                ElseIf CombustionModel.Threshold * 1.005 >= CombustionModel.OutletTemperature Then
-                    CombustionModel.UpdateStep(1)
+                    CombustionModel.FixedClearance = SaveBaseValue
+                ElseIf CombustionModel.PocketBalancePressure * 1.005 >= CombustionModel.DischargePressure Then
+                    CombustionModel.UpdateStage(1)
                     CombustionModel.RunSimulation()
                 Else
-                    CombustionModel.AdvanceTimestep()
-                    CombustionModel.ComputeBoundaryProfiles()
+                    CombustionModel.UpdatePocketStages()
+                    CombustionModel.RunPocketSimulation()
                 End If
             End If
 
             DrawCurve()
 
-            ' When a plain run leaves sample 3600 below 90% of OutletTemperature, the card is
-            ' cleared and redrawn once with Mode 0 and IsOverridden set. IsOverridden stops the
+            ' When a plain run leaves sample 3600 below 90% of DischargePressure, the card is
+            ' cleared and redrawn once with DeactivatedEnd 0 and IsEndDeactivated set. IsEndDeactivated stops the
             ' nested DrawChart from repeating this, and ResultTable must hold at least 3601
             ' entries.
-            If CombustionModel.StepSize = 0 AndAlso (Not CombustionModel.IsOverridden And CombustionModel.ResultTable(3600) < 0.9 * CombustionModel.OutletTemperature) Then
+            If CombustionModel.PocketClearance = 0 AndAlso (Not CombustionModel.IsEndDeactivated And CombustionModel.ResultTable(3600) < 0.9 * CombustionModel.DischargePressure) Then
                 _drawingSurface.Clear(CardPictureBox.BackColor)
-                CombustionModel.IsOverridden = True
+                CombustionModel.IsEndDeactivated = True
                 Dim SaveMode As Single
-                SaveMode = CombustionModel.Mode
-                CombustionModel.Mode = 0
+                SaveMode = CombustionModel.DeactivatedEnd
+                CombustionModel.DeactivatedEnd = 0
                 DrawChart()
-                CombustionModel.IsOverridden = False
-                CombustionModel.Mode = SaveMode
+                CombustionModel.IsEndDeactivated = False
+                CombustionModel.DeactivatedEnd = SaveMode
             End If
 
             CardPictureBox.Refresh()
@@ -328,13 +328,13 @@ Partial Public Class MainForm
 
         _grayPen.Color = Color.FromArgb(205, 201, 201)
         Dim Ndx As Single
-        Dim OldX As Single = CombustionModel.PairTable(0, 0)
+        Dim OldX As Single = CombustionModel.BaseCardTable(0, 0)
         Dim X As Single
-        Dim OldY As Single = CombustionModel.PairTable(0, 1)
-        ' PairTable needs at least 3600 rows, with X in column 0 and Y in column 1.
+        Dim OldY As Single = CombustionModel.BaseCardTable(0, 1)
+        ' BaseCardTable needs at least 3600 rows, with X in column 0 and Y in column 1.
         For Ndx = 0 To 3599
-            X = CombustionModel.PairTable(Ndx, 0)
-            Dim Y As Single = CombustionModel.PairTable(Ndx, 1)
+            X = CombustionModel.BaseCardTable(Ndx, 0)
+            Dim Y As Single = CombustionModel.BaseCardTable(Ndx, 1)
             _drawingSurface.DrawEllipse(_grayPen, CSng(OldX - (3.5 * _scaleX)), CSng(OldY - (3.5 * _scaleY)), 5 * _scaleX, 5 * _scaleY)
             OldX = X
             OldY = Y
@@ -348,9 +348,9 @@ Partial Public Class MainForm
 
         If Not _curveHidden Then
             Dim PvFixedClrAvg As Single
-            PvFixedClrAvg = (CombustionModel.OutletTemperature - CombustionModel.InletTemperature) / 2
-            ' Nothing is drawn when outlet equals inlet or Wavelength is 0.
-            If PvFixedClrAvg <> 0 And CombustionModel.Wavelength <> 0 Then
+            PvFixedClrAvg = (CombustionModel.DischargePressure - CombustionModel.SuctionPressure) / 2
+            ' Nothing is drawn when discharge equals suction or Speed is 0.
+            If PvFixedClrAvg <> 0 And CombustionModel.Speed <> 0 Then
                 Dim OldX As Single
                 Dim OldY As Single
                 Dim X As Single
@@ -359,7 +359,7 @@ Partial Public Class MainForm
                 OldX = ComputePistonPosition(0)
                 OldY = CombustionModel.ResultTable(CombustionModel.StartAngle)
                 For Ndx = 0 To 3600 - 1
-                    If CombustionModel.IsOverridden Then
+                    If CombustionModel.IsEndDeactivated Then
                         PVClrCurve = _darkRedPen
                     Else
                         ' Samples between _lowerBound and _upperBound draw fuchsia, the rest olive
@@ -395,7 +395,7 @@ Partial Public Class MainForm
                     ' turn Y 250 into 233.
                     PVCalc(Ndx).Y = Math.Min(Math.Max(Y, _lowerBound), _upperBound)
                 Next
-                If chkHighlightAHP.Checked And Not CombustionModel.IsOverridden Then
+                If chkHighlightAHP.Checked And Not CombustionModel.IsEndDeactivated Then
                     PVClrCurve = _fuchsiaPen
                     For I As Integer = 0 To 3599
                         _drawingSurface.DrawLine(PVClrCurve, PVCalc(I).X, PVCalc(I).Y, PVCalc(3599 - I).X, PVCalc(3599 - I).Y)

@@ -77,7 +77,7 @@ Public Class frmNORLETECModeInputs
 
                 ' The exported table labels yBaseBase as base pressure and yBase as actual
                 ' pressure.
-                vol = CombustionModel.PairTable(rodindex, 1)
+                vol = CombustionModel.BaseCardTable(rodindex, 1)
                 yBaseBase(ii) = vol
                 vp = CombustionModel.ResultTable(rodindex)
                 yBase(ii) = vp

@@ -33,7 +33,7 @@ Public Class MenuTests
         AnswerWith("OK", Sub(f) message = DialogText(f))
         Main.LoadFile.PerformClick()
         Assert.Contains("error has occured loading in the file", message)
-        Assert.False(CombustionModel.IsReady)
+        Assert.False(CombustionModel.UpdatesSuspended)
     End Sub
 
     <Fact>
@@ -105,7 +105,7 @@ Public Class MenuTests
                 Assert.NotEqual(normal, CardSnapshot())
                 Main.mnuHighPulsations.PerformClick()
                 Assert.False(Main.mnuNormalPulsations.Checked)
-                Assert.True(CombustionModel.HarmonicAmplitudes.Max() <= 45 * 29 / 30 / 2)
+                Assert.True(CombustionModel.SuctionHarmonics.Max() <= 45 * 29 / 30 / 2)
                 Main.mnuHighPulsations.PerformClick()
                 Assert.False(CombustionModel.UseHarmonics)
                 Assert.Equal(plain, CardSnapshot())
@@ -142,7 +142,7 @@ Public Class MenuTests
                 Main.varStroke.PerformClick()
                 Assert.True(Main.gbVariableStroke.Visible)
                 Slide(Main.TrackVarStroke, 50)
-                Assert.Equal(Val(Main.lblStrokeVal.Text) / 2, CombustionModel.Diameter, 3)
+                Assert.Equal(Val(Main.lblStrokeVal.Text) / 2, CombustionModel.Stroke, 3)
                 Assert.True(Val(Main.lblResults00Val.Text) < power * 0.7)
                 Slide(Main.TrackVarStroke, 0)
                 Slide(Main.TrackVarStroke, 100)

@@ -22,48 +22,48 @@ Public Class ModelTests
     End Sub
 
     <Fact>
-    Public Sub UpdateStepKeepsItsBounds()
+    Public Sub UpdateStageKeepsItsBounds()
         Run(Sub()
                 Try
-                    CombustionModel.InletTemperature = 800
-                    CombustionModel.OutletTemperature = 700
-                    CombustionModel.UpdateStep(1)
+                    CombustionModel.SuctionPressure = 800
+                    CombustionModel.DischargePressure = 700
+                    CombustionModel.UpdateStage(1)
                     Assert.Equal(CombustionModel.Pressure(1) + 0.1F, CombustionModel.UpperPressure(1))
-                    Assert.InRange(CombustionModel.LeakCoefficient(1), 0.0001F, 1000.0F)
-                    Assert.False(Single.IsNaN(CombustionModel.Exponent(1)) Or Single.IsInfinity(CombustionModel.TempRatio(1)))
+                    Assert.InRange(CombustionModel.EffectiveClearance(1), 0.0001F, 1000.0F)
+                    Assert.False(Single.IsNaN(CombustionModel.Exponent(1)) Or Single.IsInfinity(CombustionModel.DischargeTemperature(1)))
 
-                    CombustionModel.OutletTemperature = 1250
-                    CombustionModel.IsOverridden = True
-                    CombustionModel.Mode = 1
-                    CombustionModel.UpdateStep(1)
+                    CombustionModel.DischargePressure = 1250
+                    CombustionModel.IsEndDeactivated = True
+                    CombustionModel.DeactivatedEnd = 1
+                    CombustionModel.UpdateStage(1)
                     Assert.Equal(CombustionModel.UpperPressure(1) - 0.1F, CombustionModel.Pressure(1))
-                    Assert.Equal(1.0F, CombustionModel.Effectiveness(1))
-                    Assert.Equal(CombustionModel.MassFlux(1), CombustionModel.HeatFlux(1))
+                    Assert.Equal(1.0F, CombustionModel.VolumetricEfficiency(1))
+                    Assert.Equal(CombustionModel.DischargeValveLoss(1), CombustionModel.SuctionValveLoss(1))
                 Finally
-                    CombustionModel.IsOverridden = False
-                    CombustionModel.Mode = 0
+                    CombustionModel.IsEndDeactivated = False
+                    CombustionModel.DeactivatedEnd = 0
                     Main.cmdReset.PerformClick()
                 End Try
             End Sub)
     End Sub
 
     <Fact>
-    Public Sub AdvanceTimestepRestoresItsInputs()
+    Public Sub UpdatePocketStagesRestoresItsInputs()
         RunAndReset(Sub()
-                CombustionModel.StepSize = 0.05F
-                CombustionModel.Threshold = 1000
-                CombustionModel.PressureGain = 0.02F
-                CombustionModel.ExtraCoefficient = 0.03F
-                Dim inputs = Function() String.Join(" ", CombustionModel.BaseValue, CombustionModel.InletTemperature, CombustionModel.OutletTemperature,
-                                                    CombustionModel.AmbientTemperature, CombustionModel.PressureGain, CombustionModel.ExtraCoefficient)
+                CombustionModel.PocketClearance = 0.05F
+                CombustionModel.PocketBalancePressure = 1000
+                CombustionModel.DischargeDrop = 0.02F
+                CombustionModel.SuctionDrop = 0.03F
+                Dim inputs = Function() String.Join(" ", CombustionModel.FixedClearance, CombustionModel.SuctionPressure, CombustionModel.DischargePressure,
+                                                    CombustionModel.SuctionTemperature, CombustionModel.DischargeDrop, CombustionModel.SuctionDrop)
                 Dim before As String = inputs()
-                CombustionModel.AdvanceTimestep()
+                CombustionModel.UpdatePocketStages()
                 Assert.Equal(before, inputs())
                 Assert.True(CombustionModel.UpperPressure(4) < CombustionModel.UpperPressure(1))
-                Assert.True(CombustionModel.LeakCoefficient(3) > CombustionModel.LeakCoefficient(4))
+                Assert.True(CombustionModel.EffectiveClearance(3) > CombustionModel.EffectiveClearance(4))
                 ' Stages 2 and 3 take in gas heated by the pressure ratio to the power 1/k.
-                Dim ratio As Single = (CombustionModel.OutletTemperature + CombustionModel.Offset) / (CombustionModel.InletTemperature + CombustionModel.Offset)
-                Assert.Equal((CombustionModel.AmbientTemperature + CombustionModel.RankineOffset) * ratio ^ (1 / CombustionModel.GasConstant),
+                Dim ratio As Single = (CombustionModel.DischargePressure + CombustionModel.AtmPressure) / (CombustionModel.SuctionPressure + CombustionModel.AtmPressure)
+                Assert.Equal((CombustionModel.SuctionTemperature + CombustionModel.RankineOffset) * ratio ^ (1 / CombustionModel.GasK),
                              CombustionModel.GasTemperature(2), 1)
             End Sub)
     End Sub

@@ -40,7 +40,7 @@ Public Class SliderTests
                 Slide(Main.TrackPktClr, 53)
                 Assert.Equal({"760", "1230", "80", "1205", "5.5"},
                              {Main.lblPsVal.Text, Main.lblPdVal.Text, Main.lblTsVal.Text, Main.lblSpeedVal.Text, Main.lblPktClrVal.Text})
-                Assert.Equal(0.055F, CombustionModel.StepSize, 4)
+                Assert.Equal(0.055F, CombustionModel.PocketClearance, 4)
             End Sub)
     End Sub
 
@@ -73,11 +73,11 @@ Public Class SliderTests
                 Main.txtFixClr.Text = "250"
                 Raise(Main.txtFixClr, "OnLeave")
                 Assert.Equal("200", Main.lblFixClrVal.Text)
-                Assert.Equal(2.0F, CombustionModel.BaseValue)
+                Assert.Equal(2.0F, CombustionModel.FixedClearance)
                 Main.txtFixClr.Text = "0.5"
                 Raise(Main.txtFixClr, "OnLeave")
                 Assert.Equal("1", Main.txtFixClr.Text)
-                Assert.Equal(0.01F, CombustionModel.BaseValue)
+                Assert.Equal(0.01F, CombustionModel.FixedClearance)
                 Main.txtFixClr.Text = ""
                 Raise(Main.txtFixClr, "OnLeave")
                 Assert.Equal("1", Main.txtFixClr.Text)

@@ -98,7 +98,7 @@ Public Class SlippageTests
                 Assert.Equal(6 + 360, rows.Length)
                 Dim first As String() = rows(6).Split(vbTab)
                 Dim start As Integer = If(Val(Main.lblRodVal.Text) > 0, 1800, 0)
-                Assert.Equal({"0.0000", CombustionModel.PairTable(start, 1).ToString("0.000"), CombustionModel.ResultTable(start).ToString("0.000")}, first)
+                Assert.Equal({"0.0000", CombustionModel.BaseCardTable(start, 1).ToString("0.000"), CombustionModel.ResultTable(start).ToString("0.000")}, first)
 
                 ' With a rod the rows start half a turn on, then go on from the turn's start.
                 Slide(Main.TrackRod, 200)
@@ -107,7 +107,7 @@ Public Class SlippageTests
                 w.cmdCaptureData.PerformClick()
                 rows = Clipboard.GetText().Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
                 Assert.Equal(6 + 3600, rows.Length)
-                Assert.Equal(CombustionModel.PairTable(900, 1).ToString("0.000"), rows(6 + 2700).Split(vbTab)(1))
+                Assert.Equal(CombustionModel.BaseCardTable(900, 1).ToString("0.000"), rows(6 + 2700).Split(vbTab)(1))
 
                 Main.chkBase.Checked = False
                 w.HScrollBar1.Value = 11
