@@ -25,7 +25,7 @@ Partial Public Class MainForm
 
         _bluePen.ResetTransform()
         _greenPen.ResetTransform()
-        _penStrokeTrace.ResetTransform()
+        _redPen.ResetTransform()
         _darkRedPen.ResetTransform()
         _darkOliveGreenPen.ResetTransform()
         _fuchsiaPen.ResetTransform()
@@ -38,7 +38,7 @@ Partial Public Class MainForm
                          (yMax - yMin) / height)
         _greenPen.ScaleTransform((xMax - xMin) / width,
                          (yMax - yMin) / height)
-        _penStrokeTrace.ScaleTransform((xMax - xMin) / width,
+        _redPen.ScaleTransform((xMax - xMin) / width,
                          (yMax - yMin) / height)
         _darkRedPen.ScaleTransform((xMax - xMin) / width,
                          (yMax - yMin) / height)
@@ -74,7 +74,7 @@ Partial Public Class MainForm
         ' Uses the annular area, so Bore must exceed RodDiameter or the result goes
         ' negative. Example: bore 6, rod 2, stroke 4 and speed 1000 give about 0.267. The
         ' same formula appears in every slider routine, so all copies must change together.
-        CombustionModel.HorsepowerFactor = CSng(Math.PI) / 4 * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CombustionModel.QuarterPi * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
         ' Applies only while UpdatesSuspended is False. TrackBar rejects a value outside Minimum..Maximum,
         ' so TrackPs.Value + 10 must stay within TrackPd's range.
@@ -128,7 +128,7 @@ Partial Public Class MainForm
 
         CombustionModel.Bore = CurrValue
         _boreOffset = 0
-        CombustionModel.HorsepowerFactor = CSng(Math.PI) / 4 * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CombustionModel.QuarterPi * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
         If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And CombustionModel.UpdatesSuspended = False Then
 
@@ -166,7 +166,7 @@ Partial Public Class MainForm
         CombustionModel.ValveNoseDiameter = Val(lblVNDVal.Text)
 
 
-        CombustionModel.HorsepowerFactor = CSng(Math.PI) / 4 * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CombustionModel.QuarterPi * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
         If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And CombustionModel.UpdatesSuspended = False Then
 
@@ -204,7 +204,7 @@ Partial Public Class MainForm
 
         CombustionModel.HalfValveCount = CSng(Val(lblNumValvesVal.Text)) / 2
 
-        CombustionModel.HorsepowerFactor = CSng(Math.PI) / 4 * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CombustionModel.QuarterPi * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
         If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And CombustionModel.UpdatesSuspended = False Then
 
@@ -249,7 +249,7 @@ Partial Public Class MainForm
 
         End If
 
-        CombustionModel.HorsepowerFactor = CSng(Math.PI) / 4 * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CombustionModel.QuarterPi * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
         If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And CombustionModel.UpdatesSuspended = False Then
 
@@ -294,7 +294,7 @@ Partial Public Class MainForm
 
         End If
 
-        CombustionModel.HorsepowerFactor = CSng(Math.PI) / 4 * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CombustionModel.QuarterPi * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
         If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And CombustionModel.UpdatesSuspended = False Then
 
@@ -331,7 +331,7 @@ Partial Public Class MainForm
         CombustionModel.AtmPressure = Val(lblAtmPressVal.Text)
 
 
-        CombustionModel.HorsepowerFactor = CSng(Math.PI) / 4 * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CombustionModel.QuarterPi * (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
         If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And CombustionModel.UpdatesSuspended = False Then
 

@@ -202,7 +202,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub HandleEmptyEvent(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowRealCard.Click
+    Private Sub ShowRealCardClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowRealCard.Click
     End Sub
 
     ''' <summary>

@@ -21,7 +21,7 @@ Partial Public Class MainForm
         CombustionModel.GasK = Val(lblGasKVal.Text)
 
         'Calculate the different positions from this new value
-        CombustionModel.HorsepowerFactor = 0.7853982F * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CombustionModel.QuarterPi * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
         ' When inlet exceeds outlet, discharge is reset to ten slider units above suction and its
         ' handler runs. None of these corrections run while UpdatesSuspended is set.
@@ -57,7 +57,7 @@ Partial Public Class MainForm
         CombustionModel.SpecificGravity = Val(lblSpecGravVal.Text)
 
         'Calculate the different positions from this new value
-        CombustionModel.HorsepowerFactor = 0.7853982F * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CombustionModel.QuarterPi * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
         If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And Not CombustionModel.UpdatesSuspended Then
             TrackPd.Value = TrackPs.Value + 10
@@ -104,10 +104,10 @@ Partial Public Class MainForm
         ' The label is in percent, so dividing by 100 stores a fraction; 12.5 becomes 0.125.
         CombustionModel.FixedClearance = CSng(Val(lblFixClrVal.Text)) / 100
 
-        _fixedClearanceText = CombustionModel.FixedClearance
+        _fixedClearance = CombustionModel.FixedClearance
 
         'Calculate the different positions from this new value
-        CombustionModel.HorsepowerFactor = 0.7853982F * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CombustionModel.QuarterPi * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
         If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And Not CombustionModel.UpdatesSuspended Then
             TrackPd.Value = TrackPs.Value + 10
@@ -203,7 +203,7 @@ Partial Public Class MainForm
         CombustionModel.SuctionDrop = CSng(Val(lblPsDropVal.Text)) / 100
 
         'Calculate the different positions from this new value
-        CombustionModel.HorsepowerFactor = 0.7853982F * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CombustionModel.QuarterPi * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
         If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And Not CombustionModel.UpdatesSuspended Then
             TrackPd.Value = TrackPs.Value + 10
@@ -236,7 +236,7 @@ Partial Public Class MainForm
         CombustionModel.DischargeDrop = CSng(Val(lblPdDropVal.Text)) / 100
 
         'Calculate the different positions from this new value
-        CombustionModel.HorsepowerFactor = 0.7853982F * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CombustionModel.QuarterPi * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
         If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And Not CombustionModel.UpdatesSuspended Then
             TrackPd.Value = TrackPs.Value + 10
@@ -270,7 +270,7 @@ Partial Public Class MainForm
         CombustionModel.SuctionRf = Val(lblRfSuctVal.Text)
 
         'Calculate the different positions from this new value
-        CombustionModel.HorsepowerFactor = 0.7853982F * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CombustionModel.QuarterPi * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
         If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And Not CombustionModel.UpdatesSuspended Then
             TrackPd.Value = TrackPs.Value + 10
@@ -303,7 +303,7 @@ Partial Public Class MainForm
         CombustionModel.DischargeRf = Val(lblRfDischVal.Text)
 
         'Calculate the different positions from this new value
-        CombustionModel.HorsepowerFactor = 0.7853982F * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CombustionModel.QuarterPi * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
         If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And Not CombustionModel.UpdatesSuspended Then
             TrackPd.Value = TrackPs.Value + 10
@@ -371,7 +371,7 @@ Partial Public Class MainForm
         CombustionModel.Bore = Val(lblBoreVal.Text) - (2 * linerSize)
 
         'Calculate the different positions from this new value
-        CombustionModel.HorsepowerFactor = 0.7853982F * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CombustionModel.QuarterPi * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
         If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And Not CombustionModel.UpdatesSuspended Then
             TrackPd.Value = TrackPs.Value + 10

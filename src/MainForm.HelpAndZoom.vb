@@ -178,7 +178,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub ShowInfoDialog(sender As Object, e As EventArgs) Handles mnuLicenseAgreement.Click
+    Private Sub ShowLicenseAgreement(sender As Object, e As EventArgs) Handles mnuLicenseAgreement.Click
 
         ' Reuses the licence dialog as a read-only licence view, with no reject button or
         ' text box and an accept button reading "Ok".

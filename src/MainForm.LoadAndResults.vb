@@ -75,13 +75,13 @@ ByVal e As System.EventArgs) Handles MyBase.Load
         ' Reparenting makes these labels position relative to the card and draw over it.
         lblSuctionPressure.Parent = Me.CardPictureBox
         lblDischargePressure.Parent = Me.CardPictureBox
-        MyPicture1 = New Bitmap(CardPictureBox.Width, CardPictureBox.Height)
-        CardPictureBox.Image = MyPicture1
-        _drawingSurface = Graphics.FromImage(MyPicture1)
+        _cardImage = New Bitmap(CardPictureBox.Width, CardPictureBox.Height)
+        CardPictureBox.Image = _cardImage
+        _drawingSurface = Graphics.FromImage(_cardImage)
         _maxPressure = 1500 : _minPressure = 500
         _bluePen.Width = 3
         _greenPen.Width = 3
-        _penStrokeTrace.Width = 3
+        _redPen.Width = 3
         _darkRedPen.Width = 3
         _darkOliveGreenPen.Width = 7 : _fuchsiaPen.Width = 7
         _grayPen.Width = 5
@@ -258,10 +258,10 @@ ByVal e As System.EventArgs) Handles MyBase.Load
             Exit Sub
         End If
 
-        ' 0.7853982 is pi/4 and 1728 converts cubic inches to cubic feet. For example, 10 and 2
+        ' 1728 converts cubic inches to cubic feet. For example, 10 and 2
         ' give 96 * 0.7854 / 1728, about 0.0436, times Stroke. When this is not positive, no
         ' label changes and the previous results stay.
-        SweptVolume = (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * 0.7853982F / 1728 * CombustionModel.Stroke
+        SweptVolume = (CombustionModel.Bore ^ 2 - CombustionModel.RodDiameter ^ 2) * CombustionModel.QuarterPi / 1728 * CombustionModel.Stroke
         If SweptVolume > 0 Then
             lblResultsValues0.Text = ""
             lblResultsValues1.Text = ""
@@ -313,7 +313,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
             lblResultsValues5.Text = Format(CombustionModel.CompressionRatio, "#0.000")
             lblResultsValues5.Refresh()
             ' Converts Rankine to Fahrenheit.
-            lblResultsValues6.Text = Format(CombustionModel.DischargeTemperature(1) - 459.67F, "##0.0")
+            lblResultsValues6.Text = Format(CombustionModel.DischargeTemperature(1) - CombustionModel.RankineOffset, "##0.0")
             lblResultsValues6.Refresh()
             lblResultsValues7.Text = Format(CombustionModel.VolumetricEfficiency(1), "##0.0%")
             lblResultsValues7.Refresh()

@@ -1,13 +1,13 @@
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Private MyPicture1 As Bitmap
+    Private _cardImage As Bitmap
     Private _curveHidden As Boolean
     Private _drawArrows As Boolean
     Private _drawMarkers As Boolean
     Private _lowerBound As Single
     Private _upperBound As Single
-    Private _fixedClearanceText As Single
+    Private _fixedClearance As Single
     ' Gauge suction and discharge pressures, the scale of ResultTable.
     Private _suctionPressure As Single
     Private _dischargePressure As Single
@@ -92,7 +92,7 @@ Partial Public Class MainForm
     End Function
 
     Private Sub UpdateThermalFactor()
-        CombustionModel.HorsepowerFactor = 0.7853982F * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
+        CombustionModel.HorsepowerFactor = CombustionModel.QuarterPi * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
     End Sub
 
     ''' <summary>

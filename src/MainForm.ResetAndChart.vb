@@ -7,7 +7,7 @@ Partial Public Class MainForm
     ''' DrawChart draws nothing while UpdatesSuspended is True, so the updates below run without drawing.
     ''' Drawing resumes only for the UpdateBore call after UpdatesSuspended is cleared.
     ''' </summary>
-    Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReset.Click
+    Private Sub ResetSliders(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReset.Click
         CombustionModel.Stroke = CSng(Val(lblStrokeVal.Text))
         CombustionModel.UpdatesSuspended = True
         ' These sliders hold the pressure times 10, e.g. 12.5 becomes 125.
@@ -70,157 +70,157 @@ Partial Public Class MainForm
         UpdateBore()
     End Sub
 
-    Private Sub OnInput01Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBore.Scroll
+    Private Sub TrackBoreScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBore.Scroll
 
         UpdateBore()
 
     End Sub
 
-    Private Sub OnInput02Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackRod.Scroll
+    Private Sub TrackRodScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackRod.Scroll
 
         UpdateRod()
 
     End Sub
 
-    Private Sub OnInput03Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackNumValves.Scroll
+    Private Sub TrackNumValvesScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackNumValves.Scroll
 
         UpdateNumValves()
 
     End Sub
 
-    Private Sub OnInput04Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackVND.Scroll
+    Private Sub TrackVNDScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackVND.Scroll
 
         UpdateDeadVolume()
 
     End Sub
 
-    Private Sub OnInput05Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackConnRod.Scroll
+    Private Sub TrackConnRodScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackConnRod.Scroll
 
         UpdateConnRod()
 
     End Sub
 
-    Private Sub OnInput06Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackStroke.Scroll
+    Private Sub TrackStrokeScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackStroke.Scroll
 
         UpdateStroke()
 
     End Sub
 
-    Private Sub OnInput07Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackAtmPress.Scroll
+    Private Sub TrackAtmPressScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackAtmPress.Scroll
 
         UpdateAtmPressure()
 
     End Sub
 
-    Private Sub OnInput08Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackGasK.Scroll
+    Private Sub TrackGasKScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackGasK.Scroll
 
         OnGasKChanged()
 
     End Sub
 
-    Private Sub OnInput09Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackSpecGrav.Scroll
+    Private Sub TrackSpecGravScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackSpecGrav.Scroll
 
         OnSpecGravityChanged()
 
     End Sub
 
-    Private Sub OnInput10Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackFixClr.Scroll
+    Private Sub TrackFixClrScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackFixClr.Scroll
 
         OnFixClrChanged()
 
     End Sub
 
-    Private Sub OnInput11Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackPsDrop.Scroll
+    Private Sub TrackPsDropScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackPsDrop.Scroll
 
         OnPsDropChanged()
 
     End Sub
 
-    Private Sub OnInput12Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackPdDrop.Scroll
+    Private Sub TrackPdDropScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackPdDrop.Scroll
 
         OnPdDropChanged()
 
     End Sub
 
-    Private Sub OnInput13Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackRfSuct.Scroll
+    Private Sub TrackRfSuctScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackRfSuct.Scroll
 
         OnRfSuctionChanged()
 
     End Sub
 
-    Private Sub OnInput14Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackRfDisch.Scroll
+    Private Sub TrackRfDischScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackRfDisch.Scroll
 
         OnRfDischChanged()
 
     End Sub
 
-    Private Sub OnInput15Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackLiner.Scroll
+    Private Sub TrackLinerScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackLiner.Scroll
 
         OnLinerChanged()
 
     End Sub
 
-    Private Sub OnInput16Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackPs.Scroll
+    Private Sub TrackPsScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackPs.Scroll
 
         UpdateSuctionPressure()
 
     End Sub
 
-    Private Sub OnInput17Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackPd.Scroll
+    Private Sub TrackPdScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackPd.Scroll
 
         UpdateDischPressure()
 
     End Sub
 
-    Private Sub OnInput18Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackTs.Scroll
+    Private Sub TrackTsScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackTs.Scroll
 
         UpdateSuctionTemp()
 
     End Sub
 
-    Private Sub OnInput19Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackSpeed.Scroll
+    Private Sub TrackSpeedScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackSpeed.Scroll
 
         UpdateSpeed()
 
     End Sub
 
-    Private Sub OnInput20Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackVlvTiming.Scroll
+    Private Sub TrackVlvTimingScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackVlvTiming.Scroll
 
         UpdateValveTiming()
 
     End Sub
 
-    Private Sub OnInput21Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackPktBalPrs.Scroll
+    Private Sub TrackPktBalPrsScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackPktBalPrs.Scroll
 
         UpdatePktBalPressure()
 
     End Sub
 
-    Private Sub OnInput22Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackPktClr.Scroll
+    Private Sub TrackPktClrScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackPktClr.Scroll
 
         UpdatePktClearance()
 
     End Sub
 
-    Private Sub OnInput23Changed(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrackTDCOffSetScroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         UpdateTdcOffset()
 
     End Sub
 
-    Private Sub OnInput24Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackOpenClosed.Scroll
+    Private Sub TrackOpenClosedScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackOpenClosed.Scroll
 
         UpdateOpenClosed()
 
     End Sub
 
-    Private Sub OnInput25Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackGasTemp.Scroll
+    Private Sub TrackGasTempScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackGasTemp.Scroll
 
         UpdateGasTemp()
 
     End Sub
 
-    Private Sub OnInput26Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackVarStroke.Scroll
+    Private Sub TrackVarStrokeScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackVarStroke.Scroll
 
         UpdateVarStroke()
 
@@ -229,16 +229,16 @@ Partial Public Class MainForm
     Public Sub DrawChart()
 
         ' Dash and gap lengths are in multiples of the pen width.
-        Dim foo() As Single = {0.005F, 0.005F, 0.005F, 0.005F}
-        Dim Step2 As Integer
+        Dim dashPattern() As Single = {0.005F, 0.005F, 0.005F, 0.005F}
+        Dim gridStep As Integer
 
         If Not CombustionModel.UpdatesSuspended Then
             _drawingSurface.Clear(CardPictureBox.BackColor)
             ' Integer rounding of the quarter step, e.g. range 0..10 gives 2.5, which rounds to 2.
-            Step2 = (_maxPressure - _minPressure) / 4
-            _drawingSurface.DrawLine(_lightGrayPen, 0, _minPressure + Step2, 1, _minPressure + Step2)
-            _drawingSurface.DrawLine(_lightGrayPen, 0, _minPressure + 2 * Step2, 1, _minPressure + 2 * Step2)
-            _drawingSurface.DrawLine(_lightGrayPen, 0, _minPressure + 3 * Step2, 1, _minPressure + 3 * Step2)
+            gridStep = (_maxPressure - _minPressure) / 4
+            _drawingSurface.DrawLine(_lightGrayPen, 0, _minPressure + gridStep, 1, _minPressure + gridStep)
+            _drawingSurface.DrawLine(_lightGrayPen, 0, _minPressure + 2 * gridStep, 1, _minPressure + 2 * gridStep)
+            _drawingSurface.DrawLine(_lightGrayPen, 0, _minPressure + 3 * gridStep, 1, _minPressure + 3 * gridStep)
             _drawingSurface.DrawLine(_lightGrayPen, 0.25F, _minPressure, 0.25F, _maxPressure)
             _drawingSurface.DrawLine(_lightGrayPen, 0.5F, _minPressure, 0.5F, _maxPressure)
             _drawingSurface.DrawLine(_lightGrayPen, 0.75F, _minPressure, 0.75F, _maxPressure)
@@ -253,7 +253,7 @@ Partial Public Class MainForm
                 _drawingSurface.DrawLine(_bluePen, 0, _lowerBound, 1, _lowerBound)
                 ' The dash pattern is set after the bound line, so the bound stays solid and the
                 ' inlet line below is dashed. The style is reset to solid afterwards.
-                _bluePen.DashPattern = foo
+                _bluePen.DashPattern = dashPattern
             Else
                 _lowerBound = CombustionModel.SuctionPressure
             End If
@@ -264,13 +264,13 @@ Partial Public Class MainForm
                 ' Same shift as the lower bound, e.g. discharge 200, AtmPressure 460, drop 0.05 gives 660
                 ' * 1.05 - 460 = 233.
                 _upperBound = ((CombustionModel.DischargePressure + CombustionModel.AtmPressure) * (1 + CombustionModel.DischargeDrop)) - CombustionModel.AtmPressure
-                _drawingSurface.DrawLine(_penStrokeTrace, 0, _upperBound, 1, _upperBound)
-                _penStrokeTrace.DashPattern = foo
+                _drawingSurface.DrawLine(_redPen, 0, _upperBound, 1, _upperBound)
+                _redPen.DashPattern = dashPattern
             Else
                 _upperBound = CombustionModel.DischargePressure
             End If
-            _drawingSurface.DrawLine(_penStrokeTrace, 0, CombustionModel.DischargePressure, 1, CombustionModel.DischargePressure)
-            _penStrokeTrace.DashStyle = Drawing2D.DashStyle.Solid
+            _drawingSurface.DrawLine(_redPen, 0, CombustionModel.DischargePressure, 1, CombustionModel.DischargePressure)
+            _redPen.DashStyle = Drawing2D.DashStyle.Solid
 
             If CombustionModel.PocketClearance > 0 Then
                 _drawingSurface.DrawLine(_greenPen, 0, CombustionModel.PocketBalancePressure, 1, CombustionModel.PocketBalancePressure)

@@ -302,7 +302,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub ResetModel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHighlightAHP.CheckedChanged
+    Private Sub RedrawForHighlight(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHighlightAHP.CheckedChanged
         ' The chart is redrawn before the results are updated.
         DrawChart()
         UpdateResults()

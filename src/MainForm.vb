@@ -7,7 +7,7 @@ Partial Public Class MainForm
 
     Private _bluePen As Pen = New Pen(Color.Blue)
     Private _greenPen As Pen = New Pen(Color.Green)
-    Private _penStrokeTrace As Pen = New Pen(Color.Red)
+    Private _redPen As Pen = New Pen(Color.Red)
     Private _grayPen As Pen = New Pen(Brushes.Gray)
     Private _darkRedPen As Pen = New Pen(Color.DarkRed)
     Private _darkOliveGreenPen As Pen = New Pen(Color.DarkOliveGreen)
@@ -37,7 +37,7 @@ Partial Public Class MainForm
                 _components.Dispose()
             End If
             If disposing Then
-                For Each pen As Pen In {_bluePen, _greenPen, _penStrokeTrace, _grayPen, _darkRedPen, _darkOliveGreenPen, _fuchsiaPen, _lemonChiffonPen, _lightGrayPen}
+                For Each pen As Pen In {_bluePen, _greenPen, _redPen, _grayPen, _darkRedPen, _darkOliveGreenPen, _fuchsiaPen, _lemonChiffonPen, _lightGrayPen}
                     pen.Dispose()
                 Next
             End If
