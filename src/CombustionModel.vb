@@ -547,8 +547,8 @@ Module CombustionModel
     End Function
 
     Structure SimulationRow
-        Public Value01, Value02, Value03, Value04, Value05, Value06, Value07 As Single
-        Public Value08, Value09, Value10, Value11, Value12, Value13, Value14, Value15, Value16, Value17, Value18, Value19, Value20, Value21, Value22, Value23, Value24, Value25 As Single
+        Public MaxPressure, MinPressure, Bore, Rod, NumValves, VND, ConnRod As Single
+        Public Stroke, AtmPress, GasK, SpecGrav, FixClr, PsDrop, PdDrop, RfSuct, RfDisch, Ps, Pd, Ts, Speed, VlvTiming, PktBalPrs, PktClr, Liner, TDCOffSet As Single
     End Structure
 
 End Module

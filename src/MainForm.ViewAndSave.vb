@@ -340,60 +340,60 @@ Partial Public Class MainForm
             If (sPVSaveFile IsNot Nothing) Then
                 ' Pressure limits come first, then every trackbar position, so a loaded file can
                 ' restore both the axis range and the controls.
-                myPVSaveFile.Value01 = _maxPressure
-                myPVSaveFile.Value02 = _minPressure
-                myPVSaveFile.Value03 = Me.TrackBore.Value
-                myPVSaveFile.Value04 = Me.TrackRod.Value
-                myPVSaveFile.Value05 = Me.TrackNumValves.Value
-                myPVSaveFile.Value06 = Me.TrackVND.Value
-                myPVSaveFile.Value07 = Me.TrackConnRod.Value
-                myPVSaveFile.Value08 = Me.TrackStroke.Value
-                myPVSaveFile.Value09 = Me.TrackAtmPress.Value
-                myPVSaveFile.Value10 = Me.TrackGasK.Value
-                myPVSaveFile.Value11 = Me.TrackSpecGrav.Value
-                myPVSaveFile.Value12 = Me.TrackFixClr.Value
-                myPVSaveFile.Value13 = Me.TrackPsDrop.Value
-                myPVSaveFile.Value14 = Me.TrackPdDrop.Value
-                myPVSaveFile.Value15 = Me.TrackRfSuct.Value
-                myPVSaveFile.Value16 = Me.TrackRfDisch.Value
-                myPVSaveFile.Value17 = Me.TrackPs.Value
-                myPVSaveFile.Value18 = Me.TrackPd.Value
-                myPVSaveFile.Value19 = Me.TrackTs.Value
-                myPVSaveFile.Value20 = Me.TrackSpeed.Value
-                myPVSaveFile.Value21 = Me.TrackVlvTiming.Value
-                myPVSaveFile.Value22 = Me.TrackPktBalPrs.Value
-                myPVSaveFile.Value23 = Me.TrackPktClr.Value
-                myPVSaveFile.Value24 = Me.TrackLiner.Value
-                myPVSaveFile.Value25 = Me.TrackTDCOffSet.Value
+                myPVSaveFile.MaxPressure = _maxPressure
+                myPVSaveFile.MinPressure = _minPressure
+                myPVSaveFile.Bore = Me.TrackBore.Value
+                myPVSaveFile.Rod = Me.TrackRod.Value
+                myPVSaveFile.NumValves = Me.TrackNumValves.Value
+                myPVSaveFile.VND = Me.TrackVND.Value
+                myPVSaveFile.ConnRod = Me.TrackConnRod.Value
+                myPVSaveFile.Stroke = Me.TrackStroke.Value
+                myPVSaveFile.AtmPress = Me.TrackAtmPress.Value
+                myPVSaveFile.GasK = Me.TrackGasK.Value
+                myPVSaveFile.SpecGrav = Me.TrackSpecGrav.Value
+                myPVSaveFile.FixClr = Me.TrackFixClr.Value
+                myPVSaveFile.PsDrop = Me.TrackPsDrop.Value
+                myPVSaveFile.PdDrop = Me.TrackPdDrop.Value
+                myPVSaveFile.RfSuct = Me.TrackRfSuct.Value
+                myPVSaveFile.RfDisch = Me.TrackRfDisch.Value
+                myPVSaveFile.Ps = Me.TrackPs.Value
+                myPVSaveFile.Pd = Me.TrackPd.Value
+                myPVSaveFile.Ts = Me.TrackTs.Value
+                myPVSaveFile.Speed = Me.TrackSpeed.Value
+                myPVSaveFile.VlvTiming = Me.TrackVlvTiming.Value
+                myPVSaveFile.PktBalPrs = Me.TrackPktBalPrs.Value
+                myPVSaveFile.PktClr = Me.TrackPktClr.Value
+                myPVSaveFile.Liner = Me.TrackLiner.Value
+                myPVSaveFile.TDCOffSet = Me.TrackTDCOffSet.Value
 
                 ' The write order is the file layout. A loader must read the same 25 values in
                 ' this order and with the same types.
                 Using PVSave As New System.IO.BinaryWriter(sPVSaveFile)
-                    PVSave.Write(myPVSaveFile.Value01)
-                    PVSave.Write(myPVSaveFile.Value02)
-                    PVSave.Write(myPVSaveFile.Value03)
-                    PVSave.Write(myPVSaveFile.Value04)
-                    PVSave.Write(myPVSaveFile.Value05)
-                    PVSave.Write(myPVSaveFile.Value06)
-                    PVSave.Write(myPVSaveFile.Value07)
-                    PVSave.Write(myPVSaveFile.Value08)
-                    PVSave.Write(myPVSaveFile.Value09)
-                    PVSave.Write(myPVSaveFile.Value10)
-                    PVSave.Write(myPVSaveFile.Value11)
-                    PVSave.Write(myPVSaveFile.Value12)
-                    PVSave.Write(myPVSaveFile.Value13)
-                    PVSave.Write(myPVSaveFile.Value14)
-                    PVSave.Write(myPVSaveFile.Value15)
-                    PVSave.Write(myPVSaveFile.Value16)
-                    PVSave.Write(myPVSaveFile.Value17)
-                    PVSave.Write(myPVSaveFile.Value18)
-                    PVSave.Write(myPVSaveFile.Value19)
-                    PVSave.Write(myPVSaveFile.Value20)
-                    PVSave.Write(myPVSaveFile.Value21)
-                    PVSave.Write(myPVSaveFile.Value22)
-                    PVSave.Write(myPVSaveFile.Value23)
-                    PVSave.Write(myPVSaveFile.Value24)
-                    PVSave.Write(myPVSaveFile.Value25)
+                    PVSave.Write(myPVSaveFile.MaxPressure)
+                    PVSave.Write(myPVSaveFile.MinPressure)
+                    PVSave.Write(myPVSaveFile.Bore)
+                    PVSave.Write(myPVSaveFile.Rod)
+                    PVSave.Write(myPVSaveFile.NumValves)
+                    PVSave.Write(myPVSaveFile.VND)
+                    PVSave.Write(myPVSaveFile.ConnRod)
+                    PVSave.Write(myPVSaveFile.Stroke)
+                    PVSave.Write(myPVSaveFile.AtmPress)
+                    PVSave.Write(myPVSaveFile.GasK)
+                    PVSave.Write(myPVSaveFile.SpecGrav)
+                    PVSave.Write(myPVSaveFile.FixClr)
+                    PVSave.Write(myPVSaveFile.PsDrop)
+                    PVSave.Write(myPVSaveFile.PdDrop)
+                    PVSave.Write(myPVSaveFile.RfSuct)
+                    PVSave.Write(myPVSaveFile.RfDisch)
+                    PVSave.Write(myPVSaveFile.Ps)
+                    PVSave.Write(myPVSaveFile.Pd)
+                    PVSave.Write(myPVSaveFile.Ts)
+                    PVSave.Write(myPVSaveFile.Speed)
+                    PVSave.Write(myPVSaveFile.VlvTiming)
+                    PVSave.Write(myPVSaveFile.PktBalPrs)
+                    PVSave.Write(myPVSaveFile.PktClr)
+                    PVSave.Write(myPVSaveFile.Liner)
+                    PVSave.Write(myPVSaveFile.TDCOffSet)
                 End Using
                 sPVSaveFile.Close()
             End If
