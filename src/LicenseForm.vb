@@ -26,7 +26,7 @@ Public Class LicenseForm
 
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub LicenseForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         txtLegal.SelectionStart = 0
 

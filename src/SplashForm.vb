@@ -1,6 +1,6 @@
 Public Class SplashForm
 
-    Private Sub frmSplash_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub SplashForm_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         ' Shown and painted before Load ends, so it appears while MainForm opens.
         Me.Visible = True

@@ -19,9 +19,7 @@ Public Class frmNORLETECModeInputs
 
     Private Sub DoCalc()
         Dim A, ii As Integer
-        Dim angle As Single
-        Dim vol As Single
-        Dim vp As Single
+        Dim sweptPercent As Single
         Dim rod As Boolean
         Dim rodindex As Integer
 
@@ -43,12 +41,12 @@ Public Class frmNORLETECModeInputs
             ' Condensed mode takes every tenth sample for 360 rows; full mode takes all 3600.
             For A = 0 To 3599 Step inc
 
-                angle = My.Forms.MainForm.ComputePistonPosition(A) * 100
-                xBase(ii) = angle
+                sweptPercent = My.Forms.MainForm.ComputePistonPosition(A) * 100
+                xBase(ii) = sweptPercent
 
-                ' angle is scaled by 100, hence the tolerance. The last matching sample wins, and
+                ' The volume is in percent, hence the tolerance. The last matching sample wins, and
                 ' row1StartRod stays -1 when none matches.
-                If Math.Abs(angle - 100) <= 0.01 Then
+                If Math.Abs(sweptPercent - 100) <= 0.01 Then
                     row1StartRod = ii
                 End If
 
@@ -77,10 +75,8 @@ Public Class frmNORLETECModeInputs
 
                 ' The exported table labels yBaseBase as base pressure and yBase as actual
                 ' pressure.
-                vol = CombustionModel.BaseCardTable(rodindex, 1)
-                yBaseBase(ii) = vol
-                vp = CombustionModel.ResultTable(rodindex)
-                yBase(ii) = vp
+                yBaseBase(ii) = CombustionModel.BaseCardTable(rodindex, 1)
+                yBase(ii) = CombustionModel.ResultTable(rodindex)
 
                 ii = ii + 1
             Next
@@ -90,8 +86,6 @@ Public Class frmNORLETECModeInputs
         Dim msg As String
         Dim i As Integer
         Dim amax As Integer
-        Dim dataBaseBase As Single
-        Dim cx, cy As Single
 
         Dim NORLETECMsgBox As New NORLETECMsgBox
 
@@ -122,11 +116,7 @@ Public Class frmNORLETECModeInputs
             Call DoCalc()
 
             For i = 0 To amax
-                cx = xBase(i)
-                dataBaseBase = yBaseBase(i)
-                cy = yBase(i)
-
-                msg = msg & Format(cx, "#####0.0000") & vbTab & Format(dataBaseBase, "#######0.000") & vbTab & Format(cy, "#######0.000") & vbCrLf
+                msg = msg & Format(xBase(i), "#####0.0000") & vbTab & Format(yBaseBase(i), "#######0.000") & vbTab & Format(yBase(i), "#######0.000") & vbCrLf
             Next
             ' Tab-separated rows paste into spreadsheet columns.
             Clipboard.SetText(msg)
