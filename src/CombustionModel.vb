@@ -32,7 +32,7 @@ Module CombustionModel
     Public PocketClearance As Single
     Public IsEndDeactivated As Boolean
     Public DeactivatedEnd, RodToStrokeRatio As Single
-    Public Reciprocal, ReciprocalSquared As Single
+    Public CrankToRod, CrankToRodSquared As Single
     Public HorsepowerFactor As Single
     Public UseHarmonics As Boolean
 
@@ -133,10 +133,10 @@ Module CombustionModel
         ' Needs InitTrigTables first. Negative root arguments (very short ConnRodLength) are clamped to
         ' zero, and zero roots become 0.01 because InitCoefficientTable divides by RootTable.
         RodToStrokeRatio = ConnRodLength / Stroke
-        Reciprocal = 1 / (2 * RodToStrokeRatio)
-        ReciprocalSquared = Reciprocal * Reciprocal
+        CrankToRod = 1 / (2 * RodToStrokeRatio)
+        CrankToRodSquared = CrankToRod * CrankToRod
         For angleIndex = 0 To 3600 Step 1
-            rootArgument = 1 - ReciprocalSquared * SinSquaredTable(angleIndex)
+            rootArgument = 1 - CrankToRodSquared * SinSquaredTable(angleIndex)
             If rootArgument < 0 Then rootArgument = 0
             RootTable(angleIndex) = Math.Sqrt(rootArgument)
             If RootTable(angleIndex) <= 0 Then RootTable(angleIndex) = 0.01
@@ -155,7 +155,7 @@ Module CombustionModel
         ' Needs SinTable, SinDoubleTable and RootTable filled. The velocity term is squared, so
         ' its sign does not reach the table.
         For angleIndex = 0 To 3600 Step 1
-            velocityTerm = strokeFactor * (1.05 * SinTable(angleIndex) + 0.5 * Reciprocal * SinDoubleTable(angleIndex) / RootTable(angleIndex))
+            velocityTerm = strokeFactor * (1.05 * SinTable(angleIndex) + 0.5 * CrankToRod * SinDoubleTable(angleIndex) / RootTable(angleIndex))
             CoefficientTable(angleIndex) = 8.0917323E-08 * velocityTerm * velocityTerm * flowFactor
         Next angleIndex
     End Sub

@@ -10,7 +10,7 @@ Partial Public Class MainForm
     ''' from the top. The suction bar covers 150 to 250 and the discharge bar 350 to 450, starting
     ''' at 200 and 400.
     ''' </summary>
-    Private Sub ApplyScale5Range(sender As Object, e As EventArgs) Handles Scale5.Click
+    Private Sub ApplyScale50(sender As Object, e As EventArgs) Handles Scale5.Click
 
         'Metric R22
 
@@ -96,7 +96,7 @@ Partial Public Class MainForm
     ''' 1500, 1000, 500. The suction bar covers 9000 to 11000 and the discharge bar 19000 to 21000,
     ''' starting at 10000 and 20000.
     ''' </summary>
-    Private Sub ApplyScale6Range(sender As Object, e As EventArgs) Handles Scale6.Click
+    Private Sub ApplyScale2500(sender As Object, e As EventArgs) Handles Scale6.Click
 
         'Metric R410
 
