@@ -1,12 +1,6 @@
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Every control here is declared WithEvents so that Handles clauses can bind to it. Assigning
-    ''' a different control to one of these fields unhooks those handlers from the old control and
-    ''' attaches them to the new one. Each field is Nothing until it is assigned, so reading one
-    ''' before that raises NullReferenceException.
-    ''' </summary>
     Friend WithEvents lblResults5 As System.Windows.Forms.Label
     Friend WithEvents lblResults4 As System.Windows.Forms.Label
     Friend WithEvents lblResults3 As System.Windows.Forms.Label
@@ -60,11 +54,6 @@ Partial Public Class MainForm
     Friend WithEvents chkDeactivateEnd2 As System.Windows.Forms.CheckBox
     Friend WithEvents lblDischargePressure As System.Windows.Forms.Label
     Friend WithEvents gbResults2 As System.Windows.Forms.GroupBox
-    ''' <summary>
-    ''' The two-digit names in lblResults00 through lblResults03 are separate fields from the
-    ''' single-digit lblResults0 through lblResults5. Keep each paired label and Val label together
-    ''' when renaming, and don't merge the two sets.
-    ''' </summary>
     Friend WithEvents lblResults00 As System.Windows.Forms.Label
     Friend WithEvents lblResults00Val As System.Windows.Forms.Label
     Friend WithEvents lblResults01 As System.Windows.Forms.Label

@@ -4,11 +4,6 @@ Partial Class MainForm
 #Region " Windows Form Designer generated code "
 
 
-    ''' <summary>
-    ''' Each field is declared WithEvents, so assigning a different control to it moves every
-    ''' Handles-clause handler from the old control to the new one, and setting it to Nothing
-    ''' detaches them.
-    ''' </summary>
     Friend WithEvents lblOpen As System.Windows.Forms.Label
     Friend WithEvents lblRecycleVal1 As System.Windows.Forms.Label
     Friend WithEvents lblClosed As System.Windows.Forms.Label
