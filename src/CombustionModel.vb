@@ -420,46 +420,46 @@ Module CombustionModel
     ''' every saved value at the end, so callers see the inputs unchanged.
     ''' </summary>
     Sub UpdatePocketStages()
-        Dim savedBaseValue As Single = FixedClearance
-        Dim savedInletTemperature As Single = SuctionPressure
-        Dim savedOutletTemperature As Single = DischargePressure
-        Dim savedAmbientTemperature As Single = SuctionTemperature
-        Dim savedExtraCoefficient As Single = SuctionDrop
-        Dim savedPressureGain As Single = DischargeDrop
-        Dim stepScale As Single = Math.Abs(savedOutletTemperature - PocketBalancePressure) / (savedOutletTemperature - savedInletTemperature)
+        Dim savedFixedClearance As Single = FixedClearance
+        Dim savedSuctionPressure As Single = SuctionPressure
+        Dim savedDischargePressure As Single = DischargePressure
+        Dim savedSuctionTemperature As Single = SuctionTemperature
+        Dim savedSuctionDrop As Single = SuctionDrop
+        Dim savedDischargeDrop As Single = DischargeDrop
+        Dim stepScale As Single = Math.Abs(savedDischargePressure - PocketBalancePressure) / (savedDischargePressure - savedSuctionPressure)
         stepScale = 1
 
-        FixedClearance = savedBaseValue
-        SuctionPressure = savedInletTemperature
-        SuctionTemperature = savedAmbientTemperature
+        FixedClearance = savedFixedClearance
+        SuctionPressure = savedSuctionPressure
+        SuctionTemperature = savedSuctionTemperature
 
         UpdateStage(1)
-        FixedClearance = savedBaseValue + PocketClearance * stepScale
-        DischargePressure = savedOutletTemperature
-        SuctionTemperature = ((savedAmbientTemperature + RankineOffset) * ((DischargePressure + AtmPressure) / (SuctionPressure + AtmPressure)) ^ (1 / GasK)) - RankineOffset
-        DischargeDrop = savedPressureGain
+        FixedClearance = savedFixedClearance + PocketClearance * stepScale
+        DischargePressure = savedDischargePressure
+        SuctionTemperature = ((savedSuctionTemperature + RankineOffset) * ((DischargePressure + AtmPressure) / (SuctionPressure + AtmPressure)) ^ (1 / GasK)) - RankineOffset
+        DischargeDrop = savedDischargeDrop
         SuctionDrop = 0
         UpdateStage(2)
-        FixedClearance = savedBaseValue + PocketClearance
-        DischargePressure = savedOutletTemperature
-        SuctionTemperature = ((savedAmbientTemperature + RankineOffset) * ((DischargePressure + AtmPressure) / (SuctionPressure + AtmPressure)) ^ (1 / GasK)) - RankineOffset
-        DischargeDrop = savedPressureGain
+        FixedClearance = savedFixedClearance + PocketClearance
+        DischargePressure = savedDischargePressure
+        SuctionTemperature = ((savedSuctionTemperature + RankineOffset) * ((DischargePressure + AtmPressure) / (SuctionPressure + AtmPressure)) ^ (1 / GasK)) - RankineOffset
+        DischargeDrop = savedDischargeDrop
         SuctionDrop = 0
         UpdateStage(3)
-        FixedClearance = savedBaseValue
-        SuctionPressure = savedInletTemperature
+        FixedClearance = savedFixedClearance
+        SuctionPressure = savedSuctionPressure
         ' Stage 4 discharges to PocketBalancePressure, with no DischargeDrop.
         DischargePressure = PocketBalancePressure
-        SuctionTemperature = savedAmbientTemperature
+        SuctionTemperature = savedSuctionTemperature
         DischargeDrop = 0
-        SuctionDrop = savedExtraCoefficient
+        SuctionDrop = savedSuctionDrop
         UpdateStage(4)
-        FixedClearance = savedBaseValue
-        SuctionTemperature = savedAmbientTemperature
-        SuctionPressure = savedInletTemperature
-        DischargePressure = savedOutletTemperature
-        DischargeDrop = savedPressureGain
-        SuctionDrop = savedExtraCoefficient
+        FixedClearance = savedFixedClearance
+        SuctionTemperature = savedSuctionTemperature
+        SuctionPressure = savedSuctionPressure
+        DischargePressure = savedDischargePressure
+        DischargeDrop = savedDischargeDrop
+        SuctionDrop = savedSuctionDrop
     End Sub
 
     ''' <summary>

@@ -288,11 +288,11 @@ Partial Public Class MainForm
                 ' PocketBalancePressure within 2% of SuctionPressure runs once with FixedClearance raised by
                 ' PocketClearance. The saved value is restored so later draws start from the original.
                 If CombustionModel.PocketBalancePressure <= 1.02 * CombustionModel.SuctionPressure Then
-                    Dim SaveBaseValue As Single = CombustionModel.FixedClearance
+                    Dim SaveFixedClearance As Single = CombustionModel.FixedClearance
                     CombustionModel.FixedClearance += CombustionModel.PocketClearance
                     CombustionModel.UpdateStage(1)
                     CombustionModel.RunSimulation()
-                    CombustionModel.FixedClearance = SaveBaseValue
+                    CombustionModel.FixedClearance = SaveFixedClearance
                 ElseIf CombustionModel.PocketBalancePressure * 1.005 >= CombustionModel.DischargePressure Then
                     CombustionModel.UpdateStage(1)
                     CombustionModel.RunSimulation()
