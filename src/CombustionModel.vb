@@ -346,7 +346,7 @@ Module CombustionModel
             workValue = 0.0001
             SuctionValveLoss(stageIndex) = Pressure(stageIndex) * SuctionRf / (SuctionZ(stageIndex) * GasTemperature(stageIndex)) * 0.0001
             DischargeValveLoss(stageIndex) = UpperPressure(stageIndex) * DischargeRf / (DischargeZ(stageIndex) * DischargeTemperature(stageIndex)) * 0.0001
-            ' Leaving here means the override equalisation of SuctionValveLoss and DischargeValveLoss below is not
+            ' Leaving here means the deactivated-end equalisation of SuctionValveLoss and DischargeValveLoss below is not
             ' applied in this case.
             Exit Sub
         Else

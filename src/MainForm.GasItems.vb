@@ -23,7 +23,7 @@ Partial Public Class MainForm
         'Calculate the different positions from this new value
         CombustionModel.HorsepowerFactor = CombustionModel.QuarterPi * ((CombustionModel.Bore ^ 2) - (CombustionModel.RodDiameter ^ 2)) * CombustionModel.Stroke / 12 * CombustionModel.Speed / 33000 / 0.95
 
-        ' When inlet exceeds outlet, discharge is reset to ten slider units above suction and its
+        ' When suction exceeds discharge, discharge is reset to ten slider units above suction and its
         ' handler runs. None of these corrections run while UpdatesSuspended is set.
         If CombustionModel.SuctionPressure > CombustionModel.DischargePressure And Not CombustionModel.UpdatesSuspended Then
             TrackPd.Value = TrackPs.Value + 10

@@ -191,7 +191,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
         End If
 
         UpdateBore()
-        ' Sliders stay disabled while overridden. Unchecking re-enables them but leaves the zeroed
+        ' Sliders stay disabled while an end is deactivated. Unchecking re-enables them but leaves the zeroed
         ' values.
         TrackVlvTiming.Enabled = Not CombustionModel.IsEndDeactivated
         TrackPktBalPrs.Enabled = Not CombustionModel.IsEndDeactivated
@@ -319,7 +319,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
             lblResultsValues7.Refresh()
 
             ' Same integral, but second-half pressures above discharge are cut to discharge and
-            ' first-half pressures below suction are raised to suction. When an end is overridden
+            ' first-half pressures below suction are raised to suction. When an end is deactivated
             ' this stays zero.
             CappedHp = 0
             WorkValue = 0

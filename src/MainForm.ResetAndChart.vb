@@ -252,7 +252,7 @@ Partial Public Class MainForm
                 _lowerBound = ((CombustionModel.SuctionPressure + CombustionModel.AtmPressure) * (1 - CombustionModel.SuctionDrop)) - CombustionModel.AtmPressure
                 _drawingSurface.DrawLine(_bluePen, 0, _lowerBound, 1, _lowerBound)
                 ' The dash pattern is set after the bound line, so the bound stays solid and the
-                ' inlet line below is dashed. The style is reset to solid afterwards.
+                ' suction line below is dashed. The style is reset to solid afterwards.
                 _bluePen.DashPattern = dashPattern
             Else
                 _lowerBound = CombustionModel.SuctionPressure
@@ -280,7 +280,7 @@ Partial Public Class MainForm
             CombustionModel.InitCoefficientTable()
 
             ' PocketClearance 0 means a plain run. Otherwise the branch depends on where PocketBalancePressure sits
-            ' between the inlet and outlet levels.
+            ' between the suction and discharge levels.
             If CombustionModel.PocketClearance = 0 Then
                 CombustionModel.UpdateStage(1)
                 CombustionModel.RunSimulation()
@@ -363,7 +363,7 @@ Partial Public Class MainForm
                         PVClrCurve = _darkRedPen
                     Else
                         ' Samples between _lowerBound and _upperBound draw fuchsia, the rest olive
-                        ' green. An overridden run draws all dark red.
+                        ' green. A run with an end deactivated draws all dark red.
                         If (CombustionModel.ResultTable((Ndx + CombustionModel.StartAngle) Mod 3600) >= _lowerBound) And (CombustionModel.ResultTable((Ndx + CombustionModel.StartAngle) Mod 3600) <= _upperBound) Then
                             PVClrCurve = _fuchsiaPen
                         Else
